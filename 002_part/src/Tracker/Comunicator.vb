@@ -143,7 +143,7 @@ Public Class Comunicator
                 If ReadTest.Contains(ERROROK) = True Then
                     IMEI = ti.ToTitleCase(Me.Czytaj(CMEI, 1, -1))
                     NrModemu = Me.Czytaj(CCNUM, 1, -1)
-                    Sygnał = Me.Czytaj(CCSQ, 1, -1)
+                    Sygnał = Me.Czytaj(CCSQ, 1, 0)
                     GSMOperator = Me.Czytaj(COperator, 1, 1)
                     RodzajSieci = Me.Czytaj(CAct, 1, 0)
                     ID_Stacji = Me.Czytaj(CLAC, 1, -1)
@@ -287,7 +287,6 @@ Public Class Comunicator
                     Dim Pin_Status As String
                     Pin_Status = Me.Czytaj(CPIN)
                     If Pin_Status.Contains(ERRORPIN) Then
-                        Me.GSMPort.WriteLine(CCPIN & _SimCardPIN)
                         Dim Odpowiedź_Pin As String
                         Odpowiedź_Pin = Czytaj(CCPIN & _SimCardPIN & vbCrLf)
                         If Odpowiedź_Pin.Contains(ERROR_) Then
