@@ -1,0 +1,384 @@
+' Stand-in for the outside web services the program talks to, on one local HTTP port, plus an SMTP sink:
+'   /licence  licence service (activate, deactivate, info, check, trial): always refuses
+'   /sms      SMS HTTP gateway (/senders, /send) over the accounts in <dir>/sms-accounts.txt
+'   /support  support request (multipart form with an attached zip)
+'   /error    error report (form post)
+'   /update   version history page and installers published in <dir>/update (name-<version>.exe, notes name-<version>.txt)
+'   SMTP      sink storing each message as a .eml file
+' Every request is stored as a file under <dir>/requests/<path>/ (sent SMS in <dir>/sms-sent, support requests in <dir>/support, mail in <dir>/mail); answers are worked out from what was received.
+' Usage: dotnet Web.dll --dir DIR [--port 8085] [--smtp-port 2525] [--account user:password:SENDER[,SENDER...]]
+Imports System.Collections.Specialized
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports System.Threading
+Imports System.Web
+
+Module Program
+    Private Root As String
+    Private Counter As Integer
+    Private ReadOnly AccountsLock As New Object
+
+    Sub Main(args As String())
+        Dim port = 8085, smtpPort = 2525
+        Dim accounts As New List(Of String)
+        For i = 0 To args.Length - 2 Step 2
+            Select Case args(i)
+                Case "--dir" : Root = Path.GetFullPath(args(i + 1))
+                Case "--port" : port = Integer.Parse(args(i + 1))
+                Case "--smtp-port" : smtpPort = Integer.Parse(args(i + 1))
+                Case "--account" : accounts.Add(args(i + 1))
+            End Select
+        Next
+        If Root Is Nothing Then
+            Console.Error.WriteLine("usage: Web --dir DIR [--port 8085] [--smtp-port 2525] [--account user:password:SENDER,...]")
+            Environment.Exit(2)
+        End If
+        Directory.CreateDirectory(Path.Combine(Root, "update"))
+        For Each a In accounts
+            AddAccount(a)
+        Next
+
+        Dim smtp As New TcpListener(IPAddress.Loopback, smtpPort)
+        smtp.Start()
+        Dim smtpThread As New Thread(Sub()
+                                         Do
+                                             Dim c = smtp.AcceptTcpClient()
+                                             ThreadPool.QueueUserWorkItem(Sub(s) SmtpSession(c))
+                                         Loop
+                                     End Sub) With {.IsBackground = True}
+        smtpThread.Start()
+
+        Dim http As New HttpListener
+        http.Prefixes.Add($"http://127.0.0.1:{port}/")
+        http.Start()
+        Console.WriteLine($"web stand-in on http://127.0.0.1:{port}/, SMTP sink on 127.0.0.1:{smtpPort}, data in {Root}")
+        Do
+            Dim ctx = http.GetContext()
+            ThreadPool.QueueUserWorkItem(Sub(s) Handle(ctx))
+        Loop
+    End Sub
+
+    ''' <summary>A new file name under &lt;dir&gt;/kind, unique within this run.</summary>
+    Private Function NewRecord(kind As String, extension As String) As String
+        Dim folder = Path.Combine(Root, kind)
+        Directory.CreateDirectory(folder)
+        Return Path.Combine(folder, $"{DateTime.Now:yyyyMMdd-HHmmss}-{Interlocked.Increment(Counter):D4}{extension}")
+    End Function
+
+    Private Sub Handle(ctx As HttpListenerContext)
+        Dim req = ctx.Request
+        Dim status = 200, contentType = "text/plain; charset=utf-8"
+        Dim reply As Byte() = Nothing
+        Try
+            Dim body As Byte()
+            Using ms As New MemoryStream
+                req.InputStream.CopyTo(ms)
+                body = ms.ToArray()
+            End Using
+            Dim parts = req.Url.AbsolutePath.Trim("/"c).Split("/"c)
+            Dim kind = parts(0).ToLowerInvariant()
+            Dim sub1 = If(parts.Length > 1, parts(1), "")
+            Dim query = HttpUtility.ParseQueryString(req.Url.Query)
+            Dim text As String
+            Dim record = NewRecord(Path.Combine("requests", If(kind = "", "other", kind)), ".txt")
+            Dim head As New StringBuilder($"{req.HttpMethod} {req.RawUrl}{vbLf}")
+            For Each h As String In req.Headers
+                head.Append($"{h}: {req.Headers(h)}{vbLf}")
+            Next
+            If kind = "support" Then
+                File.WriteAllText(record, head.ToString() & vbLf & $"(body: {body.Length} bytes, parts in support/{Path.GetFileNameWithoutExtension(record)}/){vbLf}")
+            Else
+                File.WriteAllText(record, head.ToString() & vbLf & Encoding.UTF8.GetString(body))
+            End If
+            Dim form = HttpUtility.ParseQueryString(Encoding.UTF8.GetString(body))
+            Select Case kind
+                Case "licence"
+                    text = Licence(req, query("action"), form)
+                Case "sms"
+                    text = Sms(sub1, query)
+                Case "support"
+                    text = Support(req.ContentType, body, Path.Combine(Root, "support", Path.GetFileNameWithoutExtension(record)))
+                Case "error"
+                    text = $"OK:{Path.GetFileNameWithoutExtension(record)}:{form.Count}"
+                    Console.WriteLine($"error report from version {form("version")}: {form("log")}")
+                Case "update"
+                    If sub1 <> "" Then
+                        Dim file = Path.Combine(Root, "update", Path.GetFileName(sub1))
+                        If Not IO.File.Exists(file) Then Throw New FileNotFoundException("not published: " & sub1)
+                        reply = IO.File.ReadAllBytes(file)
+                        contentType = "application/octet-stream"
+                        text = Nothing
+                    Else
+                        text = HistoryPage()
+                        contentType = "text/html; charset=utf-8"
+                    End If
+                Case Else
+                    status = 404
+                    text = "unknown path " & req.Url.AbsolutePath
+            End Select
+            If text IsNot Nothing Then reply = Encoding.UTF8.GetBytes(text)
+            File.AppendAllText(record, $"{vbLf}--- reply {status} ---{vbLf}{If(text, $"({reply.Length} bytes)")}{vbLf}")
+        Catch ex As FileNotFoundException
+            status = 404
+            reply = Encoding.UTF8.GetBytes(ex.Message)
+        Catch ex As Exception
+            status = 500
+            reply = Encoding.UTF8.GetBytes(ex.Message)
+            Console.Error.WriteLine(ex)
+        End Try
+        Try
+            ctx.Response.StatusCode = status
+            ctx.Response.ContentType = contentType
+            ctx.Response.ContentLength64 = reply.Length
+            ctx.Response.OutputStream.Write(reply, 0, reply.Length)
+            ctx.Response.Close()
+        Catch ex As Exception
+            Console.Error.WriteLine(ex.Message)
+        End Try
+    End Sub
+
+    ' ---- Licence service: refuses every request, in the reply shape of the action asked for ----
+
+    Private Function Licence(req As HttpListenerRequest, action As String, form As NameValueCollection) As String
+        Dim key = If(form("key"), "").Trim()
+        Dim msg = If(key = "", $"No licence is issued for machine {If(form("machine"), form("host"))}", $"Licence key {key} is not registered")
+        msg = msg.Replace(":", " ").Replace(vbCr, " ").Replace(vbLf, " ")
+        Console.WriteLine($"licence {action}: refused ({msg})")
+        Select Case action
+            Case "check"
+                ' status:message, then: licence line, latest version, newer-than-yours, download address, history page
+                Dim baseUrl = $"http://{req.Url.Authority}/update"
+                Dim have As Version = Nothing
+                Version.TryParse(If(form("version"), ""), have)
+                Dim latest = Published().OrderByDescending(Function(p) p.Item1).FirstOrDefault()
+                Dim newer = latest IsNot Nothing AndAlso (have Is Nothing OrElse latest.Item1 > have)
+                Return String.Join(vbLf, {If(key = "", "ERROR", "INVALID") & ":" & msg, "",
+                                          If(latest Is Nothing, form("version"), latest.Item1.ToString()), newer.ToString(),
+                                          If(latest Is Nothing, baseUrl & "?history=0", baseUrl & "/" & latest.Item2), baseUrl & "?history=0"})
+            Case "trial"
+                ' status, then: message, date
+                Return "ERROR:" & msg & vbLf & msg & vbLf & DateTime.Today.ToString("yyyy-MM-dd")
+            Case Else
+                ' activate, deactivate, info: product:status:message
+                Return $"LICENCE:ERROR:{msg}"
+        End Select
+    End Function
+
+    ' ---- Update: installers and notes published in <dir>/update ----
+
+    ''' <summary>Published installers as (version, file name), read from names like name-1.2.3.exe.</summary>
+    Private Function Published() As List(Of Tuple(Of Version, String))
+        Dim list As New List(Of Tuple(Of Version, String))
+        For Each f In Directory.GetFiles(Path.Combine(Root, "update"), "*.exe")
+            Dim m = Regex.Match(Path.GetFileNameWithoutExtension(f), "(\d+(\.\d+){1,3})$")
+            If m.Success Then list.Add(Tuple.Create(Version.Parse(m.Value), Path.GetFileName(f)))
+        Next
+        Return list
+    End Function
+
+    Private Function HistoryPage() As String
+        Dim html As New StringBuilder("<html><head><meta charset=""utf-8""><title>Version history</title></head><body><h3>Version history</h3>")
+        Dim versions = Published().OrderByDescending(Function(p) p.Item1).ToList()
+        If versions.Count = 0 Then html.Append("<p>No versions published.</p>")
+        For Each v In versions
+            Dim file = Path.Combine(Root, "update", v.Item2)
+            Dim notes = Path.ChangeExtension(file, ".txt")
+            html.Append($"<h4>{v.Item1} ({IO.File.GetLastWriteTime(file):yyyy-MM-dd})</h4>")
+            If IO.File.Exists(notes) Then html.Append("<pre>" & WebUtility.HtmlEncode(IO.File.ReadAllText(notes)) & "</pre>")
+        Next
+        Return html.Append("</body></html>").ToString()
+    End Function
+
+    ' ---- SMS gateway: accounts file lines "user<TAB>password<TAB>points<TAB>SENDER=STATUS,..." ----
+
+    Private ReadOnly Property AccountsFile As String
+        Get
+            Return Path.Combine(Root, "sms-accounts.txt")
+        End Get
+    End Property
+
+    Private Function LoadAccounts() As List(Of String())
+        If Not File.Exists(AccountsFile) Then Return New List(Of String())
+        Return File.ReadAllLines(AccountsFile).Where(Function(l) l.Trim() <> "").Select(Function(l) l.Split(ControlChars.Tab)).ToList()
+    End Function
+
+    ''' <summary>Adds user:password:SENDER,... with 100 points and the senders active, unless the user is there already.</summary>
+    Private Sub AddAccount(spec As String)
+        Dim f = spec.Split(":"c)
+        SyncLock AccountsLock
+            If LoadAccounts().Any(Function(a) a(0) = f(0)) Then Return
+            Dim senders = If(f.Length > 2, String.Join(",", f(2).Split(","c).Select(Function(s) s & "=ACTIVE")), "")
+            File.AppendAllText(AccountsFile, String.Join(ControlChars.Tab, {f(0), If(f.Length > 1, f(1), ""), "100", senders}) & vbLf)
+        End SyncLock
+    End Sub
+
+    Private Function Sms(action As String, q As NameValueCollection) As String
+        SyncLock AccountsLock
+            Dim user = If(q("username"), ""), pass = If(q("password"), "")
+            If user = "" OrElse pass = "" Then Return "ERR:102"
+            Dim accounts = LoadAccounts()
+            Dim acc = accounts.FirstOrDefault(Function(a) a(0) = user)
+            If acc Is Nothing OrElse acc.Length < 4 OrElse acc(1) <> pass Then Return "ERR:101"
+            Dim senders = acc(3).Split(","c).Where(Function(s) s.Contains("=")).Select(Function(s) s.Split("="c)).ToList()
+            Select Case action
+                Case "senders"
+                    Return "OK" & String.Concat(senders.Select(Function(s) ":" & s(0) & "," & s(1)))
+                Case "send"
+                    Dim sender = senders.FirstOrDefault(Function(s) s(0) = If(q("from"), ""))
+                    If sender Is Nothing Then Return "ERR:403"
+                    If sender(1) <> "ACTIVE" Then Return "ERR:409"
+                    Dim numbers = If(q("to"), "").Split(","c).Select(Function(n) n.Trim()).ToList()
+                    If numbers.Any(Function(n) Not Regex.IsMatch(n, "^(\d{9}|\d{11})$")) Then Return "ERR:13"
+                    Dim message = If(q("message"), "")
+                    If message = "" Then Return "ERR:402"
+                    If message.Length > 918 Then Return "ERR:410"
+                    Dim parts = If(message.Length <= 160, 1, CInt(Math.Ceiling(message.Length / 153)))
+                    Dim cost = parts * numbers.Count
+                    Dim points = CInt(acc(2))
+                    If points < cost Then Return "ERR:103"
+                    acc(2) = (points - cost).ToString()
+                    File.WriteAllLines(AccountsFile, accounts.Select(Function(a) String.Join(ControlChars.Tab, a)))
+                    Dim record = NewRecord("sms-sent", ".txt")
+                    Dim id = Path.GetFileNameWithoutExtension(record)
+                    File.WriteAllText(record, $"id: {id}{vbLf}user: {user}{vbLf}from: {sender(0)}{vbLf}to: {String.Join(",", numbers)}{vbLf}parts: {cost}{vbLf}points left: {acc(2)}{vbLf}{vbLf}{message}{vbLf}")
+                    Return $"OK:{id}:{cost}"
+                Case Else
+                    Return "ERR:1001"
+            End Select
+        End SyncLock
+    End Function
+
+    ' ---- Support request: multipart form fields and attachments ----
+
+    Private Function IndexOf(data As Byte(), pattern As Byte(), start As Integer) As Integer
+        For i = start To data.Length - pattern.Length
+            Dim j = 0
+            While j < pattern.Length AndAlso data(i + j) = pattern(j)
+                j += 1
+            End While
+            If j = pattern.Length Then Return i
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Stores every field in fields.txt and every file part under its name; answers OK, or what was wrong.</summary>
+    Private Function Support(contentType As String, body As Byte(), folder As String) As String
+        Dim b = Regex.Match(If(contentType, ""), "boundary=""?([^"";]+)""?")
+        If Not b.Success Then Return "ERR: not a multipart form"
+        Directory.CreateDirectory(folder)
+        Dim delimiter = Encoding.ASCII.GetBytes("--" & b.Groups(1).Value)
+        Dim fields As New StringBuilder, stored As New List(Of String)
+        Dim pos = IndexOf(body, delimiter, 0)
+        While pos >= 0
+            Dim start = pos + delimiter.Length + 2
+            Dim [next] = IndexOf(body, delimiter, start)
+            If [next] < 0 Then Exit While
+            Dim headEnd = IndexOf(body, Encoding.ASCII.GetBytes(vbCrLf & vbCrLf), start)
+            Dim headers = Encoding.UTF8.GetString(body, start, headEnd - start)
+            Dim data = body.Skip(headEnd + 4).Take([next] - 2 - (headEnd + 4)).ToArray()
+            Dim name = Regex.Match(headers, "[\s;]name=""?([^"";\r\n]*)""?").Groups(1).Value
+            Dim fileName = Regex.Match(headers, "filename=""?([^"";\r\n]*)""?").Groups(1).Value
+            If fileName = "" Then
+                Dim value = Encoding.UTF8.GetString(data)
+                If value.Trim() = "" Then fields.Append($"{name}: (empty){vbLf}") Else fields.Append($"{name}: {value}{vbLf}")
+            Else
+                Dim target = Path.Combine(folder, Path.GetFileName(fileName))
+                File.WriteAllBytes(target, data)
+                Try
+                    Using zip = IO.Compression.ZipFile.OpenRead(target)
+                        fields.Append($"{name}: {fileName}, {data.Length} bytes, entries {String.Join(", ", zip.Entries.Select(Function(e) e.FullName))}{vbLf}")
+                    End Using
+                Catch ex As InvalidDataException
+                    File.WriteAllText(Path.Combine(folder, "fields.txt"), fields.ToString())
+                    Return $"ERR: attachment {fileName} is not a zip archive"
+                End Try
+            End If
+            stored.Add(name)
+            pos = [next]
+        End While
+        File.WriteAllText(Path.Combine(folder, "fields.txt"), fields.ToString())
+        Console.WriteLine($"support request stored in {folder}: {String.Join(", ", stored)}")
+        Return If(stored.Count = 0, "ERR: no form fields", "OK")
+    End Function
+
+    ' ---- SMTP sink ----
+
+    Private Sub SmtpSession(client As TcpClient)
+        Try
+            Using client
+            Using stream = client.GetStream(), reader As New StreamReader(stream, New UTF8Encoding(False)), writer As New StreamWriter(stream, New UTF8Encoding(False)) With {.NewLine = vbCrLf, .AutoFlush = True}
+                Dim from As String = Nothing, rcpts As New List(Of String)
+                writer.WriteLine("220 127.0.0.1 ESMTP JalmeLia SMTP sink")
+                Do
+                    Dim line = reader.ReadLine()
+                    If line Is Nothing Then Exit Do
+                    Dim verb = line.Split(" "c)(0).ToUpperInvariant()
+                    Select Case verb
+                        Case "EHLO"
+                            writer.WriteLine("250-127.0.0.1 greets " & line.Substring(4).Trim())
+                            writer.WriteLine("250-8BITMIME")
+                            writer.WriteLine("250-SIZE 10485760")
+                            writer.WriteLine("250 DSN")
+                        Case "HELO"
+                            writer.WriteLine("250 127.0.0.1")
+                        Case "MAIL"
+                            Dim m = Regex.Match(line, "^MAIL FROM:\s*<([^>]*)>", RegexOptions.IgnoreCase)
+                            If m.Success Then
+                                from = m.Groups(1).Value : rcpts.Clear()
+                                writer.WriteLine("250 2.1.0 Sender OK")
+                            Else
+                                writer.WriteLine("501 5.5.4 Syntax: MAIL FROM:<address>")
+                            End If
+                        Case "RCPT"
+                            Dim m = Regex.Match(line, "^RCPT TO:\s*<([^>]+@[^>]+)>(.*)$", RegexOptions.IgnoreCase)
+                            If from Is Nothing Then
+                                writer.WriteLine("503 5.5.1 MAIL first")
+                            ElseIf Not m.Success Then
+                                writer.WriteLine("553 5.1.3 Bad recipient address")
+                            Else
+                                rcpts.Add(m.Groups(1).Value & m.Groups(2).Value)
+                                writer.WriteLine("250 2.1.5 Recipient OK")
+                            End If
+                        Case "DATA"
+                            If rcpts.Count = 0 Then
+                                writer.WriteLine("503 5.5.1 RCPT first")
+                                Continue Do
+                            End If
+                            writer.WriteLine("354 End data with <CR><LF>.<CR><LF>")
+                            Dim msg As New StringBuilder
+                            For Each r In rcpts
+                                msg.Append($"X-Envelope-To: {r}{vbCrLf}")
+                            Next
+                            msg.Insert(0, $"X-Envelope-From: <{from}>{vbCrLf}")
+                            Do
+                                Dim l = reader.ReadLine()
+                                If l Is Nothing OrElse l = "." Then Exit Do
+                                msg.Append(If(l.StartsWith(".."), l.Substring(1), l)).Append(vbCrLf)
+                            Loop
+                            Dim record = NewRecord("mail", ".eml")
+                            File.WriteAllText(record, msg.ToString())
+                            Console.WriteLine($"mail from {from} to {String.Join(", ", rcpts)} stored in {record}")
+                            writer.WriteLine("250 2.0.0 Stored as " & Path.GetFileName(record))
+                            from = Nothing : rcpts.Clear()
+                        Case "RSET"
+                            from = Nothing : rcpts.Clear()
+                            writer.WriteLine("250 2.0.0 OK")
+                        Case "NOOP"
+                            writer.WriteLine("250 2.0.0 OK")
+                        Case "QUIT"
+                            writer.WriteLine("221 2.0.0 Bye")
+                            Exit Do
+                        Case Else
+                            writer.WriteLine("502 5.5.2 Command not implemented")
+                    End Select
+                Loop
+            End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("smtp: " & ex.Message)
+        End Try
+    End Sub
+End Module
