@@ -43,6 +43,22 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085/error")>  _
+        Public ReadOnly Property ErrorReportUrl() As String
+            Get
+                Return CType(Me("ErrorReportUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085/licence")>  _
+        Public ReadOnly Property LicenceUrl() As String
+            Get
+                Return CType(Me("LicenceUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

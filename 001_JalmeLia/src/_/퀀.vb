@@ -1,0 +1,28 @@
+Imports System.IO
+Namespace 쿦
+    ''' <summary>
+    ''' The listing-queries file (one SQL query a line; the first is the listing the send modes load) and the
+    ''' send history table SendLog that 쿋.쿦() creates.
+    ''' </summary>
+    Module 퀀
+        Function 쿦() As List(Of String)
+            Return File.ReadAllLines(Работа_с_БД.Файл_запросов).Where(Function(Строка) Строка.Trim.Length > 0).ToList()
+        End Function
+
+        ''' <summary>Rewrites the file, each query found among the keys taking the value.</summary>
+        Sub 쿦(Изменения As Dictionary(Of String, String))
+            Dim Строки As String() = File.ReadAllLines(Работа_с_БД.Файл_запросов)
+            For i As Integer = 0 To Строки.Length - 1
+                If Изменения.ContainsKey(Строки(i)) Then Строки(i) = Изменения(Строки(i))
+            Next
+            File.WriteAllLines(Работа_с_БД.Файл_запросов, Строки)
+        End Sub
+
+        ''' <summary>Records one send of the row on the route with its result.</summary>
+        Sub 쿦(Маршрут As String, Строка As DataRow, Результат As String())
+            쿋.Выполнить("INSERT INTO SendLog (Number, Route, Status, Info, Amount, Amount2, SentAt, Host) VALUES (@n, @r, @s, @i, @a, @b, @t, @h)",
+                         "@n", CStr(Строка(Информация.쿗쿪)), "@r", Маршрут, "@s", Результат(0), "@i", If(Результат.Length > 1, Результат(1), Информация.쿙),
+                         "@a", Строка(Информация.쿗쾔), "@b", Строка(Информация.쿗쿭), "@t", DateTime.Now, "@h", Сервер)
+        End Sub
+    End Module
+End Namespace
