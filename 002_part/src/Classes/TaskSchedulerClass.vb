@@ -86,7 +86,7 @@ Public Class TaskSchedulerClass
             taskDef.Principal.UserId = WindowsIdentity.GetCurrent().Name
             taskDef.Principal.LogonType = TaskLogonType.S4U
 
-            taskDef.Triggers.Add(trigger)
+            taskDef.Triggers.Add(CType(trigger, Trigger))
 
 
             taskDef.Actions.Add(New ExecAction(Strings.Quote() + New Uri(VariableGlobal.ExePath).LocalPath + Strings.ExeSuffix(),

@@ -184,6 +184,7 @@ Public Class ArticleData
 
             reader.Read()
             Dim code As Int32 = reader.Item(a.o.돉돀)
+            reader.Close()
             command = myConnection.CreateCommand
 
             If 덛.뎮뎤(a.o.덻뎐) = 1 Then
@@ -196,6 +197,7 @@ Public Class ArticleData
             Dim found As SqlDataReader = command.ExecuteReader()
             If found.HasRows And found.Read Then
                 Dim articleId As Int32 = found.Item(a.o.덻덮)
+                found.Close()
 
                 command = myConnection.CreateCommand
                 command.CommandText = a.o.돉덥 & text & a.o.돉덿 & articleId
@@ -203,6 +205,7 @@ Public Class ArticleData
                 Return True
 
             End If
+            found.Close()
 
             command = myConnection.CreateCommand
             command.CommandText = a.o.돉뎪 & text & a.o.돉뎰 & code & a.o.돉뎒
@@ -230,6 +233,7 @@ Public Class ArticleData
 
             reader.Read()
             Dim code As Int32 = reader.Item(a.o.돉돀)
+            reader.Close()
             command = myConnection.CreateCommand
 
             If 덛.뎮뎤(a.o.덻뎐) = 1 Then
@@ -244,6 +248,7 @@ Public Class ArticleData
             Dim found As SqlDataReader = command.ExecuteReader()
             If found.HasRows And found.Read Then
                 Dim articleId As Int32 = found.Item(a.o.덻덮)
+                found.Close()
 
                 command = myConnection.CreateCommand
                 command.CommandText = a.o.돉덥 & text & a.o.돉덿 & articleId
@@ -251,6 +256,7 @@ Public Class ArticleData
                 Return True
 
             End If
+            found.Close()
 
             command = myConnection.CreateCommand
             command.CommandText = a.o.돉뎪 & text & a.o.돉뎰 & code & a.o.돉뎆

@@ -27,7 +27,7 @@ Module 덛
     Public 뎮더 As 뎸 = New 뎸()
     Public 뎮덥 As List(Of IColumn) = New List(Of IColumn)
     Public 뎮덿 As Boolean = True
-    Public 뎮뎪 As String = System.IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.CodeBase)
+    Public 뎮뎪 As String = New Uri(System.IO.Path.GetDirectoryName(New Uri(Reflection.Assembly.GetExecutingAssembly.CodeBase).LocalPath)).AbsoluteUri
 
 
     Public Function 덒(eventLog As String, description As String)
@@ -73,23 +73,23 @@ Module 덛
     Public Function 덒(path As String)
         Try
             Dim pathInfo As New IO.DirectoryInfo(path)
-            Dim pathSecurity As Security.AccessControl.DirectorySecurity = pathInfo.GetAccessControl()
-            Dim usersAccount As New Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
-            Dim usersGroup As New Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Nothing)
-            Dim owner As New Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.CreatorOwnerSid, Nothing)
-            Dim system As New Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.LocalSystemSid, Nothing)
-            Dim accessRule0 As Security.AccessControl.AccessRule =
-                         New Security.AccessControl.FileSystemAccessRule(usersAccount, Security.AccessControl.FileSystemRights.Modify, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
-            Dim accessRule1 As Security.AccessControl.AccessRule =
-                         New Security.AccessControl.FileSystemAccessRule(usersGroup, Security.AccessControl.FileSystemRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
-            Dim accessRule2 As Security.AccessControl.AccessRule =
-                         New Security.AccessControl.FileSystemAccessRule(owner, Security.AccessControl.FileSystemRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
-            Dim accessRule3 As Security.AccessControl.AccessRule =
-                         New Security.AccessControl.FileSystemAccessRule(system, Security.AccessControl.FileSystemRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit Or Security.AccessControl.InheritanceFlags.ObjectInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow)
-            pathSecurity.ModifyAccessRule(Security.AccessControl.AccessControlModification.Set, accessRule0, False)
-            pathSecurity.ModifyAccessRule(Security.AccessControl.AccessControlModification.Set, accessRule1, False)
-            pathSecurity.ModifyAccessRule(Security.AccessControl.AccessControlModification.Set, accessRule2, False)
-            pathSecurity.ModifyAccessRule(Security.AccessControl.AccessControlModification.Set, accessRule3, False)
+            Dim pathSecurity As Global.System.Security.AccessControl.DirectorySecurity = pathInfo.GetAccessControl()
+            Dim usersAccount As New Global.System.Security.Principal.SecurityIdentifier(Global.System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+            Dim usersGroup As New Global.System.Security.Principal.SecurityIdentifier(Global.System.Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Nothing)
+            Dim owner As New Global.System.Security.Principal.SecurityIdentifier(Global.System.Security.Principal.WellKnownSidType.CreatorOwnerSid, Nothing)
+            Dim system As New Global.System.Security.Principal.SecurityIdentifier(Global.System.Security.Principal.WellKnownSidType.LocalSystemSid, Nothing)
+            Dim accessRule0 As Global.System.Security.AccessControl.AccessRule =
+                         New Global.System.Security.AccessControl.FileSystemAccessRule(usersAccount, Global.System.Security.AccessControl.FileSystemRights.Modify, Global.System.Security.AccessControl.InheritanceFlags.ContainerInherit Or Global.System.Security.AccessControl.InheritanceFlags.ObjectInherit, Global.System.Security.AccessControl.PropagationFlags.None, Global.System.Security.AccessControl.AccessControlType.Allow)
+            Dim accessRule1 As Global.System.Security.AccessControl.AccessRule =
+                         New Global.System.Security.AccessControl.FileSystemAccessRule(usersGroup, Global.System.Security.AccessControl.FileSystemRights.FullControl, Global.System.Security.AccessControl.InheritanceFlags.ContainerInherit Or Global.System.Security.AccessControl.InheritanceFlags.ObjectInherit, Global.System.Security.AccessControl.PropagationFlags.None, Global.System.Security.AccessControl.AccessControlType.Allow)
+            Dim accessRule2 As Global.System.Security.AccessControl.AccessRule =
+                         New Global.System.Security.AccessControl.FileSystemAccessRule(owner, Global.System.Security.AccessControl.FileSystemRights.FullControl, Global.System.Security.AccessControl.InheritanceFlags.ContainerInherit Or Global.System.Security.AccessControl.InheritanceFlags.ObjectInherit, Global.System.Security.AccessControl.PropagationFlags.None, Global.System.Security.AccessControl.AccessControlType.Allow)
+            Dim accessRule3 As Global.System.Security.AccessControl.AccessRule =
+                         New Global.System.Security.AccessControl.FileSystemAccessRule(system, Global.System.Security.AccessControl.FileSystemRights.FullControl, Global.System.Security.AccessControl.InheritanceFlags.ContainerInherit Or Global.System.Security.AccessControl.InheritanceFlags.ObjectInherit, Global.System.Security.AccessControl.PropagationFlags.None, Global.System.Security.AccessControl.AccessControlType.Allow)
+            pathSecurity.ModifyAccessRule(Global.System.Security.AccessControl.AccessControlModification.Set, accessRule0, False)
+            pathSecurity.ModifyAccessRule(Global.System.Security.AccessControl.AccessControlModification.Set, accessRule1, False)
+            pathSecurity.ModifyAccessRule(Global.System.Security.AccessControl.AccessControlModification.Set, accessRule2, False)
+            pathSecurity.ModifyAccessRule(Global.System.Security.AccessControl.AccessControlModification.Set, accessRule3, False)
             pathSecurity.SetAccessRuleProtection(True, False)
             pathInfo.SetAccessControl(pathSecurity)
         Catch ex As Exception
@@ -99,7 +99,7 @@ Module 덛
     End Function
 
     Public Function 덒() As Boolean
-        For Each claim As Security.Claims.Claim In Security.Principal.WindowsIdentity.GetCurrent().Claims
+        For Each claim As Global.System.Security.Claims.Claim In Global.System.Security.Principal.WindowsIdentity.GetCurrent().Claims
             If claim.Value = a.o.덨덿() Then
                 Return True
             End If

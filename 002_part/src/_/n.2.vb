@@ -1,0 +1,106 @@
+Imports JalmeLia_Config
+Imports WindowsApplication1
+
+Namespace 덒
+''' <summary>
+''' The main window's openers: the banner buttons, a help menu and a settings menu on m_M made of the
+''' menu items n.vb declares, and the column chooser and history on the grid's context menu.
+''' </summary>
+Partial Public Class n
+
+    Private Sub n_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TematyPomocyToolStripMenuItem = New ToolStripMenuItem("Tematy pomocy")
+        IndexToolStripMenuItem = New ToolStripMenuItem("Poproś o wsparcie")
+        LicencjaToolStripMenuItem = New ToolStripMenuItem("Licencja")
+        AktualizacjaMenuItem = New ToolStripMenuItem("Aktualizacja")
+        AboutToolStripMenuItem = New ToolStripMenuItem("O programie")
+        HelpToolStripMenuItem = New ToolStripMenuItem("Pomoc", Nothing, TematyPomocyToolStripMenuItem, IndexToolStripMenuItem, LicencjaToolStripMenuItem, AktualizacjaMenuItem, AboutToolStripMenuItem)
+        ProfileToolStripMenuItem = New ToolStripMenuItem("Ustawienia", Nothing,
+            New ToolStripMenuItem("Bramka SMS", Nothing, AddressOf b_Settings_Click),
+            New ToolStripMenuItem("Modem GSM", Nothing, Sub() ShowDialogOf(New k)))
+        m_M.Items.AddRange({ProfileToolStripMenuItem, HelpToolStripMenuItem})
+        menuListSettings = New ToolStripMenuItem("Nastavení sloupců")
+        menuHistory = New ToolStripMenuItem("Historia")
+        cms_List2.Items.AddRange({menuListSettings, menuHistory})
+    End Sub
+
+    Private Shared Sub ShowDialogOf(dialog As Form)
+        Using dialog
+            dialog.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub b_Settings_Click(sender As Object, e As EventArgs) Handles b_Settings.Click
+        ShowDialogOf(New Config)
+    End Sub
+
+    Private Sub b_Help_Click(sender As Object, e As EventArgs) Handles b_Help.Click, TematyPomocyToolStripMenuItem.Click
+        ShowDialogOf(New InfoHelp)
+    End Sub
+
+    Private Sub b_About_Click(sender As Object, e As EventArgs) Handles b_About.Click, AboutToolStripMenuItem.Click
+        ShowDialogOf(New Login)
+    End Sub
+
+    Private Sub b_History_Click(sender As Object, e As EventArgs) Handles b_History.Click, menuHistory.Click
+        ShowDialogOf(New OknoHistoria)
+    End Sub
+
+    Private Sub b_Logout_Click(sender As Object, e As EventArgs) Handles b_Logout.Click
+        ShowDialogOf(New User_Login)
+    End Sub
+
+    Private Sub IndexToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IndexToolStripMenuItem.Click
+        ShowDialogOf(New Form_RequestSupport)
+    End Sub
+
+    Private Sub LicencjaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LicencjaToolStripMenuItem.Click
+        ShowDialogOf(New Konfigurator.LicenseForm)
+    End Sub
+
+    Private Sub AktualizacjaMenuItem_Click(sender As Object, e As EventArgs) Handles AktualizacjaMenuItem.Click
+        덛.뎮더.돊()
+        ShowDialogOf(New 뎛)
+    End Sub
+
+    Private Sub menuListSettings_Click(sender As Object, e As EventArgs) Handles menuListSettings.Click
+        ShowDialogOf(New Nastaveni_Sloupce)
+    End Sub
+End Class
+
+''' <summary>
+''' The main window under the name the column chooser uses (My.Forms.MainForm): n with its first
+''' list as dgvMain and that list's columns, after the two fixed ones, as the chooser's items
+''' (checkColumn, checked where the column is shown).
+''' </summary>
+Public Class MainForm
+    Inherits n
+
+    Public ReadOnly Property dgvMain As DataGridView
+        Get
+            Return dgv_L2
+        End Get
+    End Property
+
+    Public ReadOnly Property ColumnsList As PresentationControls.ListSelectionWrapper(Of IColumn)
+        Get
+            Return checkColumn
+        End Get
+    End Property
+
+    Public Sub New()
+        덛.뎮덥.Clear()
+        For i As Integer = 2 To dgvMain.Columns.Count - 1
+            덛.뎮덥.Add(New Column With {.Id = i, .nazev = dgvMain.Columns(i).HeaderText})
+        Next
+        checkColumn = New PresentationControls.ListSelectionWrapper(Of IColumn)(덛.뎮덥)
+        덛.덒(checkColumn, String.Join(",", From c As DataGridViewColumn In dgvMain.Columns Where c.Visible Select c.Index))
+    End Sub
+
+    Private Class Column
+        Implements IColumn
+        Public Property Id As Integer Implements IColumn.Id
+        Public Property nazev As String Implements IColumn.nazev
+    End Class
+End Class
+End Namespace

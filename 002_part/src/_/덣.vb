@@ -1,0 +1,69 @@
+Namespace 덒
+''' <summary>
+''' The settings store behind 덛.뎮뎤: New loads the settings file (덛.뎮뎜.뎮돍), 덒(Boolean) writes it
+''' back. The Shared 덒 overloads build SQL Server connection strings (JalmeLia.Connections, linked from
+''' the console part), the no-argument one from the saved database settings.
+''' </summary>
+Public Class 덣
+
+    Public Sub New()
+        For Each key As String In {a.o.덻더(), a.o.덻덥(), a.o.돉뎘(), a.o.덻덿(), "Table_SessoesLayout", a.o.덻뎔(), a.o.덻뎫(), a.o.덻덽(), a.o.덻돏(), a.o.덻뎞(), a.o.덻돌(), a.o.덻뎭(), a.o.덻뎹(), a.o.덻덜()}
+            덛.뎮뎤(key) = a.o.뎋()
+        Next
+        For Each key As String In {a.o.덻덝(), a.o.돋(), "zobraz_sloupec_mail_size", a.o.덻뎻(), a.o.독()}
+            덛.뎮뎤(key) = False.ToString
+        Next
+        For Each key As String In {a.o.덻뎴(), a.o.덻뎌(), a.o.덻덳(), a.o.덻뎑(), a.o.덻뎐()}
+            덛.뎮뎤(key) = 0.ToString
+        Next
+        덛.뎮뎤("zobraz_sloupec_mail") = True.ToString
+        If Not IO.File.Exists(덛.뎮뎜.뎮돍) Then Return
+        For Each item As XElement In XElement.Load(덛.뎮뎜.뎮돍).Elements()
+            덛.뎮뎤(item.@k) = item.Value
+        Next
+    End Sub
+
+    Public Function 덒(restart As Boolean) As Boolean
+        Dim file As New XElement("settings")
+        For Each item In 덛.뎮뎤
+            file.Add(New XElement("s", New XAttribute("k", item.Key), item.Value))
+        Next
+        file.Save(덛.뎮뎜.뎮돍)
+        Return True
+    End Function
+
+    Public Shared Function 덒() As String
+        Return JalmeLia.Connections.EntityConnection()
+    End Function
+
+    Public Shared Function 덒(server As String, userName As String, password As String, integratedSecurity As Boolean) As String
+        Return JalmeLia.Connections.EntityConnection(server, userName, password, integratedSecurity)
+    End Function
+
+    Public Shared Function 덒(server As String, userName As String, password As String, database As String, integratedSecurity As Boolean) As String
+        Return JalmeLia.Connections.EntityConnection(server, userName, password, database, integratedSecurity)
+    End Function
+End Class
+End Namespace
+
+Namespace JalmeLia
+''' <summary>What the linked Connections.vb reads in this program: the settings of 덛.뎮뎤 under their keys.</summary>
+Module UserChoose
+    Public ReadOnly Property ConnectionData As Dictionary(Of String, String) = 덛.뎮뎤
+End Module
+
+''' <summary>The connection-string parts and setting keys Connections.vb uses.</summary>
+Module Syntax
+    Public ReadOnly Property ServerKey As String = a.o.덻더()
+    Public ReadOnly Property IntegratedSecurityKey As String = a.o.덻덝()
+    Public ReadOnly Property UserKey As String = a.o.덻덥()
+    Public ReadOnly Property PasswordKey As String = a.o.돉뎘()
+    Public ReadOnly Property DatabaseKey As String = a.o.덻덿()
+    Public Const DataSourcePart As String = "Data Source="
+    Public Const CatalogPart As String = ";Initial Catalog="
+    Public Const IntegratedSecurityPart As String = ";Integrated Security=True"
+    Public Const UserIdPart As String = ";User ID="
+    Public Const PasswordPart As String = ";Password="
+    Public Const ConnectionEndPart As String = ";"
+End Module
+End Namespace

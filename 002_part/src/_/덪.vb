@@ -1,0 +1,17 @@
+Namespace 덒
+''' <summary>Types of module 덛's fields 뎮덗, 뎮덕, 뎮뎟, 뎮덾 and of n.DataProvider; no member of them is used.</summary>
+Public Class 덪
+End Class
+
+Public Class 뎎
+End Class
+
+Public Class 뎄
+End Class
+
+Public Class 뎓
+End Class
+
+Public Class 덢
+End Class
+End Namespace

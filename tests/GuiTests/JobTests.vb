@@ -1,0 +1,168 @@
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+Imports 덒
+
+''' <summary>
+''' The jobs behind the dialogs and module 덛, run against the stand-ins on this machine: SMS gateway,
+''' support and error endpoints and SMTP sink (127.0.0.1:8085/2525), GSM modem (/tmp/jalmelia-modem),
+''' SQL Server (127.0.0.1:1433, sa).
+''' </summary>
+Public Class JobTests
+    Private Const Modem As String = "/tmp/jalmelia-modem"
+
+    Public Sub New()
+        FreshData()
+    End Sub
+
+    Private Shared Sub SmsAccount()
+        For Each pair In {(doc.Text.API, "http://127.0.0.1:8085/sms"), (doc.Text.계정아이디, "jan"), (doc.Text.계정비밀번호, "tajne"), (doc.Text.SMS발송사, "FIRMA")}
+            덛.뎮뎤(pair.Item1) = pair.Item2
+        Next
+    End Sub
+
+    Private Shared Sub Database()
+        For Each pair In {(a.o.덻더(), "127.0.0.1"), (a.o.덻덥(), "sa"), (a.o.돉뎘(), "JalmeLia1"), (a.o.덻덿(), "JalmeLia"), (a.o.덻덝(), "False")}
+            덛.뎮뎤(pair.Item1) = pair.Item2
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SenderListComesFromGateway()
+        Using form As New Config
+            form.Show()
+            form.txtApiURL.Text = "http://127.0.0.1:8085/sms"
+            form.txtSmsUsername.Text = "jan"
+            form.txtSmsPassword.Text = "tajne"
+            Windows(Sub() form.selSmsSender.DroppedDown = True)
+            Assert.NotEmpty(form.selSmsSender.Items)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SmsIsSentThroughGateway()
+        SmsAccount()
+        Dim result As String() = SmsHelper.SendSms(SmsHelper.NormalizePhoneNumber("600 100 200"), "Przypomnienie")
+        Assert.Equal(Global.My.Resources.덙, result(0))
+    End Sub
+
+    <Fact>
+    Public Sub ModemTestAndDiscoverReadTheModem()
+        Using form As New k
+            form.Show()
+            form.selCOMM.Text = Modem
+            form.txtPIN.Text = "1234"
+            Dim shown = Windows(Sub() form.btnTest.PerformClick())
+            Assert.EndsWith(Tracker.ATKomendy.Aok, Assert.Single(shown))
+            Windows(Sub() form.btnDiscover.PerformClick())
+            Assert.NotEqual("", form.lblManufacturerText.Text)
+            Assert.NotEqual("", form.lblIMEIText.Text)
+            Assert.NotEqual("", form.lblCSQText.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PortScanReportsItsResult()
+        Using form As New k
+            form.Show()
+            Dim shown = Windows(Sub() form.btnScanPorts.PerformClick())
+            Assert.True(shown.Count = 2, String.Join(vbLf, shown))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub SupportRequestIsPosted(withServiceData As Boolean)
+        Database()
+        덛.뎮("wpis dziennika")
+        덛.뎮돀.덒(False)
+        File.WriteAllText(덛.뎮뎜.뎮뎱, "licencja")
+        Using form As New JalmeLia_Config.Form_RequestSupport
+            form.Show()
+            form.txtName.Text = "Jan Kowalski"
+            form.txtEmail.Text = "jan@example.com"
+            form.txtPhone.Text = "600100200"
+            form.txtMessage.Text = "Proszę o pomoc"
+            form.chkAttachServiceData.Checked = withServiceData
+            Dim shown As New List(Of String)
+            shown = Windows(Sub() form.btnSendRequest.PerformClick(), Function() shown.Count > 0 OrElse form.IsDisposed)
+            Assert.True(form.IsDisposed, String.Join(vbLf, shown))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogIsWrittenTrimmedAndCleared()
+        Dim log = 덛.뎮뎜.뎮독 & a.o.덨뎒()
+        For i = 1 To 30
+            덛.뎮("wpis " & i)
+        Next
+        Assert.Contains("wpis 30", 덛.덒(log, 1000))
+        덛.덷(log)
+        Assert.Equal("", File.ReadAllText(log))
+    End Sub
+
+    <Fact>
+    Public Sub GridIsExportedForExcel()
+        Using grid As New DataGridView With {.AllowUserToAddRows = False}
+            grid.Columns.Add("a", "Numer")
+            grid.Columns.Add("b", "Klient")
+            grid.Rows.Add("FV/1", "Nowak")
+            Dim file = 덛.뎮뎜.뎮독 & "eksport.xml"
+            Dim shown = Windows(Sub() 덛.덒(grid, file, -1))
+            Assert.Empty(shown)
+            Dim text = IO.File.ReadAllText(file)
+            Assert.Contains("Klient", text)
+            Assert.Contains("Nowak", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseListsComeFromServer()
+        Database()
+        Assert.NotEqual("", 덛.덒("127.0.0.1", "sa", "JalmeLia1", False))
+        Dim stores As DataTable = 덛.뎍("127.0.0.1", "JalmeLia", "sa", "JalmeLia1", False)
+        Assert.Contains("Magazyn główny", stores.Rows.Cast(Of DataRow).Select(Function(r) r(1).ToString))
+    End Sub
+
+    <Fact>
+    Public Sub ArticleTextIsUpdatedAndQueried()
+        Database()
+        덛.뎮뎤(a.o.독()) = "True"
+        Dim text = "Ryza " & Date.Now.Ticks
+        Assert.True(New ArticleData().Article(1, text))
+        Dim table As DataTable = New ArticleData().Article(0)
+        Assert.Equal({"Papier A4|" & text}, table.Rows.Cast(Of DataRow).Select(Function(r) r(2).ToString & "|" & r(5).ToString))
+    End Sub
+
+    <Fact>
+    Public Sub ReportIsReadForBranch()
+        Database()
+        For Each key In {Strings.NAZWAPLACOWKI, Strings.PLACOWKA, Strings.KASA}
+            덛.뎮뎤(key) = "1"
+        Next
+        덛.뎮뎤(Strings.NAZWAMAG) = "True"
+        Dim report = New Classes.DBMSSQLServer().GetReport(#2026-12-01#, #2026-12-31#, Strings.SortOption1())
+        Assert.Equal(2, report.Rows.Count)
+    End Sub
+
+    <Theory>
+    <InlineData("jan.kowalski@example.com", True)>
+    <InlineData("jan.kowalski@", False)>
+    Public Sub EmailAddressIsChecked(address As String, valid As Boolean)
+        Assert.Equal(valid, New Classes.WebClass().IsValidEmail(address))
+    End Sub
+
+    <Fact>
+    Public Sub MailGoesThroughSmtpWithNotices()
+        Dim message As New MimeKit.MimeMessage()
+        message.From.Add(New MimeKit.MailboxAddress("JalmeLia", "program@example.com"))
+        message.To.Add(New MimeKit.MailboxAddress("Jan", "jan@example.com"))
+        message.Subject = "Przypomnienie"
+        message.Body = New MimeKit.TextPart("plain") With {.Text = "Termin płatności"}
+        Using client As New Classes.SmtpClientClass()
+            client.Connect("127.0.0.1", 2525, MailKit.Security.SecureSocketOptions.None)
+            client.Send(message)
+            client.Disconnect(True)
+        End Using
+    End Sub
+End Class
