@@ -7,6 +7,24 @@ Public Class WindowTests
         FreshData()
     End Sub
 
+    Private Class Start
+        Inherits Global.My.MyApplication
+
+        Function Run(ByRef shown As List(Of String)) As Boolean
+            Dim e As New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String)))
+            Dim goesOn As Boolean
+            shown = Windows(Sub() goesOn = OnStartup(e))
+            Return goesOn
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub StartWithoutLicenceShowsLicenceWindowAndStops()
+        Dim shown As List(Of String) = Nothing
+        Assert.False(New Start().Run(shown))
+        Assert.Contains(shown, Function(w) w.StartsWith("LicenseForm|"))
+    End Sub
+
     <Fact>
     Public Sub MainWindowOpensEveryDialog()
         Using main As New MainForm

@@ -11,7 +11,7 @@ Partial Friend Class MyApplication
             Using licence As New Konfigurator.LicenseForm
                 licence.ShowDialog()
             End Using
-            e.Cancel = Not 덛.뎮더.돉()
+            If Not 덛.뎮더.돉() Then Return False
         End If
         Return MyBase.OnStartup(e)
     End Function

@@ -34,6 +34,7 @@ Public Class SmsHelper
             request.UserAgent = My.Resources.뎮덙
             Dim stream As IO.Stream = request.GetResponse().GetResponseStream()
             Dim response As String = New IO.StreamReader(stream).ReadToEnd()
+            stream.Close()
             If response IsNot Nothing Then
                 Dim parts As String() = response.Split(":")
                 If parts(0) = My.Resources.덙 Then
@@ -69,6 +70,7 @@ Public Class SmsHelper
             request.UserAgent = My.Resources.뎮덙
             Dim stream As IO.Stream = request.GetResponse().GetResponseStream()
             Dim response As String = New IO.StreamReader(stream).ReadToEnd()
+            stream.Close()
 
             If response IsNot Nothing Then
                 result = response.Split(":")

@@ -55,6 +55,7 @@ Module 덛
             Dim responseStream As Stream = response.GetResponseStream()
             Dim response_stream_reader As StreamReader = New StreamReader(responseStream)
             Dim text_response As String = response_stream_reader.ReadToEnd()
+            responseStream.Close()
 
         Catch
         End Try

@@ -482,6 +482,7 @@ Public Class 뎸
             Dim responseStream As Stream = realResp.GetResponseStream
             Dim myCustomReader = New StreamReader(responseStream)
             Dim response As String = myCustomReader.ReadToEnd
+            responseStream.Close()
             If response IsNot Nothing Then
                 Return response
             End If
