@@ -20,6 +20,7 @@ seeds=""; for s in 001_JalmeLia/example/schema.sql 002_part/example/schema.sql; 
 bg sql dotnet stubs/SqlServer/bin/Release/net10.0/SqlServer.dll --port 1433 --dir "$dir/sql" $seeds
 for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.2; done
 # Web services (licence: always refuses; SMS gateway; support; error report; update) and the SMTP sink.
+rm -f "$dir/web/sms-accounts.txt"
 bg web dotnet stubs/Web/bin/Debug/net10.0/Web.dll --dir "$dir/web" --port 8085 --smtp-port 2525 --account jan:tajne:FIRMA
 for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/8085) 2>/dev/null && break; sleep 0.2; done
 exit 0

@@ -1,6 +1,6 @@
 ' Stand-in for the outside web services the program talks to, on one local HTTP port, plus an SMTP sink:
 '   /licence  licence service (activate, deactivate, info, check, trial): always refuses
-'   /sms      SMS HTTP gateway (/senders, /send) over the accounts in <dir>/sms-accounts.txt
+'   /sms      SMS HTTP gateway (/senders, /send; a form post to /sms itself sends) over the accounts in <dir>/sms-accounts.txt
 '   /support  support request (multipart form with an attached zip)
 '   /error    error report (form post)
 '   /update   version history page and installers published in <dir>/update (name-<version>.exe, notes name-<version>.txt)
@@ -98,7 +98,7 @@ Module Program
                 Case "licence"
                     text = Licence(req, query("action"), form)
                 Case "sms"
-                    text = Sms(sub1, query)
+                    text = If(sub1 = "" AndAlso req.HttpMethod = "POST", Sms("send", form), Sms(sub1, query))
                 Case "support"
                     text = Support(req.ContentType, body, Path.Combine(Root, "support", Path.GetFileNameWithoutExtension(record)))
                 Case "error"
@@ -231,7 +231,7 @@ Module Program
                     If sender Is Nothing Then Return "ERR:403"
                     If sender(1) <> "ACTIVE" Then Return "ERR:409"
                     Dim numbers = If(q("to"), "").Split(","c).Select(Function(n) n.Trim()).ToList()
-                    If numbers.Any(Function(n) Not Regex.IsMatch(n, "^(\d{9}|\d{11})$")) Then Return "ERR:13"
+                    If numbers.Any(Function(n) Not Regex.IsMatch(n, "^(\d{9}|\+?\d{11})$")) Then Return "ERR:13"
                     Dim message = If(q("message"), "")
                     If message = "" Then Return "ERR:402"
                     If message.Length > 918 Then Return "ERR:410"

@@ -118,6 +118,14 @@ Public Class ModeTests
     End Sub
 
     <Fact>
+    Public Sub Sms_GatewayRefusal_RecordsItsErrorCode()
+        Ini("SmsPassword", "wrong")
+        Run(Информация.쿧쿮, "demo")
+        Run(Информация.쿧쾠, "demo", "INV-1")
+        Assert.Matches("INV-1;sms;\w+;err;" & Информация.쿔쾌 & "101;1", Text("output.txt"))
+    End Sub
+
+    <Fact>
     Public Sub Sms_Grouped_Modem()
         Ini("SendType", Информация.쿧쾵)
         Ini("SmsType", Информация.쿧쾩)

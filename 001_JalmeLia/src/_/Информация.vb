@@ -49,6 +49,7 @@ Namespace 쿦
         Public Const 쿗쿄 As String = "SmsUrl"
         Public Const 쿗쾼 As String = "SmsUser"
         Public Const 쿗퀆 As String = "SmsPassword"
+        Public Const 쿗쿘 As String = "SmsSender"
         Public Const 쿧쿹 As String = "ModemPort"
         Public Const 쿧쾪 As String = "ModemPin"
         Public Const 쿧쾱 As String = "ModemSmsc"

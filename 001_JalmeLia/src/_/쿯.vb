@@ -2,8 +2,8 @@ Imports System.Web
 Namespace 쿦
     ''' <summary>
     ''' Listing-query variables ("{key}" of a configuration key), and the first HTTP SMS gateway (settings SmsUrl,
-    ''' SmsUser, SmsPassword; query string; reply "OK:id" or "ERROR:code" split on ":"). Phone numbers are checked and
-    ''' written as Tracker.Comunicator does for the modem.
+    ''' SmsUser, SmsPassword, SmsSender; the request of 002's SmsHelper.SendSms, GET SmsUrl/send?username=...; reply
+    ''' "OK:id:parts" or "ERR:code" split on ":"). Phone numbers are checked and written as Tracker.Comunicator does for the modem.
     ''' </summary>
     Module 쿯
         Function 쿦(Запросы As List(Of String)) As Dictionary(Of String, String)
@@ -35,18 +35,18 @@ Namespace 쿦
             Return CStr(Код)
         End Function
 
-        ''' <summary>Sends as a query string (GET) or, for the second gateway, as a form post.</summary>
+        ''' <summary>Sends as a query string (GET SmsUrl/send) or, for the second gateway, as a form post to SmsUrl.</summary>
         Friend Function Отправить(Номер As String, Текст As String, Форма As Boolean) As String()
             Try
-                Dim Параметры As String = "user=" & HttpUtility.UrlEncode(Конфигурация(Информация.쿗쾼)) & "&password=" & HttpUtility.UrlEncode(Конфигурация(Информация.쿗퀆)) &
-                    "&to=" & HttpUtility.UrlEncode(Номер) & "&text=" & HttpUtility.UrlEncode(Текст)
+                Dim Параметры As String = "username=" & HttpUtility.UrlEncode(Конфигурация(Информация.쿗쾼)) & "&password=" & HttpUtility.UrlEncode(Конфигурация(Информация.쿗퀆)) &
+                    "&from=" & HttpUtility.UrlEncode(Конфигурация(Информация.쿗쿘)) & "&to=" & HttpUtility.UrlEncode(Номер) & "&message=" & HttpUtility.UrlEncode(Текст) & "&format=txt"
                 Using Клиент As New Net.WebClient() With {.Encoding = Text.Encoding.UTF8}
                     Dim Ответ As String
                     If Форма Then
                         Клиент.Headers(Net.HttpRequestHeader.ContentType) = "application/x-www-form-urlencoded"
                         Ответ = Клиент.UploadString(Конфигурация(Информация.쿗쿄), Параметры)
                     Else
-                        Ответ = Клиент.DownloadString(Конфигурация(Информация.쿗쿄) & "?" & Параметры)
+                        Ответ = Клиент.DownloadString(Конфигурация(Информация.쿗쿄) & "/send?" & Параметры)
                     End If
                     Return Ответ.Trim.Split(":"c)
                 End Using
