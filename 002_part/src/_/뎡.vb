@@ -28,10 +28,10 @@ Public Class 뎡
         If Not Diganostyka() Then Return False
         Try
             GSMPort.Open()
-            뎍뎓 = Czytaj("AT+CGSN", 1, -1)
-            뎍뎎 = Czytaj("AT+CNUM", 1, 1)
-            뎍독 = Czytaj("AT+CSCA?", 1, 0)
-            뎍덑 = Czytaj("AT+GSN", 1, -1)
+            뎍뎓 = Czytaj(Tracker.CIMEI, 1, -1)
+            뎍뎎 = Czytaj(Tracker.CNumerWłasny, 1, 1)
+            뎍독 = Czytaj(Tracker.CCentrumSMS, 1, 0)
+            뎍덑 = Czytaj(Tracker.CNumerSeryjny, 1, -1)
         Catch ex As Exception
             덛.뎮(ex.Message)
         End Try
