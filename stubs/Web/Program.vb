@@ -4,13 +4,13 @@
 '   /support  support request (multipart form with an attached zip)
 '   /error    error report (form post)
 '   /update   version history page and installers published in <dir>/update (name-<version>.exe, notes name-<version>.txt)
-'   SMTP      sink storing each message as a .eml file
+'   SMTP      sink storing each message as a .eml file (SMTP served by the SmtpServer package)
 ' Every request is stored as a file under <dir>/requests/<path>/ (sent SMS in <dir>/sms-sent, support requests in <dir>/support, mail in <dir>/mail); answers are worked out from what was received.
 ' Usage: dotnet Web.dll --dir DIR [--port 8085] [--smtp-port 2525] [--account user:password:SENDER[,SENDER...]]
+Imports System.Buffers
 Imports System.Collections.Specialized
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Threading
@@ -41,15 +41,10 @@ Module Program
             AddAccount(a)
         Next
 
-        Dim smtp As New TcpListener(IPAddress.Loopback, smtpPort)
-        smtp.Start()
-        Dim smtpThread As New Thread(Sub()
-                                         Do
-                                             Dim c = smtp.AcceptTcpClient()
-                                             ThreadPool.QueueUserWorkItem(Sub(s) SmtpSession(c))
-                                         Loop
-                                     End Sub) With {.IsBackground = True}
-        smtpThread.Start()
+        Dim smtpOptions = New SmtpServer.SmtpServerOptionsBuilder().ServerName("127.0.0.1").Endpoint(Sub(e) e.Endpoint(New IPEndPoint(IPAddress.Loopback, smtpPort))).Build()
+        Dim smtpServices As New SmtpServer.ComponentModel.ServiceProvider()
+        smtpServices.Add(New MailSink())
+        Call New SmtpServer.SmtpServer(smtpOptions, smtpServices).StartAsync(CancellationToken.None)
 
         Dim http As New HttpListener
         http.Prefixes.Add($"http://127.0.0.1:{port}/")
@@ -304,81 +299,23 @@ Module Program
         Return If(stored.Count = 0, "ERR: no form fields", "OK")
     End Function
 
-    ' ---- SMTP sink ----
+    ' ---- SMTP sink (the SMTP protocol is the SmtpServer package's) ----
 
-    Private Sub SmtpSession(client As TcpClient)
-        Try
-            Using client
-            Using stream = client.GetStream(), reader As New StreamReader(stream, New UTF8Encoding(False)), writer As New StreamWriter(stream, New UTF8Encoding(False)) With {.NewLine = vbCrLf, .AutoFlush = True}
-                Dim from As String = Nothing, rcpts As New List(Of String)
-                writer.WriteLine("220 127.0.0.1 ESMTP JalmeLia SMTP sink")
-                Do
-                    Dim line = reader.ReadLine()
-                    If line Is Nothing Then Exit Do
-                    Dim verb = line.Split(" "c)(0).ToUpperInvariant()
-                    Select Case verb
-                        Case "EHLO"
-                            writer.WriteLine("250-127.0.0.1 greets " & line.Substring(4).Trim())
-                            writer.WriteLine("250-8BITMIME")
-                            writer.WriteLine("250-SIZE 10485760")
-                            writer.WriteLine("250 DSN")
-                        Case "HELO"
-                            writer.WriteLine("250 127.0.0.1")
-                        Case "MAIL"
-                            Dim m = Regex.Match(line, "^MAIL FROM:\s*<([^>]*)>", RegexOptions.IgnoreCase)
-                            If m.Success Then
-                                from = m.Groups(1).Value : rcpts.Clear()
-                                writer.WriteLine("250 2.1.0 Sender OK")
-                            Else
-                                writer.WriteLine("501 5.5.4 Syntax: MAIL FROM:<address>")
-                            End If
-                        Case "RCPT"
-                            Dim m = Regex.Match(line, "^RCPT TO:\s*<([^>]+@[^>]+)>(.*)$", RegexOptions.IgnoreCase)
-                            If from Is Nothing Then
-                                writer.WriteLine("503 5.5.1 MAIL first")
-                            ElseIf Not m.Success Then
-                                writer.WriteLine("553 5.1.3 Bad recipient address")
-                            Else
-                                rcpts.Add(m.Groups(1).Value & m.Groups(2).Value)
-                                writer.WriteLine("250 2.1.5 Recipient OK")
-                            End If
-                        Case "DATA"
-                            If rcpts.Count = 0 Then
-                                writer.WriteLine("503 5.5.1 RCPT first")
-                                Continue Do
-                            End If
-                            writer.WriteLine("354 End data with <CR><LF>.<CR><LF>")
-                            Dim msg As New StringBuilder
-                            For Each r In rcpts
-                                msg.Append($"X-Envelope-To: {r}{vbCrLf}")
-                            Next
-                            msg.Insert(0, $"X-Envelope-From: <{from}>{vbCrLf}")
-                            Do
-                                Dim l = reader.ReadLine()
-                                If l Is Nothing OrElse l = "." Then Exit Do
-                                msg.Append(If(l.StartsWith(".."), l.Substring(1), l)).Append(vbCrLf)
-                            Loop
-                            Dim record = NewRecord("mail", ".eml")
-                            File.WriteAllText(record, msg.ToString())
-                            Console.WriteLine($"mail from {from} to {String.Join(", ", rcpts)} stored in {record}")
-                            writer.WriteLine("250 2.0.0 Stored as " & Path.GetFileName(record))
-                            from = Nothing : rcpts.Clear()
-                        Case "RSET"
-                            from = Nothing : rcpts.Clear()
-                            writer.WriteLine("250 2.0.0 OK")
-                        Case "NOOP"
-                            writer.WriteLine("250 2.0.0 OK")
-                        Case "QUIT"
-                            writer.WriteLine("221 2.0.0 Bye")
-                            Exit Do
-                        Case Else
-                            writer.WriteLine("502 5.5.2 Command not implemented")
-                    End Select
-                Loop
-            End Using
-            End Using
-        Catch ex As Exception
-            Console.Error.WriteLine("smtp: " & ex.Message)
-        End Try
-    End Sub
+    Private Class MailSink
+        Inherits SmtpServer.Storage.MessageStore
+
+        ''' <summary>Stores each message as a .eml file, its envelope in X-Envelope-From/X-Envelope-To lines on top.</summary>
+        Public Overrides Function SaveAsync(context As SmtpServer.ISessionContext, transaction As SmtpServer.IMessageTransaction, buffer As ReadOnlySequence(Of Byte), cancellationToken As CancellationToken) As Task(Of SmtpServer.Protocol.SmtpResponse)
+            Dim from = $"{transaction.From.User}@{transaction.From.Host}"
+            Dim rcpts = transaction.To.Select(Function(r) $"{r.User}@{r.Host}").ToList()
+            Dim envelope As New StringBuilder($"X-Envelope-From: <{from}>{vbCrLf}")
+            For Each r In rcpts
+                envelope.Append($"X-Envelope-To: {r}{vbCrLf}")
+            Next
+            Dim record = NewRecord("mail", ".eml")
+            File.WriteAllBytes(record, Encoding.UTF8.GetBytes(envelope.ToString()).Concat(buffer.ToArray()).ToArray())
+            Console.WriteLine($"mail from {from} to {String.Join(", ", rcpts)} stored in {record}")
+            Return Task.FromResult(SmtpServer.Protocol.SmtpResponse.Ok)
+        End Function
+    End Class
 End Module
