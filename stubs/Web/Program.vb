@@ -246,54 +246,38 @@ Module Program
         End SyncLock
     End Function
 
-    ' ---- Support request: multipart form fields and attachments ----
-
-    Private Function IndexOf(data As Byte(), pattern As Byte(), start As Integer) As Integer
-        For i = start To data.Length - pattern.Length
-            Dim j = 0
-            While j < pattern.Length AndAlso data(i + j) = pattern(j)
-                j += 1
-            End While
-            If j = pattern.Length Then Return i
-        Next
-        Return -1
-    End Function
+    ' ---- Support request: multipart form fields and attachments (the MIME parsing is MimeKit's) ----
 
     ''' <summary>Stores every field in fields.txt and every file part under its name; answers OK, or what was wrong.</summary>
     Private Function Support(contentType As String, body As Byte(), folder As String) As String
-        Dim b = Regex.Match(If(contentType, ""), "boundary=""?([^"";]+)""?")
-        If Not b.Success Then Return "ERR: not a multipart form"
+        Dim type As MimeKit.ContentType = Nothing
+        If Not MimeKit.ContentType.TryParse(If(contentType, ""), type) OrElse type.MediaType <> "multipart" OrElse type.Boundary Is Nothing Then Return "ERR: not a multipart form"
         Directory.CreateDirectory(folder)
-        Dim delimiter = Encoding.ASCII.GetBytes("--" & b.Groups(1).Value)
         Dim fields As New StringBuilder, stored As New List(Of String)
-        Dim pos = IndexOf(body, delimiter, 0)
-        While pos >= 0
-            Dim start = pos + delimiter.Length + 2
-            Dim [next] = IndexOf(body, delimiter, start)
-            If [next] < 0 Then Exit While
-            Dim headEnd = IndexOf(body, Encoding.ASCII.GetBytes(vbCrLf & vbCrLf), start)
-            Dim headers = Encoding.UTF8.GetString(body, start, headEnd - start)
-            Dim data = body.Skip(headEnd + 4).Take([next] - 2 - (headEnd + 4)).ToArray()
-            Dim name = Regex.Match(headers, "[\s;]name=""?([^"";\r\n]*)""?").Groups(1).Value
-            Dim fileName = Regex.Match(headers, "filename=""?([^"";\r\n]*)""?").Groups(1).Value
-            If fileName = "" Then
+        For Each part In CType(MimeKit.MimeEntity.Load(type, New MemoryStream(body)), MimeKit.Multipart).OfType(Of MimeKit.MimePart)()
+            Dim name = part.ContentDisposition?.Parameters("name")
+            Dim data As Byte()
+            Using decoded As New MemoryStream
+                part.Content.DecodeTo(decoded)
+                data = decoded.ToArray()
+            End Using
+            If part.FileName Is Nothing Then
                 Dim value = Encoding.UTF8.GetString(data)
                 If value.Trim() = "" Then fields.Append($"{name}: (empty){vbLf}") Else fields.Append($"{name}: {value}{vbLf}")
             Else
-                Dim target = Path.Combine(folder, Path.GetFileName(fileName))
+                Dim target = Path.Combine(folder, Path.GetFileName(part.FileName))
                 File.WriteAllBytes(target, data)
                 Try
                     Using zip = IO.Compression.ZipFile.OpenRead(target)
-                        fields.Append($"{name}: {fileName}, {data.Length} bytes, entries {String.Join(", ", zip.Entries.Select(Function(e) e.FullName))}{vbLf}")
+                        fields.Append($"{name}: {part.FileName}, {data.Length} bytes, entries {String.Join(", ", zip.Entries.Select(Function(e) e.FullName))}{vbLf}")
                     End Using
                 Catch ex As InvalidDataException
                     File.WriteAllText(Path.Combine(folder, "fields.txt"), fields.ToString())
-                    Return $"ERR: attachment {fileName} is not a zip archive"
+                    Return $"ERR: attachment {part.FileName} is not a zip archive"
                 End Try
             End If
             stored.Add(name)
-            pos = [next]
-        End While
+        Next
         File.WriteAllText(Path.Combine(folder, "fields.txt"), fields.ToString())
         Console.WriteLine($"support request stored in {folder}: {String.Join(", ", stored)}")
         Return If(stored.Count = 0, "ERR: no form fields", "OK")
