@@ -107,12 +107,15 @@ Public Class JobTests
             grid.Columns.Add("a", "Numer")
             grid.Columns.Add("b", "Klient")
             grid.Rows.Add("FV/1", "Nowak")
+            grid.Rows.Add("FV/2", "Kowalski")
             Dim file = 덛.뎮뎜.뎮독 & "eksport.xml"
             Dim shown = Windows(Sub() 덛.덒(grid, file, -1))
             Assert.Empty(shown)
-            Dim text = IO.File.ReadAllText(file)
-            Assert.Contains("Klient", text)
-            Assert.Contains("Nowak", text)
+            Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+            Dim rows = Xml.Linq.XDocument.Load(file).Descendants(ss + "Row").ToList()
+            Assert.Equal(3, rows.Count)
+            Assert.Equal({"Numer", "Klient"}, rows(0).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
+            Assert.Equal({"FV/2", "Kowalski"}, rows(2).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
         End Using
     End Sub
 

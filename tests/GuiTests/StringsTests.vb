@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-Imports System.Xml.Linq
 Imports 덒
 
 ''' <summary>Rules that rest on the values of the string table (a.o and its other names).</summary>
@@ -17,21 +15,5 @@ Public Class StringsTests
         Dim number As String = SmsHelper.NormalizePhoneNumber(typed)
         Assert.Equal(normalized, number)
         Assert.Equal(mobile, SmsHelper.IsMobileNumber(number))
-    End Sub
-
-    <Fact>
-    Public Sub ExcelExportIsAWellFormedWorkbook()
-        Using grid As New DataGridView With {.AllowUserToAddRows = False}
-            grid.Columns.Add("a", "Numer")
-            grid.Columns.Add("b", "Klient")
-            grid.Rows.Add("FV/1", "Nowak")
-            grid.Rows.Add("FV/2", "Kowalski")
-            Dim file = 덛.뎮뎜.뎮독 & "arkusz.xml"
-            덛.덒(grid, file, -1)
-            Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
-            Dim rows = XDocument.Load(file).Descendants(ss + "Row").ToList()
-            Assert.Equal(3, rows.Count)
-            Assert.Equal({"FV/2", "Kowalski"}, rows(2).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
-        End Using
     End Sub
 End Class
