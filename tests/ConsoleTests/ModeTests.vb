@@ -5,8 +5,8 @@ Imports 쿦
 ''' <summary>
 ''' One test per mode of Main, run as "mono App.exe MODE PATTERN [FILE]" in a fresh working folder holding the example
 ''' files (001_JalmeLia/example), against the stand-ins: SQL Server 127.0.0.1:1433, SMTP 127.0.0.1:2525, web
-''' 127.0.0.1:8085, modem /tmp/jalmelia-modem (LD_PRELOAD /tmp/jalmelia/ptyshim.so). JALMELIA_INI ("key=value;...")
-''' overrides configuration lines and JALMELIA_PTYSHIM the shim, for stand-ins started elsewhere.
+''' 127.0.0.1:8085, modem /tmp/jalmelia-modem (LD_PRELOAD /tmp/jalmelia/ptyshim.so; JALMELIA_PTYSHIM
+''' names another shim, for stand-ins started elsewhere).
 ''' </summary>
 Public Class ModeTests
     Implements IDisposable
@@ -23,9 +23,6 @@ Public Class ModeTests
             File.Copy(f, Path.Combine(Dir, Path.GetFileName(f)))
         Next
         Ini("RepeatDays", "0")
-        For Each Pair In If(Environment.GetEnvironmentVariable("JALMELIA_INI"), "").Split(";"c).Where(Function(p) p.Contains("="))
-            Ini(Pair.Split("="c)(0), Pair.Substring(Pair.IndexOf("="c) + 1))
-        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
