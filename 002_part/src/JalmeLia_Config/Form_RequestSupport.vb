@@ -89,7 +89,7 @@ Public Class Form_RequestSupport
                         MsgBox(헅.돊덫, MsgBoxStyle.Information)
                         ' The form closes only on the expected reply; any other answer leaves it
                         ' open so the user can resend.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MsgBox(헅.돊돆 & Status, MsgBoxStyle.Exclamation)
                     End If

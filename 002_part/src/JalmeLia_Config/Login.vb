@@ -3,7 +3,7 @@ Public Class Login
 
 
     Private Sub btn_close(sender As Object, e As EventArgs) Handles Button1.Click
-        MyBase.Dispose()
+        MyBase.Close()
     End Sub
     Private Sub Login_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblVersion.Text = "ver. " & Globals.GetVersion()
