@@ -144,7 +144,7 @@ Public Class Comunicator
                     IMEI = ti.ToTitleCase(Me.Czytaj(CMEI, 1, -1))
                     NrModemu = Me.Czytaj(CCNUM, 1, -1)
                     Sygnał = Me.Czytaj(CCSQ, 1, 0)
-                    GSMOperator = Me.Czytaj(COperator, 1, 1)
+                    GSMOperator = Me.Czytaj(COperator, 1, 2)
                     RodzajSieci = Me.Czytaj(CAct, 1, 0)
                     ID_Stacji = Me.Czytaj(CLAC, 1, -1)
                     ' _SimCardPIN is replaced here by the PIN status reply.
