@@ -25,7 +25,6 @@ Public Class Globals
 
     Public Shared Sub Save_ColumnsLayout(dg As DataGridView, ByRef layout As String)
         layout = 덛.덒(dg)
-        덛.뎮돀.덒(False)
     End Sub
 End Class
 End Namespace

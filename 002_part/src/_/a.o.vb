@@ -100,7 +100,7 @@ Friend Class o
     Friend Shared ReadOnly Property 덷덡 As String = " "
     Friend Shared ReadOnly Property 뎍돋 As String = ","
     Friend Shared ReadOnly Property 덨덤 As String = "|"
-    Friend Shared ReadOnly Property 돋 As String = "ColumnsAutoSize"
+    Friend Shared ReadOnly Property 돋 As String = "zobraz_sloupec_mail_size"
     Friend Shared ReadOnly Property 덨덐 As String = "Server"
     Friend Shared ReadOnly Property 덨뎁 As String = "Host"
     Friend Shared ReadOnly Property 덨뎆 As String = "Database"

@@ -63,15 +63,24 @@ Partial Public Class n
         ShowDialogOf(New 뎛)
     End Sub
 
+    ''' <summary>The chooser sets the grid and its widths; the shown columns are kept with them for the next start.</summary>
     Private Sub menuListSettings_Click(sender As Object, e As EventArgs) Handles menuListSettings.Click
         ShowDialogOf(New Nastaveni_Sloupce)
+        덛.뎮뎤("Table_SessoesColumns") = 덛.덒(checkColumn)
+        덛.뎮돀.덒(False)
+    End Sub
+
+    Private Sub M_PrintList_Click(sender As Object, e As EventArgs) Handles M_PrintList.Click, tsmi_LSave.Click
+        Using dialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls"}
+            If dialog.ShowDialog() = DialogResult.OK Then 덛.덒(dgv_L2, dialog.FileName, -1)
+        End Using
     End Sub
 End Class
 
 ''' <summary>
 ''' The main window under the name the column chooser uses (My.Forms.MainForm): n with its first
 ''' list as dgvMain and that list's columns, after the two fixed ones, as the chooser's items
-''' (checkColumn, checked where the column is shown).
+''' (checkColumn, checked where the column is shown), with the saved sizing, widths and shown columns.
 ''' </summary>
 Public Class MainForm
     Inherits n
@@ -89,6 +98,9 @@ Public Class MainForm
     End Property
 
     Public Sub New()
+        dgvMain.AutoSizeColumnsMode = If(CBool(덛.뎮뎤(a.o.돋())), DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+        덛.뎍(dgvMain, 덛.뎮뎤("Table_SessoesLayout"))
+        If 덛.뎮뎤("Table_SessoesColumns") <> a.o.뎋() Then 덛.덒(dgvMain, 덛.뎮뎤("Table_SessoesColumns"))
         덛.뎮덥.Clear()
         For i As Integer = 2 To dgvMain.Columns.Count - 1
             덛.뎮덥.Add(New Column With {.Id = i, .nazev = dgvMain.Columns(i).HeaderText})

@@ -7,16 +7,18 @@ Namespace 덒
 Public Class 덣
 
     Public Sub New()
-        For Each key As String In {a.o.덻더(), a.o.덻덥(), a.o.돉뎘(), a.o.덻덿(), "Table_SessoesLayout", a.o.덻뎔(), a.o.덻뎫(), a.o.덻덽(), a.o.덻돏(), a.o.덻뎞(), a.o.덻돌(), a.o.덻뎭(), a.o.덻뎹(), a.o.덻덜()}
+        For Each key As String In {a.o.덻더(), a.o.덻덥(), a.o.돉뎘(), a.o.덻덿(), "Table_SessoesLayout", "Table_SessoesColumns", a.o.덻뎔(), a.o.덻뎫(), a.o.덻덽(), a.o.덻돏(), a.o.덻뎞(), a.o.덻돌(), a.o.덻뎭(), a.o.덻뎹(), a.o.덻덜()}
             덛.뎮뎤(key) = a.o.뎋()
         Next
-        For Each key As String In {a.o.덻덝(), a.o.돋(), "zobraz_sloupec_mail_size", a.o.덻뎻(), a.o.독()}
+        For Each key As String In {a.o.덻덝(), a.o.덻뎻(), a.o.독()}
             덛.뎮뎤(key) = False.ToString
         Next
         For Each key As String In {a.o.덻뎴(), a.o.덻뎌(), a.o.덻덳(), a.o.덻뎑(), a.o.덻뎐()}
             덛.뎮뎤(key) = 0.ToString
         Next
-        덛.뎮뎤("zobraz_sloupec_mail") = True.ToString
+        For Each key As String In {"zobraz_sloupec_mail", a.o.돋()}
+            덛.뎮뎤(key) = True.ToString
+        Next
         If Not IO.File.Exists(덛.뎮뎜.뎮돍) Then Return
         For Each item As XElement In XElement.Load(덛.뎮뎜.뎮돍).Elements()
             덛.뎮뎤(item.@k) = item.Value
