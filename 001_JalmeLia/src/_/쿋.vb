@@ -34,7 +34,7 @@ Namespace 쿦
 
         ''' <summary>Integrity test of the database: connects and creates the send history table when it is missing.</summary>
         Public Sub 쿦()
-            Выполнить("IF OBJECT_ID('SendLog') IS NULL CREATE TABLE SendLog (Number nvarchar(400), Route nvarchar(20), Status nvarchar(50), Info nvarchar(400), Amount float, Amount2 float, SentAt datetime, Host nvarchar(100))")
+            Выполнить("IF OBJECT_ID('SendLog') IS NULL CREATE TABLE SendLog (Number nvarchar(400), Route nvarchar(20), Status nvarchar(50), Info nvarchar(400), Amount float, Amount2 float, SentAt datetime, Host nvarchar(100), Delay int)")
         End Sub
 
         ''' <summary>Runs one statement with its parameters (name, value pairs) and returns the first value it yields.</summary>

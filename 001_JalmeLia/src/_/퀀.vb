@@ -18,11 +18,11 @@ Namespace 쿦
             File.WriteAllLines(Работа_с_БД.Файл_запросов, Строки)
         End Sub
 
-        ''' <summary>Records one send of the row on the route with its result.</summary>
+        ''' <summary>Records one send of the row on the route with its result and its days past the due date.</summary>
         Sub 쿦(Маршрут As String, Строка As DataRow, Результат As String())
-            쿋.Выполнить("INSERT INTO SendLog (Number, Route, Status, Info, Amount, Amount2, SentAt, Host) VALUES (@n, @r, @s, @i, @a, @b, @t, @h)",
+            쿋.Выполнить("INSERT INTO SendLog (Number, Route, Status, Info, Amount, Amount2, SentAt, Host, Delay) VALUES (@n, @r, @s, @i, @a, @b, @t, @h, @d)",
                          "@n", CStr(Строка(Информация.쿗쿪)), "@r", Маршрут, "@s", Результат(0), "@i", If(Результат.Length > 1, Результат(1), Информация.쿙),
-                         "@a", Строка(Информация.쿗쾔), "@b", Строка(Информация.쿗쿭), "@t", DateTime.Now, "@h", Сервер)
+                         "@a", Строка(Информация.쿗쾔), "@b", Строка(Информация.쿗쿭), "@t", DateTime.Now, "@h", Сервер, "@d", (DateTime.Now - DateTime.Parse(Строка(Информация.쿗쾱))).Days)
         End Sub
     End Module
 End Namespace
