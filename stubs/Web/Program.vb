@@ -4,12 +4,14 @@
 '   /support  support request (multipart form with an attached zip)
 '   /error    error report (form post)
 '   /update   version history page and installers published in <dir>/update (name-<version>.exe, notes name-<version>.txt)
-'   SMTP      sink storing each message as a .eml file (SMTP served by the SmtpServer package)
+'   SMTP      sink storing each message as a .eml file, offering DSN and keeping each recipient's NOTIFY (SMTP served by the SmtpServer package)
 ' Every request is stored as a file under <dir>/requests/<path>/ (sent SMS in <dir>/sms-sent, support requests in <dir>/support, mail in <dir>/mail); answers are worked out from what was received.
 ' Usage: dotnet Web.dll --dir DIR [--port 8085] [--smtp-port 2525] [--account user:password:SENDER[,SENDER...]]
 Imports System.Buffers
+Imports System.Collections.Concurrent
 Imports System.Collections.Specialized
 Imports System.IO
+Imports System.IO.Pipelines
 Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -44,6 +46,8 @@ Module Program
         Dim smtpOptions = New SmtpServer.SmtpServerOptionsBuilder().ServerName("127.0.0.1").Endpoint(Sub(e) e.Endpoint(New IPEndPoint(IPAddress.Loopback, smtpPort))).Build()
         Dim smtpServices As New SmtpServer.ComponentModel.ServiceProvider()
         smtpServices.Add(New MailSink())
+        smtpServices.Add(New DsnCommandFactory())
+        smtpServices.Add(New NotifyTap())
         Call New SmtpServer.SmtpServer(smtpOptions, smtpServices).StartAsync(CancellationToken.None)
 
         Dim http As New HttpListener
@@ -288,10 +292,11 @@ Module Program
     Private Class MailSink
         Inherits SmtpServer.Storage.MessageStore
 
-        ''' <summary>Stores each message as a .eml file, its envelope in X-Envelope-From/X-Envelope-To lines on top.</summary>
+        ''' <summary>Stores each message as a .eml file, its envelope in X-Envelope-From/X-Envelope-To lines on top (with the recipient's DSN NOTIFY when given).</summary>
         Public Overrides Function SaveAsync(context As SmtpServer.ISessionContext, transaction As SmtpServer.IMessageTransaction, buffer As ReadOnlySequence(Of Byte), cancellationToken As CancellationToken) As Task(Of SmtpServer.Protocol.SmtpResponse)
             Dim from = $"{transaction.From.User}@{transaction.From.Host}"
-            Dim rcpts = transaction.To.Select(Function(r) $"{r.User}@{r.Host}").ToList()
+            Dim notify = CType(context.Properties(NotifyTap.Key), Dictionary(Of String, String))
+            Dim rcpts = transaction.To.Select(Function(r) $"{r.User}@{r.Host}").Select(Function(r) If(notify.ContainsKey(r), $"{r} NOTIFY={notify(r)}", r)).ToList()
             Dim envelope As New StringBuilder($"X-Envelope-From: <{from}>{vbCrLf}")
             For Each r In rcpts
                 envelope.Append($"X-Envelope-To: {r}{vbCrLf}")
@@ -301,5 +306,122 @@ Module Program
             Console.WriteLine($"mail from {from} to {String.Join(", ", rcpts)} stored in {record}")
             Return Task.FromResult(SmtpServer.Protocol.SmtpResponse.Ok)
         End Function
+    End Class
+
+    ''' <summary>Offers DSN (RFC 3461) in the EHLO reply.</summary>
+    Private Class DsnCommandFactory
+        Inherits SmtpServer.Protocol.SmtpCommandFactory
+
+        Public Overrides Function CreateEhlo(domainOrAddress As String) As SmtpServer.Protocol.SmtpCommand
+            Return New DsnEhlo(domainOrAddress)
+        End Function
+
+        Private Class DsnEhlo
+            Inherits SmtpServer.Protocol.EhloCommand
+            Public Sub New(domainOrAddress As String)
+                MyBase.New(domainOrAddress)
+            End Sub
+            Protected Overrides Function GetExtensions(context As SmtpServer.ISessionContext) As IEnumerable(Of String)
+                Return MyBase.GetExtensions(context).Append("DSN")
+            End Function
+        End Class
+    End Class
+
+    ''' <summary>Taps the client's bytes for RCPT TO:&lt;addr&gt; NOTIFY=..., since the package's parser drops RCPT parameters;
+    ''' keeps recipient -> NOTIFY of the current transaction in the session's Properties(Key) for MailSink. The tapped pipe offers no STARTTLS (no certificate is set).</summary>
+    Private Class NotifyTap
+        Inherits SmtpServer.Net.EndpointListenerFactory
+        Public Const Key = "notify"
+
+        Public Overrides Function CreateListener(endpointDefinition As SmtpServer.IEndpointDefinition) As SmtpServer.Net.IEndpointListener
+            Return New Listener(MyBase.CreateListener(endpointDefinition))
+        End Function
+
+        Private Class Listener
+            Implements SmtpServer.Net.IEndpointListener
+            Private ReadOnly Inner As SmtpServer.Net.IEndpointListener
+            Public Sub New(inner As SmtpServer.Net.IEndpointListener)
+                Me.Inner = inner
+            End Sub
+            Public Async Function GetPipeAsync(context As SmtpServer.ISessionContext, cancellationToken As CancellationToken) As Task(Of SmtpServer.IO.ISecurableDuplexPipe) Implements SmtpServer.Net.IEndpointListener.GetPipeAsync
+                Return New TappedPipe(Await Inner.GetPipeAsync(context, cancellationToken), context)
+            End Function
+            Public Sub Dispose() Implements IDisposable.Dispose
+                Inner.Dispose()
+            End Sub
+        End Class
+
+        Private Class TappedPipe
+            Implements SmtpServer.IO.ISecurableDuplexPipe
+            Private ReadOnly Inner As SmtpServer.IO.ISecurableDuplexPipe
+            Private ReadOnly Tap As New Pipe()
+            Private ReadOnly Rcpts As New ConcurrentQueue(Of String())
+
+            Public Sub New(inner As SmtpServer.IO.ISecurableDuplexPipe, context As SmtpServer.ISessionContext)
+                Me.Inner = inner
+                Dim notify As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                context.Properties(Key) = notify
+                AddHandler context.CommandExecuting, Sub(sender, e) OnCommand(e.Command, notify)
+                Task.Run(AddressOf CopyAsync)
+            End Sub
+
+            ''' <summary>The tap reads ahead of the session (pipelining), so a RCPT's NOTIFY is noted only when the package executes that RCPT.</summary>
+            Private Sub OnCommand(command As SmtpServer.Protocol.SmtpCommand, notify As Dictionary(Of String, String))
+                If TypeOf command IsNot SmtpServer.Protocol.RcptCommand Then Return
+                Dim address = CType(command, SmtpServer.Protocol.RcptCommand).Address
+                Dim rcpt = $"{address.User}@{address.Host}", seen As String() = Nothing
+                Do While Rcpts.TryDequeue(seen) AndAlso Not rcpt.Equals(seen(0), StringComparison.OrdinalIgnoreCase)
+                Loop
+                If seen IsNot Nothing AndAlso rcpt.Equals(seen(0), StringComparison.OrdinalIgnoreCase) AndAlso seen(1) <> "" Then notify(rcpt) = seen(1) Else notify.Remove(rcpt)
+            End Sub
+
+            ''' <summary>Passes the client's bytes on unchanged, queueing each RCPT line's address and NOTIFY ("" if none) on the way.</summary>
+            Private Async Function CopyAsync() As Task
+                Dim pending = ""
+                Try
+                    Do
+                        Dim read = Await Inner.Input.ReadAsync()
+                        Dim data = read.Buffer.ToArray()
+                        Inner.Input.AdvanceTo(read.Buffer.End)
+                        Dim lines = (pending & Encoding.Latin1.GetString(data)).Split(ChrW(10))
+                        pending = lines.Last()
+                        For Each m In lines.Take(lines.Length - 1).Select(Function(l) Regex.Match(l, "^RCPT TO:\s*<([^>]*)>(?:.*\sNOTIFY=(\S+))?", RegexOptions.IgnoreCase)).Where(Function(x) x.Success)
+                            Rcpts.Enqueue({Encoding.UTF8.GetString(Encoding.Latin1.GetBytes(m.Groups(1).Value)), m.Groups(2).Value})
+                        Next
+                        If (Await Tap.Writer.WriteAsync(data)).IsCompleted OrElse read.IsCompleted Then Exit Do
+                    Loop
+                    Await Tap.Writer.CompleteAsync()
+                Catch ex As Exception
+                    Tap.Writer.Complete(ex)
+                End Try
+            End Function
+
+            Public ReadOnly Property Input As PipeReader Implements IDuplexPipe.Input
+                Get
+                    Return Tap.Reader
+                End Get
+            End Property
+            Public ReadOnly Property Output As PipeWriter Implements IDuplexPipe.Output
+                Get
+                    Return Inner.Output
+                End Get
+            End Property
+            Public ReadOnly Property IsSecure As Boolean Implements SmtpServer.IO.ISecurableDuplexPipe.IsSecure
+                Get
+                    Return Inner.IsSecure
+                End Get
+            End Property
+            Public ReadOnly Property SslProtocol As System.Security.Authentication.SslProtocols Implements SmtpServer.IO.ISecurableDuplexPipe.SslProtocol
+                Get
+                    Return Inner.SslProtocol
+                End Get
+            End Property
+            Public Function UpgradeAsync(certificate As System.Security.Cryptography.X509Certificates.X509Certificate, protocols As System.Security.Authentication.SslProtocols, Optional cancellationToken As CancellationToken = Nothing) As Task Implements SmtpServer.IO.ISecurableDuplexPipe.UpgradeAsync
+                Return Task.FromException(New NotSupportedException("the SMTP sink offers no STARTTLS"))
+            End Function
+            Public Sub Dispose() Implements IDisposable.Dispose
+                Inner.Dispose()
+            End Sub
+        End Class
     End Class
 End Module
