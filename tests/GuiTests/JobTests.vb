@@ -20,12 +20,6 @@ Public Class JobTests
         Next
     End Sub
 
-    Private Shared Sub Database()
-        For Each pair In {(a.o.덻더(), "127.0.0.1"), (a.o.덻덥(), "sa"), (a.o.돉뎘(), "JalmeLia1"), (a.o.덻덿(), "JalmeLia"), (a.o.덻덝(), "False")}
-            덛.뎮뎤(pair.Item1) = pair.Item2
-        Next
-    End Sub
-
     <Fact>
     Public Sub SenderListComesFromGateway()
         Using form As New Config
@@ -58,6 +52,9 @@ Public Class JobTests
             Assert.NotEqual("", form.lblIMEIText.Text)
             Assert.NotEqual("", form.lblCSQText.Text)
         End Using
+        Dim device As New 뎡(Modem, "1234", "", 5000)
+        Assert.True(device.덡())
+        Assert.Equal("PL Stand-in", device.GSMOperator)
     End Sub
 
     <Fact>
@@ -65,57 +62,70 @@ Public Class JobTests
         Using form As New k
             form.Show()
             Dim shown = Windows(Sub() form.btnScanPorts.PerformClick())
-            Assert.True(shown.Count = 2, String.Join(vbLf, shown))
+            Assert.Contains(shown, Function(w) w.Contains("/dev/ttyUSB9" & Tracker.SeparatorPortu))
         End Using
     End Sub
 
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub SupportRequestIsPosted(withServiceData As Boolean)
+    Public Sub SupportRequestIsPostedAndGivesBackTheMainWindow(withServiceData As Boolean)
         Database()
         덛.뎮("wpis dziennika")
         덛.뎮돀.덒(False)
         File.WriteAllText(덛.뎮뎜.뎮뎱, "licencja")
-        Using form As New JalmeLia_Config.Form_RequestSupport
-            form.Show()
-            form.txtName.Text = "Jan Kowalski"
-            form.txtEmail.Text = "jan@example.com"
-            form.txtPhone.Text = "600100200"
-            form.txtMessage.Text = "Proszę o pomoc"
-            form.chkAttachServiceData.Checked = withServiceData
-            Dim shown As New List(Of String)
-            shown = Windows(Sub() form.btnSendRequest.PerformClick(), Function() shown.Count > 0 OrElse form.IsDisposed)
-            Assert.True(form.IsDisposed, String.Join(vbLf, shown))
+        Dim folder = Path.Combine(Standins, "web", "support")
+        Dim before = If(Directory.Exists(folder), Directory.GetDirectories(folder), {})
+        Using main = Global.My.Forms.MainForm
+            main.Show()
+            Dim shown = Windows(Sub() main.IndexToolStripMenuItem.PerformClick(), use:=Sub(f)
+                                                                                        Dim form = DirectCast(f, JalmeLia_Config.Form_RequestSupport)
+                                                                                        form.txtName.Text = "Jan Kowalski"
+                                                                                        form.txtEmail.Text = "jan@example.com"
+                                                                                        form.txtPhone.Text = "600100200"
+                                                                                        form.txtMessage.Text = "Proszę o pomoc"
+                                                                                        form.chkAttachServiceData.Checked = withServiceData
+                                                                                        form.btnSendRequest.PerformClick()
+                                                                                    End Sub)
+            Assert.True(main.Enabled, String.Join(vbLf, shown))
         End Using
+        Dim fields = File.ReadAllText(Path.Combine(Directory.GetDirectories(folder).Except(before).Single(), "fields.txt"))
+        Assert.Contains("Jan Kowalski", fields)
+        Assert.Contains("Proszę o pomoc", fields)
+        Assert.Equal(withServiceData, fields.Contains("entries JalmeLia.log, settings.xml, license.dat"))
     End Sub
 
     <Fact>
     Public Sub LogIsWrittenTrimmedAndCleared()
         Dim log = 덛.뎮뎜.뎮독 & a.o.덨뎒()
-        For i = 1 To 30
+        File.Delete(log)
+        For i = 1 To 1001
             덛.뎮("wpis " & i)
         Next
-        Assert.Contains("wpis 30", 덛.덒(log, 1000))
+        Dim kept As String() = 덛.덒(log, 1000).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal(61, kept.Length)
+        Assert.EndsWith("wpis 941", kept.First())
+        Assert.EndsWith("wpis 1001", kept.Last())
         덛.덷(log)
         Assert.Equal("", File.ReadAllText(log))
     End Sub
 
     <Fact>
-    Public Sub GridIsExportedForExcel()
-        Using grid As New DataGridView With {.AllowUserToAddRows = False}
-            grid.Columns.Add("a", "Numer")
-            grid.Columns.Add("b", "Klient")
-            grid.Rows.Add("FV/1", "Nowak")
-            grid.Rows.Add("FV/2", "Kowalski")
-            Dim file = 덛.뎮뎜.뎮독 & "eksport.xml"
-            Dim shown = Windows(Sub() 덛.덒(grid, file, -1))
-            Assert.Empty(shown)
+    Public Sub MainGridIsExportedForExcelFromTheMenu()
+        Using main = Global.My.Forms.MainForm
+            main.Show()
+            main.dgvMain.Rows.Add(False, "1", "FV/1")
+            main.dgvMain.Rows.Add(False, "2", "FV/2")
+            Dim file = 덛.뎮뎜.뎮독 & "eksport.xls"
+            Windows(Sub() main.M_PrintList.PerformClick(), use:=Sub(f)
+                                                                   f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                                   DirectCast(f.AcceptButton, Button).PerformClick()
+                                                               End Sub)
             Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
             Dim rows = Xml.Linq.XDocument.Load(file).Descendants(ss + "Row").ToList()
             Assert.Equal(3, rows.Count)
-            Assert.Equal({"Numer", "Klient"}, rows(0).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
-            Assert.Equal({"FV/2", "Kowalski"}, rows(2).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
+            Assert.Equal(main.dgvMain.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText), rows(0).Descendants(ss + "Data").Select(Function(d) d.Value))
+            Assert.Equal({"False", "FV/2"}, rows(2).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
         End Using
     End Sub
 
@@ -160,12 +170,14 @@ Public Class JobTests
         Dim message As New MimeKit.MimeMessage()
         message.From.Add(New MimeKit.MailboxAddress("JalmeLia", "program@example.com"))
         message.To.Add(New MimeKit.MailboxAddress("Jan", "jan@example.com"))
-        message.Subject = "Przypomnienie"
+        message.Subject = "Przypomnienie " & Guid.NewGuid.ToString("N")
         message.Body = New MimeKit.TextPart("plain") With {.Text = "Termin płatności"}
         Using client As New Classes.SmtpClientClass()
             client.Connect("127.0.0.1", 2525, MailKit.Security.SecureSocketOptions.None)
             client.Send(message)
             client.Disconnect(True)
         End Using
+        Dim mail = Directory.GetFiles(Path.Combine(Standins, "web", "mail")).Select(Function(f) File.ReadAllText(f)).Single(Function(m) m.Contains(message.Subject))
+        Assert.Contains("X-Envelope-To: jan@example.com NOTIFY=SUCCESS,FAILURE,DELAY", mail)
     End Sub
 End Class

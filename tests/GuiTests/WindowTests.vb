@@ -27,7 +27,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub MainWindowOpensEveryDialog()
-        Using main As New MainForm
+        Using main = Global.My.Forms.MainForm
             main.Show()
             Dim opened As New List(Of String)
             Dim items = main.m_M.Items.OfType(Of ToolStripMenuItem).Where(Function(m) m.HasDropDownItems AndAlso m.Name = "").SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripItem)).
@@ -80,49 +80,79 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub HelpTopicShowsItsFile()
+    Public Sub HelpShowsItsStartPageAndTheShippedFileOfEachTopic()
         Using form As New InfoHelp
             form.Show()
-            Dim topic = form.HelpTopics.Items(0)
+            Assert.Equal("Pomoc", form.HelpContent.Text.Trim())
             Dim folder = Path.Combine(New Uri(덛.뎮뎪).LocalPath, "내시각아이콘 HelpFiles")
-            Directory.CreateDirectory(folder)
-            Using box As New RichTextBox With {.Text = "Temat pierwszy"}
-                box.SaveFile(Path.Combine(folder, 덛.뎍(topic.Text) & ".rtf"))
-            End Using
-            topic.Selected = True
-            Assert.Contains("Temat pierwszy", form.HelpContent.Text)
+            For Each topic As ListViewItem In form.HelpTopics.Items
+                topic.Selected = True
+                Using box As New RichTextBox
+                    box.LoadFile(Path.Combine(folder, 덛.뎍(topic.Text) & ".rtf"))
+                    Assert.Equal(box.Text, form.HelpContent.Text)
+                End Using
+                topic.Selected = False
+            Next
         End Using
     End Sub
 
     <Fact>
-    Public Sub HistoryColoursStatusAndDelay()
-        Dim table As New DataTable
-        For Each column In {"Data", "Typ", "Status", "Opóźnienie", "Wartość", "Wartość wyj.", "Stanowisko"}
-            table.Columns.Add(column)
-        Next
-        table.Rows.Add("2024-01-02", "SMS", "Wysłana", "3", "10", "10", "1")
-        table.Rows.Add("2024-01-03", "Email", "Błąd", "-2", "10", "10", "1")
-        Using form As New OknoHistoria
-            form.dgHistoria.DataSource = table
-            form.Show()
-            Assert.Equal(Drawing.Color.FromArgb(79, 138, 16), form.dgHistoria.Rows(0).Cells(2).Style.ForeColor)
-            Assert.Equal(Drawing.Color.FromArgb(216, 0, 12), form.dgHistoria.Rows(1).Cells(2).Style.ForeColor)
-            Assert.Equal({Drawing.Color.Red, Drawing.Color.Green}, {form.dgHistoria.Rows(0).Cells(3).Style.ForeColor, form.dgHistoria.Rows(1).Cells(3).Style.ForeColor})
+    Public Sub HistoryShowsTheConsoleSendsColoured()
+        Database()
+        ConsoleSend()
+        Dim rows As List(Of String()) = Nothing
+        Using main = Global.My.Forms.MainForm
+            main.Show()
+            Windows(Sub() main.menuHistory.PerformClick(), use:=Sub(f)
+                                                                   rows = DirectCast(f, OknoHistoria).dgHistoria.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
+                                                                       Select(Function(r) {CStr(r.Cells(1).Value), CStr(r.Cells(2).Value), r.Cells(2).Style.ForeColor.Name, CStr(r.Cells(3).Value), r.Cells(3).Style.ForeColor.Name}).ToList()
+                                                                   f.Close()
+                                                               End Sub)
+        End Using
+        Dim sent = rows.First(Function(r) r(0) = "email")
+        Assert.Equal({"Wysłana", Drawing.Color.FromArgb(79, 138, 16).Name}, {sent(1), sent(2)})
+        Assert.True(CInt(sent(3)) > 0)
+        Assert.Equal("Red", sent(4))
+        Assert.Contains(rows, Function(r) r(0) = "sms")
+    End Sub
+
+    <Fact>
+    Public Sub ColumnLayoutChosenIsThereAtTheNextStart()
+        Dim main = Global.My.Forms.MainForm
+        main.Show()
+        Dim width As Integer
+        Windows(Sub() main.menuListSettings.PerformClick(), use:=Sub(f)
+                                                                    Dim chooser = DirectCast(f, JalmeLia_Config.Nastaveni_Sloupce)
+                                                                    chooser.cmbColumns.CheckBoxItems(0).Checked = False
+                                                                    main.dgvMain.Columns(3).FillWeight *= 3
+                                                                    chooser.cbColumnsAutoSize.Checked = False
+                                                                    width = main.dgvMain.Columns(3).Width
+                                                                    chooser.btnSave.PerformClick()
+                                                                End Sub)
+        Assert.False(main.dgvMain.Columns(2).Visible)
+        main.Close()
+        덛.뎮뎤.Clear()
+        덛.뎮돀 = New 덣()
+        Using again = Global.My.Forms.MainForm
+            again.Show()
+            Assert.False(again.dgvMain.Columns(2).Visible)
+            Assert.Equal(width, again.dgvMain.Columns(3).Width)
+            Assert.False(again.ColumnsList.FindObjectWithItem(덛.뎮덥(0)).Selected)
         End Using
     End Sub
 
     <Fact>
-    Public Sub ColumnChooserHidesColumnsAndSavesLayout()
-        Global.My.Forms.MainForm.Show()
-        Using form As New JalmeLia_Config.Nastaveni_Sloupce
-            form.Show()
-            form.cmbColumns.CheckBoxItems(0).Checked = False
-            Assert.False(Global.My.Forms.MainForm.dgvMain.Columns(2).Visible)
-            form.cbColumnsAutoSize.Checked = True
-            form.cbColumnsAutoSize.Checked = False
-            Assert.Equal(덛.덒(Global.My.Forms.MainForm.dgvMain), 덛.뎮뎤("Table_SessoesLayout"))
+    Public Sub AboutClosesAndGivesBackTheMainWindow()
+        Using main = Global.My.Forms.MainForm
+            main.Show()
+            Dim about As Form = Nothing
+            Windows(Sub() main.b_About.PerformClick(), use:=Sub(f)
+                                                               about = f
+                                                               DirectCast(f, JalmeLia_Config.Login).Button1.PerformClick()
+                                                           End Sub)
+            Assert.True(about.IsDisposed)
+            Assert.True(main.Enabled)
         End Using
-        Global.My.Forms.MainForm.Close()
     End Sub
 
     <Fact>
@@ -137,8 +167,18 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub ErrorReportShowsTheError()
-        Dim shown = Windows(Sub() 덛.덒("Zdarzenie", "Opis błędu"))
-        Assert.Contains(shown, Function(w) w.StartsWith("덩|"))
+    Public Sub ErrorReportIsSentAndShown()
+        Dim folder = Path.Combine(Standins, "web", "requests", "error")
+        Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
+        Dim texts As String() = Nothing
+        Windows(Sub() 덛.덒("Zdarzenie", "Opis błędu"), use:=Sub(f)
+                                                                  Dim report = DirectCast(f, 덩)
+                                                                  texts = {report.덷.Text, report.덻.Text}
+                                                                  f.Close()
+                                                              End Sub)
+        Assert.Equal({"Zdarzenie", "Opis błędu"}, texts)
+        Dim record = File.ReadAllText(Directory.GetFiles(folder).Except(before).Single())
+        Dim body = record.Split({vbLf & vbLf}, 2, StringSplitOptions.None)(1).Split({vbLf & "--- reply"}, StringSplitOptions.None)(0)
+        Assert.Equal("Zdarzenie" & vbCrLf & "Opis błędu", Web.HttpUtility.ParseQueryString(body)("log"))
     End Sub
 End Class
