@@ -38,7 +38,7 @@ Public Class ModeTests
         Return RunExe(Exe, Args)
     End Function
 
-    Private Function RunExe(Program As String, Args As String()) As String
+    Private Function RunExe(Program As String, Args As String(), Optional ExitCode As Integer = 0) As String
         Dim Info As New ProcessStartInfo("mono", """" & Program & """ " & String.Join(" ", Args)) With {
             .WorkingDirectory = Dir, .UseShellExecute = False, .RedirectStandardOutput = True}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
@@ -47,7 +47,7 @@ Public Class ModeTests
         Using p = Process.Start(Info)
             Dim Text = p.StandardOutput.ReadToEnd()
             Assert.True(p.WaitForExit(120000))
-            Assert.Equal(0, p.ExitCode)
+            Assert.Equal(ExitCode, p.ExitCode)
             Return Text
         End Using
     End Function
@@ -161,7 +161,7 @@ Public Class ModeTests
     End Sub
 
     <Fact>
-    Public Sub Crash_IsReportedToTheErrorAddress()
+    Public Sub Crash_IsReportedToTheErrorAddressAndFailsTheRun()
         For Each f In Directory.GetFiles(Path.GetDirectoryName(Exe))
             File.Copy(f, Path.Combine(Dir, Path.GetFileName(f)), True)
         Next
@@ -174,7 +174,7 @@ Public Class ModeTests
             Listener.Prefixes.Add($"http://127.0.0.1:{Number}/error/")
             Listener.Start()
             Dim Request = Listener.GetContextAsync()
-            RunExe(Path.Combine(Dir, "App.exe"), {Информация.쿧퀂, "demo"})
+            RunExe(Path.Combine(Dir, "App.exe"), {Информация.쿧퀂, "demo"}, 1)
             Assert.True(Request.Wait(10000))
             Dim Body = New StreamReader(Request.Result.Request.InputStream).ReadToEnd()
             Request.Result.Response.Close()

@@ -105,6 +105,7 @@ Friend Module GetDatafromDatabase
             Dim response As HttpWebResponse = weburl.GetResponse()
             Dim reader = New StreamReader(response.GetResponseStream())
             Dim responseFromServer = reader.ReadToEnd()
+            reader.Close()
 
         Catch ex As Exception
 
@@ -190,10 +191,11 @@ Friend Module GetDatafromDatabase
         MyDictionary.Add(Syntax.showReportCheck, Syntax.RegistryDefaultReturn)
 
         command2 = SQLsyntax.SelectWholeDB
+        Dim connection As SqlClient.SqlConnection = Nothing
 
         Try
 
-            Dim connection As New SqlClient.SqlConnection(entityConnectionString)
+            connection = New SqlClient.SqlConnection(entityConnectionString)
             Command = connection.CreateCommand
             Command.CommandText = command2
 
@@ -232,6 +234,8 @@ Friend Module GetDatafromDatabase
             UserChoose.Logger(Syntax.MDBgeneralError + ex.ToString)
             Return MyDictionary
 
+        Finally
+            connection?.Close()
         End Try
 
     End Function

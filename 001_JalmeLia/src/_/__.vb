@@ -39,10 +39,10 @@ Namespace 쿦
             ' Exception.
             Dim Ошибка As Exception = Аргументы.ExceptionObject
             쾲.쿦(Ошибка.Message, Ошибка.StackTrace)
-            ' The process ends with exit code 0, the same code a normal run returns. The error
+            ' The process ends with exit code 1, so the schedule sees the run failed. The error
             ' reaches 쾲.쿦 with its message and stack trace, but the step that deletes the input
             ' file never runs.
-            Environment.Exit(0)
+            Environment.Exit(1)
         End Sub
 
         Sub Main(ByVal Аргументы As String())
