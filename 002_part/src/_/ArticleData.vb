@@ -51,10 +51,10 @@ Public Class ArticleData
                 filtroTexto = a.o.덻뎬 & 덛.뎮뎤(a.o.덻뎞) & a.o.덹
             End If
             If 덛.뎮뎤(a.o.덻돌) <> Nothing AndAlso 덛.뎮뎤(a.o.덻돌).Trim.Length > 0 Then
-                filtroCodigo = a.o.덻뎙() & 덛.뎮뎤(a.o.덻돌) & a.o.덻뎯
+                filtroCodigo = a.o.덻뎙() & a.o.덻뎯
             End If
             If 덛.뎮뎤(a.o.덻뎭) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎭).Trim.Length > 0 Then
-                filtroCodigo &= a.o.덻덞 & 덛.뎮뎤(a.o.덻뎭) & a.o.덻뎆
+                filtroCodigo &= a.o.덻덞 & a.o.덻뎆
             End If
             If 덛.뎮뎤(a.o.덻뎻) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎻) Then
                 filtroAtivo = a.o.덻뎺
@@ -103,6 +103,7 @@ Public Class ArticleData
 
             덛.뎮(a.o.돉뎡)
             덛.뎮(ex.Message)
+            Return table
 
         End Try
 
@@ -113,6 +114,8 @@ Public Class ArticleData
             connection.Open()
 
             Using adapter As New SqlDataAdapter(query, connection)
+                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎯, 덛.뎮뎤(a.o.덻돌))
+                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎆, 덛.뎮뎤(a.o.덻뎭))
                 adapter.Fill(table)
             End Using
             connection.Close()
@@ -161,6 +164,7 @@ Public Class ArticleData
 
             덛.뎮(query)
             덛.뎮(a.o.돉덗 & objSqlException.ToString)
+            connection.Close()
 
         End Try
 
@@ -200,7 +204,8 @@ Public Class ArticleData
                 found.Close()
 
                 command = myConnection.CreateCommand
-                command.CommandText = a.o.돉덥 & text & a.o.돉덿 & articleId
+                command.CommandText = a.o.돉덥 & a.o.돉덿 & articleId
+                command.Parameters.AddWithValue(a.o.돉뎨, text)
                 command.ExecuteNonQuery()
                 Return True
 
@@ -208,7 +213,8 @@ Public Class ArticleData
             found.Close()
 
             command = myConnection.CreateCommand
-            command.CommandText = a.o.돉뎪 & text & a.o.돉뎰 & code & a.o.돉뎒
+            command.CommandText = a.o.돉뎪 & a.o.돉뎰 & code & a.o.돉뎒
+            command.Parameters.AddWithValue(a.o.돉뎨, text)
 
             command.ExecuteNonQuery()
             Return True
@@ -251,7 +257,8 @@ Public Class ArticleData
                 found.Close()
 
                 command = myConnection.CreateCommand
-                command.CommandText = a.o.돉덥 & text & a.o.돉덿 & articleId
+                command.CommandText = a.o.돉덥 & a.o.돉덿 & articleId
+                command.Parameters.AddWithValue(a.o.돉뎨, text)
                 command.ExecuteNonQuery()
                 Return True
 
@@ -259,7 +266,8 @@ Public Class ArticleData
             found.Close()
 
             command = myConnection.CreateCommand
-            command.CommandText = a.o.돉뎪 & text & a.o.돉뎰 & code & a.o.돉뎆
+            command.CommandText = a.o.돉뎪 & a.o.돉뎰 & code & a.o.돉뎆
+            command.Parameters.AddWithValue(a.o.돉뎨, text)
 
             command.ExecuteNonQuery()
             Return True
@@ -286,7 +294,8 @@ Public Class ArticleData
 
             myConnection = New SqlConnection(connString)
             Dim update As SqlCommand = myConnection.CreateCommand
-            update.CommandText = a.o.돉뎕 & text & a.o.돉덿 & linkedValue
+            update.CommandText = a.o.돉뎕 & a.o.돉덿 & linkedValue
+            update.Parameters.AddWithValue(a.o.돉뎨, text)
 
             myConnection.Open()
 
@@ -295,6 +304,7 @@ Public Class ArticleData
             myConnection.Close()
 
         End If
+        myConnection.Close()
         Return True
 
 
