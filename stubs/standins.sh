@@ -14,6 +14,10 @@ bg socat socat pty,raw,echo=0,link=/tmp/jalmelia-modem pty,raw,echo=0,link=/tmp/
 for i in $(seq 50); do [ -e /tmp/jalmelia-modem-dev ] && break; sleep 0.1; done
 bg modem mono stubs/Modem/bin/Debug/net48/Modem.exe "$dir/modem"
 ln -sf /tmp/jalmelia-modem /dev/ttyUSB9
+# A second modem whose SIM asks for PIN 1234, on /tmp/jalmelia-modem-pin.
+bg socat-pin socat pty,raw,echo=0,link=/tmp/jalmelia-modem-pin pty,raw,echo=0,link=/tmp/jalmelia-modem-pin-dev
+for i in $(seq 50); do [ -e /tmp/jalmelia-modem-pin-dev ] && break; sleep 0.1; done
+bg modem-pin mono stubs/Modem/bin/Debug/net48/Modem.exe "$dir/modem" 1234 /tmp/jalmelia-modem-pin-dev
 # SQL Server: a TDS responder on SQLite, seeded with the schemas that ship beside the two programs.
 rm -rf "$dir/sql"; mkdir -p "$dir/sql"
 seeds=""; for s in 001_JalmeLia/example/schema.sql 002_part/example/schema.sql; do [ -e "$s" ] && seeds="$seeds --seed $s"; done

@@ -147,8 +147,7 @@ Public Class Comunicator
                     GSMOperator = Me.Czytaj(COperator, 1, 2)
                     RodzajSieci = Me.Czytaj(CAct, 1, 0)
                     ID_Stacji = Me.Czytaj(CLAC, 1, -1)
-                    ' _SimCardPIN is replaced here by the PIN status reply.
-                    _SimCardPIN = Me.Czytaj(CPinStan, 1, -1)
+                    Pin_Status = Me.Czytaj(CPinStan, 1, -1)
                     PinOstatniPowtórzeńAuto = Me.Czytaj(CPinPowtórzenia, 1, 0)
                     If GSMOperator = ERROROK Then
                         GSMOperator = CEnableNotSupported
@@ -156,7 +155,7 @@ Public Class Comunicator
                     If RodzajSieci = ERROROK Then
                         RodzajSieci = CEnableNotSupported
                     End If
-                    If _SimCardPIN.Contains(ERRORPIN) Then
+                    If Pin_Status.Contains(ERRORPIN) Then
                         PinPróby = True
                     Else
                         PinPróby = False

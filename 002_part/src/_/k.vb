@@ -76,7 +76,7 @@ Public Class k
             lblSNtext.Text = a.o.뎋()
             lblCSQText.Text = a.o.뎋()
             Cursor = Cursors.WaitCursor
-            Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text, selSMSCenter.SelectedValue), 5000)
+            Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
             If modem.덡() Then
                 lblManufacturerText.Text = modem.뎍돋
                 lblIMEIText.Text = modem.뎍뎓
