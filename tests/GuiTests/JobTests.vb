@@ -55,6 +55,9 @@ Public Class JobTests
         Dim device As New 뎡(Modem, "1234", "", 5000)
         Assert.True(device.덡())
         Assert.Equal("PL Stand-in", device.GSMOperator)
+        Dim locked As New 뎡("/tmp/jalmelia-modem-pin", "1234", "", 5000)
+        Assert.True(locked.덡())
+        Assert.EndsWith(Tracker.ATKomendy.Aok, Assert.Single(Windows(Sub() locked.덻())))
     End Sub
 
     <Fact>
@@ -99,12 +102,13 @@ Public Class JobTests
     Public Sub LogIsWrittenTrimmedAndCleared()
         Dim log = 덛.뎮뎜.뎮독 & a.o.덨뎒()
         File.Delete(log)
+        Assert.Equal("", 덛.덒(log, 1000))
         For i = 1 To 1001
             덛.뎮("wpis " & i)
         Next
         Dim kept As String() = 덛.덒(log, 1000).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Equal(61, kept.Length)
-        Assert.EndsWith("wpis 941", kept.First())
+        Assert.Equal(60, kept.Length)
+        Assert.EndsWith("wpis 942", kept.First())
         Assert.EndsWith("wpis 1001", kept.Last())
         덛.덷(log)
         Assert.Equal("", File.ReadAllText(log))
@@ -125,7 +129,7 @@ Public Class JobTests
             Dim rows = Xml.Linq.XDocument.Load(file).Descendants(ss + "Row").ToList()
             Assert.Equal(3, rows.Count)
             Assert.Equal(main.dgvMain.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText), rows(0).Descendants(ss + "Data").Select(Function(d) d.Value))
-            Assert.Equal({"False", "FV/2"}, rows(2).Descendants(ss + "Data").Select(Function(d) d.Value).ToArray())
+            Assert.Equal({"False", "FV/2"}.Concat(Enumerable.Repeat("", rows(0).Descendants(ss + "Data").Count - 2)), rows(2).Descendants(ss + "Data").Select(Function(d) d.Value))
         End Using
     End Sub
 
@@ -141,10 +145,15 @@ Public Class JobTests
     Public Sub ArticleTextIsUpdatedAndQueried()
         Database()
         덛.뎮뎤(a.o.독()) = "True"
-        Dim text = "Ryza " & Date.Now.Ticks
+        덛.뎮뎤(a.o.덻덳()) = "1"
+        덛.뎮뎤(a.o.덻돌()) = "100"
+        덛.뎮뎤(a.o.덻뎭()) = "101"
+        Dim text = "Ryza 'Premium' " & Date.Now.Ticks
         Assert.True(New ArticleData().Article(1, text))
+        Assert.True(New ArticleData().ArticleVariant(1, text))
+        Assert.True(New ArticleData().ArticleLinked(1, text))
         Dim table As DataTable = New ArticleData().Article(0)
-        Assert.Equal({"Papier A4|" & text}, table.Rows.Cast(Of DataRow).Select(Function(r) r(2).ToString & "|" & r(5).ToString))
+        Assert.Equal({"Papier A4|" & text & "|", "Toner||" & text}, table.Rows.Cast(Of DataRow).Select(Function(r) r(2).ToString & "|" & r(5).ToString & "|" & r(8).ToString))
     End Sub
 
     <Fact>

@@ -37,9 +37,9 @@ Public Class DBMSSQLServer
         End Select
         SqlCommandOnDataTriggerReportDate = Strings.sqWersja()
         ' The key code filter is added only when the code is not blank. Single quotes are doubled
-        ' so the code stays inside its SQL string literal.
+        ' so the code stays inside its SQL string literal, and braces so String.Format keeps them.
         If KeyCode.Trim.Length > 0 Then
-            SqlCommandOnDataTriggerReportDate = Strings.zapQuery() + Replace(KeyCode.Trim, "'", "''") + Strings.zapWhereStartQuery() + Replace(KeyCode.Trim, "'", "''") + Strings.zapWhereEndQuery()
+            SqlCommandOnDataTriggerReportDate = Strings.zapQuery() + Replace(Replace(Replace(KeyCode.Trim, "'", "''"), "{", "{{"), "}", "}}") + Strings.zapWhereStartQuery() + Replace(Replace(Replace(KeyCode.Trim, "'", "''"), "{", "{{"), "}", "}}") + Strings.zapWhereEndQuery()
         End If
         ' The argument order must match the placeholders: {0} start date, {1} end date, {2} sort
         ' column, {3} branch id. Start and end use separate date formats.
@@ -97,9 +97,9 @@ Public Class DBMSSQLServer
             Return resultTable
         End If
 
-        ' The whole text, including the key code, passes through String.Format. Any brace in it
-        ' must be doubled or be a valid placeholder, or Format throws.
-        SqlCommandAll = String.Format(Strings.zapRaportSprFWSOPrzekrocQuery() + Replace(KeyCode, "'", "''") + Strings.zapRaportSprFWSOPrzekroc2Query())
+        ' The whole text, including the key code, passes through String.Format, so braces in the
+        ' key code are doubled.
+        SqlCommandAll = String.Format(Strings.zapRaportSprFWSOPrzekrocQuery() + Replace(Replace(Replace(KeyCode, "'", "''"), "{", "{{"), "}", "}}") + Strings.zapRaportSprFWSOPrzekroc2Query())
 
         CheckUserPermissions()
         SqlConnOnDataTriggerReportDate = New SqlConnection(ConnectionString)
@@ -140,8 +140,7 @@ Public Class DBMSSQLServer
     End Sub
 
     ''' <summary>
-    ''' Runs the insert command for the current branch. It returns True on every path and errors are
-    ''' only logged, so callers cannot tell success from failure.
+    ''' Runs the insert command for the current branch. An error is logged and gives False.
     ''' </summary>
     Public Function InsertFWSO() As Object
 
@@ -152,15 +151,17 @@ Public Class DBMSSQLServer
             Dim ConnectionString As String = SQLConn.strConnString() 'pobranie lancucha polaczenia SQL server
             Dim cmdText As String = System.String.Format(Strings.InsertFWSOComand(), VariableGlobal.Branch.Id)
             Dim table As DataTable = New DataTable
-            Dim connection As SqlConnection = New SqlConnection(ConnectionString)
-            Dim SqlC As SqlCommand = connection.CreateCommand
-            SqlC.CommandText = cmdText
+            Using connection As SqlConnection = New SqlConnection(ConnectionString)
+                Dim SqlC As SqlCommand = connection.CreateCommand
+                SqlC.CommandText = cmdText
 
-            connection.Open()
-            SqlC.ExecuteNonQuery()
-            connection.Close()
+                connection.Open()
+                SqlC.ExecuteNonQuery()
+                connection.Close()
+            End Using
         Catch ex As System.Exception
             VariableGlobal.ConsoleCommand(Strings.ErrorException() + ex.Message)
+            Return False
 
         End Try
 
@@ -179,12 +180,13 @@ Public Class DBMSSQLServer
         Try
             Dim ConnectionString As String = SQLConn.strConnString()
             Dim table As DataTable = New DataTable
-            Dim connection As SqlConnection = New SqlConnection(ConnectionString)
-            Dim SqlC As SqlCommand = connection.CreateCommand
-            SqlC.CommandText = Strings.PermissionsQuery()
-            connection.Open()
-            SqlC.ExecuteNonQuery()
-            connection.Close()
+            Using connection As SqlConnection = New SqlConnection(ConnectionString)
+                Dim SqlC As SqlCommand = connection.CreateCommand
+                SqlC.CommandText = Strings.PermissionsQuery()
+                connection.Open()
+                SqlC.ExecuteNonQuery()
+                connection.Close()
+            End Using
         Catch ex As System.Exception
             VariableGlobal.ConsoleCommand(Strings.PermissionsError() + ex.Message)
             MsgBox(Strings.PermissionsMessage(), MsgBoxStyle.Critical)

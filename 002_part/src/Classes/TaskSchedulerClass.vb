@@ -104,8 +104,9 @@ Public Class TaskSchedulerClass
     ''' </summary>
     Public Shared Function TaskSchedulerAutoIoDelTask(taskName) As Object
         Try
-            Dim ts As TaskService = New TaskService()
-            ts.RootFolder.DeleteTask(Strings.TaskPrefix() & taskName, True)
+            Using ts As TaskService = New TaskService()
+                ts.RootFolder.DeleteTask(Strings.TaskPrefix() & taskName, True)
+            End Using
         Catch
             Return False
         End Try
@@ -118,12 +119,13 @@ Public Class TaskSchedulerClass
     Public Shared Function FileSchedulerTask(taskName As String) As Object
 
         Try
-            Dim ts As TaskService = New TaskService()
-            Dim ttt As Microsoft.Win32.TaskScheduler.Task = ts.GetTask(Strings.TaskPrefix() + taskName)
-            Dim triggerCount = ttt.Definition.Triggers.Count
-            If triggerCount > 0 Then
-                Return True
-            End If
+            Using ts As TaskService = New TaskService()
+                Dim ttt As Microsoft.Win32.TaskScheduler.Task = ts.GetTask(Strings.TaskPrefix() + taskName)
+                Dim triggerCount = ttt.Definition.Triggers.Count
+                If triggerCount > 0 Then
+                    Return True
+                End If
+            End Using
         Catch ex As Exception
 
         End Try

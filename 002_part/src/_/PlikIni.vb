@@ -31,8 +31,7 @@ Public Class PlikIni
         Dim temp As New String(CChar(" "), 150)
         Dim temp2 As New String(CChar(" "), 150)
         Dim lng As Long = WritePrivateProfileString(sectionName, valueName, value, filePath)
-        ' The write result is not checked, so this always returns True.
-        Return True
+        Return lng <> 0
 
     End Function
 End Class

@@ -399,6 +399,7 @@ Module 덛
             Return dt
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return dt
     End Function
@@ -427,6 +428,7 @@ Module 덛
             Return list
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return list
     End Function
@@ -460,6 +462,7 @@ Module 덛
             Return list
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return list
     End Function
@@ -514,6 +517,7 @@ Module 덛
             Return dt
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return dt
     End Function
@@ -543,6 +547,7 @@ Module 덛
             Return dt
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return dt
     End Function
@@ -570,6 +575,7 @@ Module 덛
             Return dt
         Catch ex As SqlException
             뎮(a.o.덻뎏() & ex.ToString)
+            connection.Close()
         End Try
         Return dt
     End Function
@@ -611,8 +617,8 @@ Module 덛
 
 
     Public Function 덒(line As String, Optional delLines As Integer = 1000)
-        If IO.File.ReadAllLines(line).Length > delLines Then
-            Dim linesToRemove As Integer = delLines - 60
+        If IO.File.Exists(line) AndAlso IO.File.ReadAllLines(line).Length > delLines Then
+            Dim linesToRemove As Integer = IO.File.ReadAllLines(line).Length - 60
             Dim fileContents As New List(Of String)(IO.File.ReadAllLines(line))
             fileContents.RemoveRange(0, linesToRemove)
             IO.File.WriteAllLines(line, fileContents.ToArray)
@@ -696,6 +702,8 @@ Module 덛
                                     nVal = dgv.Item(c, r).Value.ToString
                                     If nVal = Nothing Then nVal = a.o.뎋()
                                     ss.WriteLine(String.Format(a.o.덨뎞(), nVal.ToString))
+                                Else
+                                    ss.WriteLine(String.Format(a.o.덨뎞(), a.o.뎋()))
                                 End If
                             End If
                         End If

@@ -38,6 +38,7 @@ Public Class 뎛
     Private Sub Client_DownloadProgressChanged(ByVal sender As System.Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
         Dim bytesReceived As Double = System.Double.Parse(e.BytesReceived.ToString())
         Dim totalBytes As Double = System.Double.Parse(e.TotalBytesToReceive.ToString())
+        If totalBytes <= 0 Then Return
         Dim percentage As Double = bytesReceived / totalBytes * 100
         ProgressBar.Value = Integer.Parse(Math.Truncate(percentage).ToString())
     End Sub
