@@ -618,8 +618,8 @@ Module 덛
 
     Public Function 덒(line As String, Optional delLines As Integer = 1000)
         If IO.File.Exists(line) AndAlso IO.File.ReadAllLines(line).Length > delLines Then
-            Dim linesToRemove As Integer = IO.File.ReadAllLines(line).Length - 60
             Dim fileContents As New List(Of String)(IO.File.ReadAllLines(line))
+            Dim linesToRemove As Integer = fileContents.Count - 60
             fileContents.RemoveRange(0, linesToRemove)
             IO.File.WriteAllLines(line, fileContents.ToArray)
         End If
