@@ -1,6 +1,6 @@
 Imports System.Net
 Imports System.Text.RegularExpressions
-Imports 쿦
+Imports JalmeLia
 
 ''' <summary>
 ''' One test per mode of Main, run as "mono App.exe MODE PATTERN [FILE]" in a fresh working folder holding the example
@@ -10,7 +10,7 @@ Imports 쿦
 ''' </summary>
 Public Class ModeTests
     Implements IDisposable
-    Private Shared ReadOnly Exe As String = New Uri(GetType(쿋).Assembly.CodeBase).LocalPath
+    Private Shared ReadOnly Exe As String = New Uri(GetType(Конфигурация_и_БД).Assembly.CodeBase).LocalPath
     Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "jl-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
@@ -59,16 +59,16 @@ Public Class ModeTests
     <Fact>
     Public Sub Usage_ShowsVersionUsageAndUnlicensedLine()
         Dim Out = Run()
-        Assert.Contains(Информация.쿧쾰 & GetType(쿋).Assembly.GetName().Version.ToString, Out)
+        Assert.Contains(Информация.쿧쾰 & GetType(Конфигурация_и_БД).Assembly.GetName().Version.ToString, Out)
         Assert.Contains(Информация.쿧퀁, Out)
         Assert.Contains(Информация.쿧쾞, Out)
     End Sub
 
     <Fact>
     Public Sub Report_ShowsTheLastOutputAsMessage()
-        File.WriteAllText(Path.Combine(Dir, 쿖.Файл_вывода), "INV-9;email;after;ok;sent;9")
+        File.WriteAllText(Path.Combine(Dir, Почта.Файл_вывода), "INV-9;email;after;ok;sent;9")
         Dim Out = Run(Информация.쿧쾐, "True")
-        Assert.Contains("Subject: " & 쿖.Файл_вывода, Out)
+        Assert.Contains("Subject: " & Почта.Файл_вывода, Out)
         Assert.Contains("INV-9;email;after;ok;sent;9", Out)
     End Sub
 

@@ -1,15 +1,15 @@
 Imports System.IO
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
     ''' First route: sends one e-mail over SMTP with the configuration's settings (host, port, sender, password), and
-    ''' keeps the run's output lines (쿛), written to the output file by 쿦() at the end of a send run.
+    ''' keeps the run's output lines (Строки_вывода), written to the output file by Записать_вывод() at the end of a send run.
     ''' </summary>
-    Module 쿖
-        Public 쿛 As New List(Of String)
+    Module Почта
+        Public Строки_вывода As New List(Of String)
         Friend Const Файл_вывода As String = "output.txt"
 
         ''' <summary>Returns {Информация.쿒, ""} when the server took the message, else {Информация.쾧, error text}.</summary>
-        Function 쿦(Адрес As String, Идентификатор As String, Тема As String, Текст As String, Копия As String) As String()
+        Function Отправить(Адрес As String, Идентификатор As String, Тема As String, Текст As String, Копия As String) As String()
             Try
                 Dim Письмо As New MimeKit.MimeMessage()
                 Письмо.From.Add(MimeKit.MailboxAddress.Parse(Конфигурация(Информация.쿿쾻)))
@@ -30,8 +30,8 @@ Namespace 쿦
             End Try
         End Function
 
-        Sub 쿦()
-            File.WriteAllLines(Работа_с_БД.쿆 + Файл_вывода, 쿛)
+        Sub Записать_вывод()
+            File.WriteAllLines(Работа_с_БД.Папка_конфигурации + Файл_вывода, Строки_вывода)
         End Sub
     End Module
 End Namespace

@@ -1,4 +1,4 @@
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
     ''' Licence check of the console runner: 쿿 asks the licence service (setting LicenceUrl) about this machine,
     ''' 쾍 tells whether it answered that the licence is active (a reply starting "OK:"). Failures leave it inactive.

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
     ''' Entry module. Main picks a mode from the first argument and runs the load, build and send
     ''' steps in order. The two builders below are called only from Main, after configuration,
@@ -10,7 +10,7 @@ Namespace 쿦
     Module Главный_модуль
 
         ''' <summary>
-        ''' Filled from 쾲.쿿 only in the send modes, before either builder runs. Both builders merge
+        ''' Filled from GetDatafromDatabase.rozliczeniaDB only in the send modes, before either builder runs. Both builders merge
         ''' it into every template call, so calling a builder before that point passes Nothing.
         ''' </summary>
         Private Сборка_Листинг As Dictionary(Of String, String)
@@ -20,8 +20,8 @@ Namespace 쿦
         ''' implicitly where they are tested.
         ''' </summary>
         Public Конфигурация As New Dictionary(Of String, String)
-        Public Письмо_Отчет As New 쾪
-        Public Работа_с_БД As New 쿋
+        Public Письмо_Отчет As New Отчет
+        Public Работа_с_БД As New Конфигурация_и_БД
         Public Лицензия As New 퀃
         Public Отладка As Boolean = False
         Public Сервер As String = Environment.MachineName
@@ -31,16 +31,16 @@ Namespace 쿦
         ''' </summary>
         Public Ручное_выполнение As Boolean = False
         Public Автоматизированный_запуск_приложения As Boolean = False
-        Private Шифрование As New 쾗
+        Private Шифрование As New Источник_данных
 
         ' Глобальный обработчик ошибок (необработанных исключений) в консольном приложении 02.12.2019
         Sub Глобальный_обработчик_ошибок(Отправитель As Object, Аргументы As UnhandledExceptionEventArgs)
             ' ExceptionObject is typed Object. The implicit cast assumes the thrown object is an
             ' Exception.
             Dim Ошибка As Exception = Аргументы.ExceptionObject
-            쾲.쿦(Ошибка.Message, Ошибка.StackTrace)
+            GetDatafromDatabase.SendEmailToFirm(Ошибка.Message, Ошибка.StackTrace)
             ' The process ends with exit code 1, so the schedule sees the run failed. The error
-            ' reaches 쾲.쿦 with its message and stack trace, but the step that deletes the input
+            ' reaches GetDatafromDatabase.SendEmailToFirm with its message and stack trace, but the step that deletes the input
             ' file never runs.
             Environment.Exit(1)
         End Sub
@@ -83,54 +83,53 @@ Namespace 쿦
                 ' matches. Return stops here, so no other mode runs in the same call.
                 If (Аргументы(0) = Информация.쿧쾐) AndAlso CBool(Аргументы(1)) Then
                     ' Отображение сведений по эл. письму (без отправки) 27.02.2020
-                    Console.WriteLine(Письмо_Отчет.쿗(Аргументы(1).ToString))
+                    Console.WriteLine(Письмо_Отчет.Сформировать(Аргументы(1).ToString))
                     Return
                 End If
 
-                ' The string overload of Работа_с_БД.쿦 must return True before the integrity test.
+                ' Работа_с_БД.Загрузить_конфигурацию must return True before the integrity test.
                 ' The order matters: the test runs first, then listing queries are read, rewritten
-                ' by 쿯.쿦, and written back through 퀀.쿦.
-                If (Аргументы(0) = Информация.쿧쿮) AndAlso (Работа_с_БД.쿦(Аргументы(1).ToString)) Then
+                ' by SMS_шлюз.Заменить_переменные, and written back through Запросы_листинга.Обновить.
+                If (Аргументы(0) = Информация.쿧쿮) AndAlso (Работа_с_БД.Загрузить_конфигурацию(Аргументы(1).ToString)) Then
                     '-------------------------------------------------------------------------------------------------------------------
                     ' Тестирование целостности БД и создание новых объектов БД при конвертации 24.02.2020
                     '-------------------------------------------------------------------------------------------------------------------
-                    Работа_с_БД.쿦()
+                    Работа_с_БД.Проверить_БД()
                     Console.WriteLine(Информация.쿧쾓)
                     ' Формирование сборки листинга на основе запросов БД
-                    Запись_в_журнал(Информация.쿧쿈 + Работа_с_БД.쿌)
-                    ' The same 퀀.쿦 name is used with a list result here and with a dictionary
-                    ' argument below. These are separate overloads, and each step depends on the
-                    ' previous one's output.
-                    Dim Запросы As List(Of String) = 퀀.쿦()
+                    Запись_в_журнал(Информация.쿧쿈 + Работа_с_БД.Имя_конфигурации)
+                    ' Запросы_листинга.Прочитать reads the queries here and Запросы_листинга.Обновить
+                    ' writes them back below; each step depends on the previous one's output.
+                    Dim Запросы As List(Of String) = Запросы_листинга.Прочитать()
                     Console.WriteLine(Информация.쿗쿣)
                     '------------------------------------------------------------------------------------------------------------------------------------
                     ' Заменяем переменные в запросах листинга, полученных из файла запросов к-рые относятся к объектам БД 23.09.2020
                     '------------------------------------------------------------------------------------------------------------------------------------
-                    Dim Изменения As Dictionary(Of String, String) = 쿯.쿦(Запросы)
+                    Dim Изменения As Dictionary(Of String, String) = SMS_шлюз.Заменить_переменные(Запросы)
                     Console.WriteLine(Информация.쿧쾊)
                     ' Обновляем файл запросов по сформированным изменениям в запросах листинга 23.02.2020
-                    퀀.쿦(Изменения)
+                    Запросы_листинга.Обновить(Изменения)
                     Console.WriteLine(Информация.쿧쾓)
                     ' Завершающая запись в журнал событий 26.02.2020
                     Запись_в_журнал(Информация.쿧쾇)
                 End If
 
                 ' All three send modes share one path and differ only in how
-                ' Конфигурация(Информация.쿧쾨) is rewritten below. Работа_с_БД.쿦 receives the
+                ' Конфигурация(Информация.쿧쾨) is rewritten below. Работа_с_БД.Загрузить_конфигурацию receives the
                 ' second argument and must return True.
-                If (Аргументы(0) = Информация.쿧퀂 Or Аргументы(0) = Информация.쿧쾕 Or Аргументы(0) = Информация.쿧쾠) AndAlso (Работа_с_БД.쿦(Аргументы(1).ToString)) Then
+                If (Аргументы(0) = Информация.쿧퀂 Or Аргументы(0) = Информация.쿧쾕 Or Аргументы(0) = Информация.쿧쾠) AndAlso (Работа_с_БД.Загрузить_конфигурацию(Аргументы(1).ToString)) Then
                     '------------------------------------------------------------------------------------------------------------------------------
                     ' Запуск приложения через Task Scheduler in Microsoft Windows
                     ' Аргументы(0) - Режим запуска
                     ' Аргументы(1) - Дополнительный паттерн поиска конфигурационного файла вначале запуска
                     ' Аргументы(2) - Загружаемый файл манифеста или инвойса
                     '--------------------------------------------------------------------------------------------------------------------------------
-                    Работа_с_БД.쿦()
-                    Сборка_Листинг = 쾲.쿿()
+                    Работа_с_БД.Проверить_БД()
+                    Сборка_Листинг = GetDatafromDatabase.rozliczeniaDB()
                     ' Only the part before the first dot is checked. For example, "10.50.6000"
                     ' gives 10, which is below 11, so a log line is written. A non-numeric first
                     ' part makes CInt throw.
-                    Dim Версия_SQL As String = 쾲.쿦()
+                    Dim Версия_SQL As String = GetDatafromDatabase.GetFirmCredentials()
                     If Версия_SQL <> Информация.쿙 Then
                         ' Проверка версии SQL сервера на возможную несовместимость при обновлении БД 09.09.2019
                         If CInt(Версия_SQL.Split(New Char() {"."c})(0)) < 11 Then Запись_в_журнал(Информация.쿧쾿)
@@ -147,7 +146,7 @@ Namespace 쿦
                         Конфигурация(Информация.쿧쾨) = Информация.쿧쿟
                     End If
                     '
-                    Запись_в_журнал(Информация.쿧쿫 + Работа_с_БД.쿌)
+                    Запись_в_журнал(Информация.쿧쿫 + Работа_с_БД.Имя_конфигурации)
                     '
                     If CBool(Конфигурация(Информация.쾩)) Or (Отладка = True) Then Запись_в_журнал(Информация.쿧쿴)
                     Запись_в_журнал(Информация.쿧쿎 + Конфигурация(Информация.쿧쾨))
@@ -155,17 +154,17 @@ Namespace 쿦
                     If Аргументы.Length = 3 Then
                         ' The argument is treated as a file path only when it lacks Информация.쿿쾤
                         ' and the file exists. Otherwise the argument text itself is handed to
-                        ' Шифрование.쿦.
+                        ' Шифрование.Загрузить.
                         If Not Аргументы(2).Contains(Информация.쿿쾤) AndAlso File.Exists(Аргументы(2)) Then
-                            Набор_данных = Шифрование.쿦(File.ReadAllText(Аргументы(2)), False)
+                            Набор_данных = Шифрование.Загрузить(File.ReadAllText(Аргументы(2)), False)
                         Else
-                            Набор_данных = Шифрование.쿦(Аргументы(2).ToString, False)
+                            Набор_данных = Шифрование.Загрузить(Аргументы(2).ToString, False)
                         End If
                         Автоматизированный_запуск_приложения = True
                         Ручное_выполнение = True
                         Запись_в_журнал(Информация.쿧쾬 & CallByName(CallByName(Набор_данных, Информация.쿧쾑, CallType.Get), Информация.쿧쿑, CallType.Get))
                     Else
-                        Набор_данных = Шифрование.쿦(False)
+                        Набор_данных = Шифрование.Загрузить(False)
                     End If
                     '
                     ' Проверка наличия и задания параметров запуска программного задания для передачи данных 10.06.2019
@@ -194,7 +193,7 @@ Namespace 쿦
                     Else
                         Формирование_по_ГТД(DirectCast(Набор_данных, DataTable), Первый_маршрут, Второй_маршрут)
                     End If
-                    쿖.쿦()
+                    Почта.Записать_вывод()
                     ' Завершающая запись в журнал событий 23.02.2020
                     Запись_в_журнал(Информация.쿧쾇)
                     Очистка_журнала()
@@ -283,14 +282,14 @@ Namespace 쿦
                             Признак_1 = Информация.쿔쿿 : Признак_3 = Информация.쿔쿧 : Признак_2 = Информация.쿔쿔 : Признак_4 = Информация.쿔쾯
                             Коды.Add(find_row.Item(Информация.쿔쾍))
                         End If
-                        Блок_1.Add(쿳.쿦(Информация.쿔쿓 + Признак_1 + Информация.쿔쿺, find_row, Nothing))
-                        Блок_2.Add(쿳.쿦(Информация.쿔쿓 + Признак_3 + Информация.쿔쿺, find_row, Nothing))
-                        Блок_3.Add(쿳.쿦(Информация.쿔쿓 + Признак_2 + Информация.쿔쿺, find_row, Nothing))
-                        Блок_4.Add(쿳.쿦(Информация.쿔쿓 + Признак_4 + Информация.쿔쿺, find_row, Nothing))
+                        Блок_1.Add(Шаблоны.Заполнить(Информация.쿔쿓 + Признак_1 + Информация.쿔쿺, find_row, Nothing))
+                        Блок_2.Add(Шаблоны.Заполнить(Информация.쿔쿓 + Признак_3 + Информация.쿔쿺, find_row, Nothing))
+                        Блок_3.Add(Шаблоны.Заполнить(Информация.쿔쿓 + Признак_2 + Информация.쿔쿺, find_row, Nothing))
+                        Блок_4.Add(Шаблоны.Заполнить(Информация.쿔쿓 + Признак_4 + Информация.쿔쿺, find_row, Nothing))
                         Номера_накладных.Add(find_row.Item(Информация.쿗쿪))
                         Вес_1 += Double.Parse(find_row.Item(Информация.쿗쾔))
                         Вес_2 += Double.Parse(find_row.Item(Информация.쿗쿭))
-                        쾲.쿦(Веса_по_группам, find_row.Item(Информация.쿗쾞), find_row.Item(Информация.쿗쾔))
+                        GetDatafromDatabase.addtoDictionary(Веса_по_группам, find_row.Item(Информация.쿗쾞), find_row.Item(Информация.쿗쾔))
                     End If
                 Next
                 Переменные.Add(Информация.쿔쾲, Информация.쿔쿸 + String.Join(Информация.쾗, Блок_1) + Информация.쿔퀃)
@@ -299,13 +298,13 @@ Namespace 쿦
                 Переменные.Add(Информация.쿔쿖, Информация.쿔쿢 + String.Join(Информация.쾗, Блок_4) + Информация.쿔퀃)
                 Переменные.Add(Информация.쿔쿯, String.Join(Информация.쿿쾤, Номера_накладных))
                 Переменные.Add(Информация.쿔쾗, Вес_1.ToString)
-                Переменные.Add(Информация.쿔쿋, 쾲.쿦(Веса_по_группам))
+                Переменные.Add(Информация.쿔쿋, GetDatafromDatabase.dictToString(Веса_по_группам))
                 '-----------------------------------------------------------------------------------------------------------------------
                 ' 08.09.2019 Унификация алгоритмов постановок запросов к БД на обновления, вставки и удаления (update-insert-delete)
                 '-----------------------------------------------------------------------------------------------------------------------
-                Запрос_1 = 쿳.쿦(Конфигурация(Информация.쿧쾮), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
-                Запрос_2 = 쿳.쿗(Информация.쿔쾪, row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
-                Запрос_3 = 쿳.쿦(Конфигурация(Информация.쿧쿂), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾮), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾪, row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿂), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
                 '
                 If Номера_накладных.Count <> 0 Then
                     ' The three requests above merge Переменные with Сборка_Листинг. Union drops
@@ -315,7 +314,7 @@ Namespace 쿦
                         ' An empty or missing first parameter sends nothing. The group is recorded
                         ' as rejected and logged with its identifier.
                         If Параметр_1.ToString.Length > 0 Then
-                            Результат = 쿖.쿦(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, Параметр_3.ToString)
+                            Результат = Почта.Отправить(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, Параметр_3.ToString)
                             Отправлено += 1
                             Dim Тип_файла As String = Информация.쿙
                             ' Any value other than Информация.쿒 counts as the other outcome for
@@ -326,25 +325,25 @@ Namespace 쿦
                             Else
                                 Тип_файла = Информация.쿔쿹
                             End If
-                            쿖.쿛.Add(쿳.쿦(Информация.쿔쾾 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, row.Value, Переменные))
+                            Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쾾 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, row.Value, Переменные))
                             ' Обновление набора строк
                             row.Value.Item(Информация.쿗쿪) = String.Join(Информация.쿿쾤, Номера_накладных)
-                            ' The representative row is overwritten with group totals before 퀀.쿦
+                            ' The representative row is overwritten with group totals before Запросы_листинга.Записать_отправку
                             ' stores it. For example, weights 1.5 and 2.5 are stored as "4".
                             row.Value.Item(Информация.쿗쾔) = Вес_1.ToString
                             row.Value.Item(Информация.쿗쿭) = Вес_2.ToString
-                            퀀.쿦(Информация.쿗쾮, row.Value, Результат)
+                            Запросы_листинга.Записать_отправку(Информация.쿗쾮, row.Value, Результат)
                         Else
                             ' При отсутствии значения направления отбраковываем такие накладные
-                            쿖.쿛.Add(쿳.쿦(Информация.쿔쿚, row.Value, Переменные))
+                            Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿚, row.Value, Переменные))
                             ' Фиксация в журнале событий сбоя заполнения накладной 06.02.2019
                             Запись_в_журнал(Информация.쿔쿷 + Идентификатор.ToString)
                         End If
                     End If
                     If (Второй_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾵 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쿲)) Then
-                        ' The second parameter must pass 쿯.쿗 after conversion by 쿯.쿦. Otherwise
+                        ' The second parameter must pass SMS_шлюз.Номер_верен after conversion by SMS_шлюз.Полный_номер. Otherwise
                         ' the group is recorded as rejected and logged.
-                        If 쿯.쿗(쿯.쿦(CStr(Параметр_2))) Then
+                        If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Параметр_2))) Then
                             Dim Тип_файла As String = Информация.쿙
                             If (Конфигурация(Информация.쿧쿋) = Информация.쿧쿨 Or Конфигурация(Информация.쿧쿋) = Информация.쿔쾸) Then
                                 ' Only the configured mode is lowercased. Информация.쿧쿨 and
@@ -352,28 +351,28 @@ Namespace 쿦
                                 Dim Режим As String = Конфигурация(Информация.쿧쾾).ToString.ToLower
                                 Select Case Режим
                                     Case Информация.쿧쿨
-                                        Результат = 쿯.쿦(CStr(쿯.쿦(CStr(Параметр_2))), Запрос_3)
+                                        Результат = SMS_шлюз.Отправить(CStr(SMS_шлюз.Полный_номер(CStr(Параметр_2))), Запрос_3)
                                         If Результат(0) = Информация.쿒 Then
                                             Тип_файла = Информация.쿔쾱
                                         Else
-                                            Тип_файла = Информация.쿔쾌 & 쿯.쿦(CObj(Результат(1))) & Информация.쿉
+                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
                                         End If
                                     Case Информация.쿔쾸
-                                        Результат = 쿙.쿦(CStr(쿙.쿦(CStr(Параметр_2))), Запрос_3)
+                                        Результат = SMS_шлюз_2.Отправить(CStr(SMS_шлюз_2.Полный_номер(CStr(Параметр_2))), Запрос_3)
                                         If Результат(0) = Информация.쿒 Then
                                             Тип_файла = Информация.쿔쾱
                                         Else
-                                            Тип_файла = Информация.쿔쾌 & 쿙.쿦(CObj(Результат(1))) & Информация.쿉
+                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз_2.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
                                         End If
                                 End Select
                             End If
                             If Конфигурация(Информация.쿧쿋) = Информация.쿧쾩 Then
-                                ' A new client is created, opened with 쿗 and closed with 쿿 for
+                                ' A new client is created, opened with Otwórz and closed with Zamknij for
                                 ' every group sent on this route.
-                                Dim Клиент As New 쾺(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
-                                Клиент.쿗()
-                                Dim Ответ As Object = Клиент.쿦(CStr(Параметр_2), Запрос_3)
-                                Клиент.쿿()
+                                Dim Клиент As New Tracker.Comunicator(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
+                                Клиент.Otwórz()
+                                Dim Ответ As Object = Клиент.Wyślij(CStr(Параметр_2), Запрос_3)
+                                Клиент.Zamknij()
                                 ' Ответ is late-bound. Only a value equal to True counts as
                                 ' success, and anything else produces the second result pair.
                                 If Ответ = True Then
@@ -384,15 +383,15 @@ Namespace 쿦
                                     Результат = New String() {Информация.쾧, Информация.쿙}
                                 End If
                             End If
-                            쿖.쿛.Add(쿳.쿦(Информация.쿔쿪 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, row.Value, Переменные))
+                            Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿪 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, row.Value, Переменные))
                             ' The same group totals are written back as on the first route, before
-                            ' 퀀.쿦 stores the result under Информация.쿧쿟.
+                            ' Запросы_листинга.Записать_отправку stores the result under Информация.쿧쿟.
                             row.Value.Item(Информация.쿗쿪) = String.Join(Информация.쿿쾤, Номера_накладных)
                             row.Value.Item(Информация.쿗쾔) = Вес_1.ToString
                             row.Value.Item(Информация.쿗쿭) = Вес_2.ToString
-                            퀀.쿦(Информация.쿧쿟, row.Value, Результат)
+                            Запросы_листинга.Записать_отправку(Информация.쿧쿟, row.Value, Результат)
                         Else
-                            쿖.쿛.Add(쿳.쿦(Информация.쿔쾚, row.Value, Переменные))
+                            Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쾚, row.Value, Переменные))
                             ' Фиксация в журнале событий сбоя доступности web-сервера и сетевого оборудования 06.02.2019
                             Запись_в_журнал(Информация.쿔쿞 + Идентификатор.ToString)
                         End If
@@ -440,33 +439,33 @@ Namespace 쿦
                         ' and otherwise. The last two differ only in templates and share the same
                         ' direction.
                         If GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) = 0 Then
-                            Запрос_1 = 쿳.쿦(Конфигурация(Информация.쿧쿪), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = 쿳.쿗(Информация.쿔쾮, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = 쿳.쿦(Конфигурация(Информация.쿧쾋), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿪), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾮, ДанныеСтроки, Сборка_Листинг)
+                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾋), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿧쿠
                         ElseIf GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) < 0 Then
-                            Запрос_1 = 쿳.쿦(Конфигурация(Информация.쿧쾚), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = 쿳.쿗(Информация.쿔쾻, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = 쿳.쿦(Конфигурация(Информация.쿧쾫), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾚), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾻, ДанныеСтроки, Сборка_Листинг)
+                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾫), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿧쿇
                         ElseIf GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) >= Integer.Parse(Конфигурация(Информация.쿧쿚)) Then
-                            Запрос_1 = 쿳.쿦(Конфигурация(Информация.쿧쿞), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = 쿳.쿗(Информация.쿔쾋, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = 쿳.쿦(Конфигурация(Информация.쿧쿬), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿞), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾋, ДанныеСтроки, Сборка_Листинг)
+                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿬), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿔쿿
                         Else
-                            Запрос_1 = 쿳.쿦(Конфигурация(Информация.쿧쾌), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = 쿳.쿗(Информация.쿔쾫, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = 쿳.쿦(Конфигурация(Информация.쿧쾻), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾌), ДанныеСтроки, Сборка_Листинг)
+                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾫, ДанныеСтроки, Сборка_Листинг)
+                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾻), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿔쿿
                         End If
                         If (Первый_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾳 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쿜)) Then
-                            ' When 쾗.쿦 returns True for this row and this route's key, the row is
+                            ' When Источник_данных.Уже_отправлено returns True for this row and this route's key, the row is
                             ' not sent and only a log line is written. The same key is used when
-                            ' 퀀.쿦 records a send.
-                            If Not 쾗.쿦(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿗쾮) Then
+                            ' Запросы_листинга.Записать_отправку records a send.
+                            If Not Источник_данных.Уже_отправлено(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿗쾮) Then
                                 If Параметр_1.ToString.Length > 0 Then
-                                    Результат = 쿖.쿦(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, CStr(Параметр_3))
+                                    Результат = Почта.Отправить(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, CStr(Параметр_3))
                                     Отправлено += 1
                                     Dim Тип_файла As String
                                     If Результат(0) = Информация.쿒 Then
@@ -475,11 +474,11 @@ Namespace 쿦
                                     Else
                                         Тип_файла = Информация.쿔쿹
                                     End If
-                                    쿖.쿛.Add(쿳.쿦(Информация.쿔쿬 + Направление + Информация.쿔쿂 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, ДанныеСтроки, Nothing))
-                                    퀀.쿦(Информация.쿗쾮, ДанныеСтроки, Результат)
+                                    Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿬 + Направление + Информация.쿔쿂 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, ДанныеСтроки, Nothing))
+                                    Запросы_листинга.Записать_отправку(Информация.쿗쾮, ДанныеСтроки, Результат)
                                 Else
                                     ' Фиксация в журнале событий сбоя заполнения накладной 06.02.2019
-                                    쿖.쿛.Add(쿳.쿦(Информация.쿔쿬 + Направление + Информация.쿔쾣, ДанныеСтроки, Nothing))
+                                    Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿬 + Направление + Информация.쿔쾣, ДанныеСтроки, Nothing))
                                     Запись_в_журнал(Информация.쿔쿷 + Идентификатор.ToString)
                                 End If
                             Else
@@ -488,34 +487,34 @@ Namespace 쿦
                         End If
                         If (Второй_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾳 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쿟)) Then
                             ' The second route checks its key Информация.쿧쿟, which is the same key
-                            ' 퀀.쿦 records below.
-                            If Not 쾗.쿦(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿧쿟) Then
-                                If 쿯.쿗(쿯.쿦(CStr(Параметр_2))) Then
+                            ' Запросы_листинга.Записать_отправку records below.
+                            If Not Источник_данных.Уже_отправлено(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿧쿟) Then
+                                If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Параметр_2))) Then
                                     Dim Тип_файла As String = Информация.쿙
                                     If (Конфигурация(Информация.쿧쿋) = Информация.쿧쿨 Or Конфигурация(Информация.쿧쿋) = Информация.쿔쾸) Then
                                         Dim Режим As String = Конфигурация(Информация.쿧쾾).ToString.ToLower
                                         Select Case Режим
                                             Case Информация.쿧쿨
-                                                Результат = 쿯.쿦(CStr(쿯.쿦(CStr(Параметр_2))), Запрос_3)
+                                                Результат = SMS_шлюз.Отправить(CStr(SMS_шлюз.Полный_номер(CStr(Параметр_2))), Запрос_3)
                                                 If Результат(0) = Информация.쿒 Then
                                                     Тип_файла = Информация.쿔쾱
                                                 Else
-                                                    Тип_файла = Информация.쿔쾌 & 쿯.쿦(CObj(Результат(1))) & Информация.쿉
+                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
                                                 End If
                                             Case Информация.쿔쾸
-                                                Результат = 쿙.쿦(CStr(쿙.쿦(CStr(Параметр_2))), Запрос_3)
+                                                Результат = SMS_шлюз_2.Отправить(CStr(SMS_шлюз_2.Полный_номер(CStr(Параметр_2))), Запрос_3)
                                                 If Результат(0) = Информация.쿒 Then
                                                     Тип_файла = Информация.쿔쾱
                                                 Else
-                                                    Тип_файла = Информация.쿔쾌 & 쿙.쿦(CObj(Результат(1))) & Информация.쿉
+                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз_2.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
                                                 End If
                                         End Select
                                     End If
                                     If Конфигурация(Информация.쿧쿋) = Информация.쿧쾩 Then
-                                        Dim Клиент As New 쾺(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
-                                        Клиент.쿗()
-                                        Dim Ответ As Object = Клиент.쿦(CStr(Параметр_2), Запрос_3)
-                                        Клиент.쿿()
+                                        Dim Клиент As New Tracker.Comunicator(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
+                                        Клиент.Otwórz()
+                                        Dim Ответ As Object = Клиент.Wyślij(CStr(Параметр_2), Запрос_3)
+                                        Клиент.Zamknij()
                                         If Ответ = True Then
                                             Тип_файла = Информация.쿔쾱
                                             Результат = New String() {Информация.쿒, Информация.쿙}
@@ -524,11 +523,11 @@ Namespace 쿦
                                             Результат = New String() {Информация.쾧, Информация.쿙}
                                         End If
                                     End If
-                                    쿖.쿛.Add(쿳.쿦(Информация.쿔쿻 + Направление + Информация.쿔쾔 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, ДанныеСтроки, Nothing))
-                                    퀀.쿦(Информация.쿧쿟, ДанныеСтроки, Результат)
+                                    Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿻 + Направление + Информация.쿔쾔 + Результат(0).ToLower + Информация.쿔쾨 + Тип_файла + Информация.쿔쾤, ДанныеСтроки, Nothing))
+                                    Запросы_листинга.Записать_отправку(Информация.쿧쿟, ДанныеСтроки, Результат)
                                 Else
                                     ' Фиксация в журнале событий сбоя доступности web-сервера и сетевого оборудования 06.02.2019
-                                    쿖.쿛.Add(쿳.쿦(Информация.쿔쿻 + Направление + Информация.쿔쿀, ДанныеСтроки, Nothing))
+                                    Почта.Строки_вывода.Add(Шаблоны.Заполнить(Информация.쿔쿻 + Направление + Информация.쿔쿀, ДанныеСтроки, Nothing))
                                     Запись_в_журнал(Информация.쿔쿞 + Идентификатор.ToString)
                                 End If
                             Else
@@ -545,7 +544,7 @@ Namespace 쿦
             ' The file is opened and closed on every message, so no handle stays open between
             ' calls. It is created if missing. Time, date and message are passed in that order to
             ' the format in Информация.쿔쿭.
-            Using Журнал As StreamWriter = File.AppendText(Работа_с_БД.쿆 + Информация.쿧퀀)
+            Using Журнал As StreamWriter = File.AppendText(Работа_с_БД.Папка_конфигурации + Информация.쿧퀀)
                 Журнал.WriteLine(Информация.쿔쿭, DateTime.Now.ToLongTimeString, DateTime.Now.ToLongDateString, Сообщение)
             End Using
         End Sub
@@ -553,7 +552,7 @@ Namespace 쿦
         ' Очистка журнала событий при превышении количества строк в файле 21.02.2020
         Sub Очистка_журнала()
             ' Called once per send run, after the final log line, so the file exists by then.
-            Dim Журнал_Событий As String = Работа_с_БД.쿆 + Информация.쿧퀀
+            Dim Журнал_Событий As String = Работа_с_БД.Папка_конфигурации + Информация.쿧퀀
             Dim length As Integer = File.ReadAllLines(Журнал_Событий).Length
             ' Keeps the newest 1000 lines. For example, 1250 lines lose the first 250. Up to 1000
             ' lines, the file is left unchanged.

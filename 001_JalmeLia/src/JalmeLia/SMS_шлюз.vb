@@ -1,12 +1,12 @@
 Imports System.Web
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
     ''' Listing-query variables ("{key}" of a configuration key), and the first HTTP SMS gateway (settings SmsUrl,
     ''' SmsUser, SmsPassword, SmsSender; the request of 002's SmsHelper.SendSms, GET SmsUrl/send?username=...; reply
     ''' "OK:id:parts" or "ERR:code" split on ":"). Phone numbers are checked and written as Tracker.Comunicator does for the modem.
     ''' </summary>
-    Module 쿯
-        Function 쿦(Запросы As List(Of String)) As Dictionary(Of String, String)
+    Module SMS_шлюз
+        Function Заменить_переменные(Запросы As List(Of String)) As Dictionary(Of String, String)
             Dim Изменения As New Dictionary(Of String, String)
             For Each Запрос As String In Запросы
                 Dim Новый As String = Запрос
@@ -18,20 +18,20 @@ Namespace 쿦
             Return Изменения
         End Function
 
-        Function 쿦(Номер As String) As String
+        Function Полный_номер(Номер As String) As String
             Return CStr(Tracker.Comunicator.NumerCalaLista(Номер))
         End Function
 
-        Function 쿗(Номер As String) As Boolean
+        Function Номер_верен(Номер As String) As Boolean
             Return CBool(Tracker.Comunicator.PoprawnyNumer(Номер))
         End Function
 
-        Function 쿦(Номер As String, Текст As String) As String()
+        Function Отправить(Номер As String, Текст As String) As String()
             Return Отправить(Номер, Текст, False)
         End Function
 
         ''' <summary>The gateway's error code is its description.</summary>
-        Function 쿦(Код As Object) As String
+        Function Описание_ошибки(Код As Object) As String
             Return CStr(Код)
         End Function
 

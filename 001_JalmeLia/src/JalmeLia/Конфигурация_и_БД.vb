@@ -1,13 +1,13 @@
 Imports System.IO
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
-    ''' Configuration and database work of the console runner. 쿦(pattern) loads the first "*pattern*.ini" file of the
+    ''' Configuration and database work of the console runner. Загрузить_конфигурацию(pattern) loads the first "*pattern*.ini" file of the
     ''' working folder (lines "key=value"; lines starting with ";" are comments) into Главный_модуль.Конфигурация.
     ''' Its folder holds the log, the output file, the body templates and the listing-queries file (same name, ".sql").
     ''' </summary>
-    Public Class 쿋
-        Public 쿌 As String = ""
-        Public 쿆 As String = ""
+    Public Class Конфигурация_и_БД
+        Public Имя_конфигурации As String = ""
+        Public Папка_конфигурации As String = ""
         Public Файл_запросов As String = ""
 
         ''' <summary>The sender address of the configuration, reported with errors (UserChoose.Context.UserEmail).</summary>
@@ -17,7 +17,7 @@ Namespace 쿦
             End Get
         End Property
 
-        Public Function 쿦(Паттерн As String) As Boolean
+        Public Function Загрузить_конфигурацию(Паттерн As String) As Boolean
             Dim Файлы As String() = Directory.GetFiles(Environment.CurrentDirectory, "*" & Паттерн & "*.ini")
             If Файлы.Length = 0 Then Return False
             Array.Sort(Файлы)
@@ -26,14 +26,14 @@ Namespace 쿦
                 Dim Позиция As Integer = Строка.IndexOf("="c)
                 If Позиция > 0 AndAlso Not Строка.StartsWith(";") Then Конфигурация(Строка.Substring(0, Позиция).Trim) = Строка.Substring(Позиция + 1).Trim
             Next
-            쿌 = Path.GetFileName(Файлы(0))
-            쿆 = Path.GetDirectoryName(Файлы(0)) & Path.DirectorySeparatorChar
+            Имя_конфигурации = Path.GetFileName(Файлы(0))
+            Папка_конфигурации = Path.GetDirectoryName(Файлы(0)) & Path.DirectorySeparatorChar
             Файл_запросов = Path.ChangeExtension(Файлы(0), ".sql")
             Return True
         End Function
 
         ''' <summary>Integrity test of the database: connects and creates the send history table when it is missing.</summary>
-        Public Sub 쿦()
+        Public Sub Проверить_БД()
             Выполнить("IF OBJECT_ID('SendLog') IS NULL CREATE TABLE SendLog (Number nvarchar(400), Route nvarchar(20), Status nvarchar(50), Info nvarchar(400), Amount float, Amount2 float, SentAt datetime, Host nvarchar(100), Delay int)")
         End Sub
 

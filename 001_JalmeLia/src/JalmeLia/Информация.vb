@@ -1,7 +1,7 @@
 ' String holder of the console runner: the members Главный_модуль reads, each value worked out from its use there.
-Namespace 쿦
+Namespace JalmeLia
     Module Информация
-        ' Empty value (also the failure value of 쾲.쿦() = Syntax.RegistryDefaultReturn)
+        ' Empty value (also the failure value of GetDatafromDatabase.GetFirmCredentials() = Syntax.RegistryDefaultReturn)
         Public Const 쿙 As String = ""
         ' Version and usage
         Public Const 쿧쾰 As String = "Version "
@@ -147,7 +147,7 @@ Namespace 쿦
         Public Const 쿔쿹 As String = "not sent"
         Public Const 쿔쾌 As String = "error "
         Public Const 쿉 As String = ""
-        ' Output lines (filled from the row by 쿳.쿦)
+        ' Output lines (filled from the row by Шаблоны.Заполнить)
         Public Const 쿔쿬 As String = "{Number};email;"
         Public Const 쿔쿂 As String = ";"
         Public Const 쿔쿻 As String = "{Number};sms;"

@@ -3,17 +3,17 @@
 Module UserChoose
     Public ReadOnly Property ConnectionData As Dictionary(Of String, String)
         Get
-            Return Global.쿦.Главный_модуль.Конфигурация
+            Return Global.JalmeLia.Главный_модуль.Конфигурация
         End Get
     End Property
 
-    Public ReadOnly Property Context As Global.쿦.쿋
+    Public ReadOnly Property Context As Global.JalmeLia.Конфигурация_и_БД
         Get
-            Return Global.쿦.Главный_модуль.Работа_с_БД
+            Return Global.JalmeLia.Главный_модуль.Работа_с_БД
         End Get
     End Property
 
     Public Sub Logger(Сообщение As String)
-        Global.쿦.Главный_модуль.Запись_в_журнал(Сообщение)
+        Global.JalmeLia.Главный_модуль.Запись_в_журнал(Сообщение)
     End Sub
 End Module

@@ -1,11 +1,11 @@
 Imports System.IO
-Namespace 쿦
+Namespace JalmeLia
     ''' <summary>
     ''' Template filling: every "{column}" takes the row's value, every "{name}" of the variables its value; other
-    ''' text stays. 쿗 fills a body template file of the configuration folder.
+    ''' text stays. Заполнить_файл fills a body template file of the configuration folder.
     ''' </summary>
-    Module 쿳
-        Function 쿦(Шаблон As String, Строка As DataRow, Переменные As Dictionary(Of String, String)) As String
+    Module Шаблоны
+        Function Заполнить(Шаблон As String, Строка As DataRow, Переменные As Dictionary(Of String, String)) As String
             For Each Столбец As DataColumn In Строка.Table.Columns
                 Шаблон = Шаблон.Replace("{" & Столбец.ColumnName & "}", Строка(Столбец).ToString)
             Next
@@ -17,8 +17,8 @@ Namespace 쿦
             Return Шаблон
         End Function
 
-        Function 쿗(Имя As String, Строка As DataRow, Переменные As Dictionary(Of String, String)) As String
-            Return 쿦(File.ReadAllText(Работа_с_БД.쿆 + Имя), Строка, Переменные)
+        Function Заполнить_файл(Имя As String, Строка As DataRow, Переменные As Dictionary(Of String, String)) As String
+            Return Заполнить(File.ReadAllText(Работа_с_БД.Папка_конфигурации + Имя), Строка, Переменные)
         End Function
     End Module
 End Namespace
