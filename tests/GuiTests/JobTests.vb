@@ -57,7 +57,7 @@ Public Class JobTests
         Assert.Equal("PL Stand-in", device.GSMOperator)
         Dim locked As New 뎡("/tmp/jalmelia-modem-pin", "1234", "", 5000)
         Assert.True(locked.덡())
-        Assert.EndsWith(Tracker.ATKomendy.Aok, Assert.Single(Windows(Sub() locked.덻())))
+        Assert.EndsWith(Tracker.ATKomendy.Aok, Assert.Single(Windows(Sub() locked.Testuj())))
     End Sub
 
     <Fact>

@@ -7,7 +7,7 @@ Namespace 덒
 Public Class ArticleData
 
     Function Article(Optional mode As Int32 = 0, Optional filter As Object = Nothing)
-        Dim connString = 덣.덒()
+        Dim connString = JalmeLia.Connections.EntityConnection()
         Dim query As String = a.o.뎋()
         Dim table As New DataTable
         Dim connection As SqlConnection
@@ -176,7 +176,7 @@ Public Class ArticleData
     Function Article(id As Int32, text As String)
 
 
-        Dim connString = 덣.덒()
+        Dim connString = JalmeLia.Connections.EntityConnection()
         Dim command As SqlCommand
 
         Using myConnection = New SqlConnection(connString)
@@ -227,7 +227,7 @@ Public Class ArticleData
     Function ArticleVariant(id As Int32, text As String)
 
 
-        Dim connString = 덣.덒()
+        Dim connString = JalmeLia.Connections.EntityConnection()
         Dim command As SqlCommand
 
         Using myConnection = New SqlConnection(connString)
@@ -279,7 +279,7 @@ Public Class ArticleData
 
     Function ArticleLinked(id As Int32, text As String)
 
-        Dim connString = 덣.덒
+        Dim connString = JalmeLia.Connections.EntityConnection
         Dim myConnection As New SqlConnection(connString)
         Dim command As SqlCommand = myConnection.CreateCommand
         command.CommandText = a.o.돉덲 & id

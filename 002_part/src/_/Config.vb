@@ -37,7 +37,7 @@ Public Class Config
 	Private Sub selSmsSender_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles selSmsSender.DropDown
 		' Setting the data source replaces the list and its text, so the typed sender is restored
 		' if the fetched list still contains it.
-		Dim DropDown As String = Me.selSmsSender.Text : Me.selSmsSender.DataSource = 뎱.덒(Me.txtSmsUsername.Text, Me.txtSmsPassword.Text, Me.txtApiURL.Text)
+		Dim DropDown As String = Me.selSmsSender.Text : Me.selSmsSender.DataSource = SmsHelper.GetSenderNames(Me.txtSmsUsername.Text, Me.txtSmsPassword.Text, Me.txtApiURL.Text)
 		If Me.selSmsSender.Items.Contains(DropDown) Then Me.selSmsSender.Text = DropDown
 	End Sub
 

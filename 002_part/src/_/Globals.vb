@@ -1,6 +1,6 @@
 Namespace JalmeLia_Config
 ''' <summary>
-''' Names other files use for module 덛 (Globals, AppGlobals, VariableGlobal, Api) and for 덣 (SQLConn):
+''' Names other files use for module 덛 (Globals, AppGlobals, VariableGlobal, Api) and for JalmeLia.Connections (SQLConn):
 ''' each member forwards to its counterpart there.
 ''' </summary>
 Public Class Globals
@@ -83,7 +83,7 @@ End Class
 
 Public Class SQLConn
     Public Shared Function strConnString() As String
-        Return 덣.덒()
+        Return JalmeLia.Connections.EntityConnection()
     End Function
 End Class
 

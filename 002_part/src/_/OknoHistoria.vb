@@ -50,7 +50,7 @@ Public Class OknoHistoria
     ''' <summary>Shows the sends the console runner recorded (its SendLog table) in the database of the settings.</summary>
     Private Sub OknoHistoria_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            Using adapter As New SqlClient.SqlDataAdapter("SELECT SentAt AS [Data], Route AS Typ, CASE WHEN Status = @ok THEN @sent ELSE Status END AS Status, Delay AS [Opóźnienie], Amount AS [Wartość], Amount2 AS [Wartość wyj.], Host AS Stanowisko FROM SendLog ORDER BY SentAt DESC", 덣.덒())
+            Using adapter As New SqlClient.SqlDataAdapter("SELECT SentAt AS [Data], Route AS Typ, CASE WHEN Status = @ok THEN @sent ELSE Status END AS Status, Delay AS [Opóźnienie], Amount AS [Wartość], Amount2 AS [Wartość wyj.], Host AS Stanowisko FROM SendLog ORDER BY SentAt DESC", JalmeLia.Connections.EntityConnection())
                 adapter.SelectCommand.Parameters.AddWithValue("@ok", a.o.덙())
                 adapter.SelectCommand.Parameters.AddWithValue("@sent", "Wysłana")
                 Dim table As New DataTable

@@ -256,7 +256,7 @@ Module 덛
 
     Public Function 덒(host As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨뎷()
-        Dim connString As String = 덣.덒(host, database, guid, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, integrated)
         Dim sqlCommand As SqlCommand
         Dim connection As SqlConnection = Nothing
         Dim reader As SqlDataReader = Nothing
@@ -290,7 +290,7 @@ Module 덛
         Dim value As Boolean = False
 
         Try
-            Dim connString As String = 덣.덒(host, database, guid, integrated)
+            Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, integrated)
             Dim connection As New SqlConnection(connString)
             Dim sqlCommand As SqlCommand
             connection.Open()
@@ -311,7 +311,7 @@ Module 덛
         Dim holder As String = a.o.덨덖()
         Dim tables As New List(Of String)
         Try
-            Dim connString As String = 덣.덒(host, database, guid, integrated)
+            Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, integrated)
             Dim connection As SqlConnection
             Dim sqlCommand As SqlCommand
             뎮덿 = True
@@ -369,7 +369,7 @@ Module 덛
 
     Public Function 뎍(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨덹()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         Dim connection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
@@ -406,7 +406,7 @@ Module 덛
 
     Public Function 뎮(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨뎊()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         Dim connection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
@@ -435,7 +435,7 @@ Module 덛
 
     Public Function 덷(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨덵()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         뎮뎝.Clear()
         뎮덛.Clear()
         Dim connection As SqlConnection
@@ -494,7 +494,7 @@ Module 덛
     End Function
     Public Function 덡(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨돇()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         Dim connection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
@@ -524,7 +524,7 @@ Module 덛
 
     Public Function 덻(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨뎂()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         Dim connection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
@@ -554,7 +554,7 @@ Module 덛
 
     Public Function 돉(host As String, tableName As String, database As String, guid As String, integrated As Boolean)
         Dim query As String = a.o.덨덮() & 덡() & a.o.덨뎲()
-        Dim connString As String = 덣.덒(host, database, guid, tableName, integrated)
+        Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, tableName, integrated)
         Dim connection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
@@ -584,7 +584,7 @@ Module 덛
     Public Function 덡()
         Dim count As Integer = 0
         Dim query As String = a.o.덨덬()
-        Dim connString As String = 덣.덒()
+        Dim connString As String = JalmeLia.Connections.EntityConnection()
         Dim connection As SqlConnection = Nothing
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader = Nothing

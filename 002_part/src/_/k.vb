@@ -60,7 +60,7 @@ Public Class k
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
         Cursor = Cursors.WaitCursor
         Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
-        modem.덻()
+        modem.Testuj()
         Cursor = Cursors.Arrow
     End Sub
 
@@ -78,17 +78,17 @@ Public Class k
             Cursor = Cursors.WaitCursor
             Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
             If modem.덡() Then
-                lblManufacturerText.Text = modem.뎍돋
+                lblManufacturerText.Text = modem.IMEI
                 lblIMEIText.Text = modem.뎍뎓
-                lblModelText.Text = modem.뎍뎄
+                lblModelText.Text = modem.NrModemu
                 lblNumberText.Text = If(modem.뎍뎎 Is a.o.뎋(), a.o.덷뎷(), modem.뎍뎎)
-                lblPINText.Text = If(modem.뎍뎀, a.o.덷뎏(), a.o.덷뎢())
+                lblPINText.Text = If(modem.PinPróby, a.o.덷뎏(), a.o.덷뎢())
                 lblSMSCenterText.Text = If(modem.뎍독 Is a.o.뎋(), a.o.덷뎷(), modem.뎍독)
                 lblSNtext.Text = modem.뎍덑
                 Dim signalQuality As Integer
                 ' TryParse leaves 0 when the reply is not a number, so an unreadable reply gets
                 ' the same text as 0 and 99.
-                Integer.TryParse(modem.뎍덣, signalQuality)
+                Integer.TryParse(modem.Sygnał, signalQuality)
                 ' Values 1 and 31 to 98 match no band and leave the label as cleared above.
                 If signalQuality = 99 Or signalQuality = 0 Then lblCSQText.Text = a.o.덷덖()
                 If signalQuality >= 2 And signalQuality <= 9 Then lblCSQText.Text = a.o.덷뎈()
@@ -114,7 +114,7 @@ Public Class k
     Private Sub btnScanPorts_Click(sender As Object, e As EventArgs) Handles btnScanPorts.Click
         If MsgBox(a.o.덷뎅(), vbQuestion + vbYesNo) = vbYes Then
             Cursor = Cursors.WaitCursor
-            MsgBox(뎡.뎍(), vbInformation)
+            MsgBox(Tracker.Comunicator.ListaModemów(), vbInformation)
             Cursor = Cursors.Default
         End If
     End Sub

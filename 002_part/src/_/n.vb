@@ -256,7 +256,7 @@ Partial Public Class n
     Friend WithEvents ButtonMaximize As Windows.Forms.Button
     Friend WithEvents ButtonMinimize As Windows.Forms.Button
     Friend WithEvents ButtonClose As Windows.Forms.Button
-    Friend WithEvents StatusBar As 덟
+    Friend WithEvents StatusBar As FormStatusBar
     Friend WithEvents selContactSource As Windows.Forms.ComboBox
     Friend WithEvents Label35 As Windows.Forms.Label
 

@@ -1,14 +1,10 @@
 Namespace 덒
-''' <summary>The status bar at the foot of a window, under the three names the forms give it.</summary>
-Public Class 덟
+''' <summary>The status bar at the foot of a window, under the two names the forms give it.</summary>
+Public Class FormStatusBar
     Inherits Label
 End Class
 
 Public Class StatusFooter
-    Inherits 덟
-End Class
-
-Public Class FormStatusBar
-    Inherits 덟
+    Inherits FormStatusBar
 End Class
 End Namespace

@@ -1,8 +1,8 @@
 Namespace 덒
 ''' <summary>
 ''' The settings store behind 덛.뎮뎤: New loads the settings file (덛.뎮뎜.뎮돍), 덒(Boolean) writes it
-''' back. The Shared 덒 overloads build SQL Server connection strings (JalmeLia.Connections, linked from
-''' the console part), the no-argument one from the saved database settings.
+''' back. The saved database settings give JalmeLia.Connections (linked from the console part) its
+''' connection string.
 ''' </summary>
 Public Class 덣
 
@@ -32,18 +32,6 @@ Public Class 덣
         Next
         file.Save(덛.뎮뎜.뎮돍)
         Return True
-    End Function
-
-    Public Shared Function 덒() As String
-        Return JalmeLia.Connections.EntityConnection()
-    End Function
-
-    Public Shared Function 덒(server As String, userName As String, password As String, integratedSecurity As Boolean) As String
-        Return JalmeLia.Connections.EntityConnection(server, userName, password, integratedSecurity)
-    End Function
-
-    Public Shared Function 덒(server As String, userName As String, password As String, database As String, integratedSecurity As Boolean) As String
-        Return JalmeLia.Connections.EntityConnection(server, userName, password, database, integratedSecurity)
     End Function
 End Class
 End Namespace

@@ -1,8 +1,8 @@
 Namespace 덒
 ''' <summary>
-''' The GSM modem as the modem settings window (k) uses it: Tracker.Comunicator under k's names, with
-''' the four values k shows that Comunicator's diagnosis does not read (IMEI, own number, SMS centre,
-''' serial number).
+''' The GSM modem as the modem settings window (k) uses it: Tracker.Comunicator with the four
+''' values k shows that Comunicator's diagnosis does not read (IMEI, own number,
+''' SMS centre, serial number).
 ''' </summary>
 Public Class 뎡
     Inherits Tracker.Comunicator
@@ -14,14 +14,6 @@ Public Class 뎡
 
     Public Sub New(port As String, pin As String, smsc As String, timeout As Integer)
         MyBase.New(port, pin, smsc, timeout)
-    End Sub
-
-    Public Shared Function 뎍() As Object
-        Return ListaModemów()
-    End Function
-
-    Public Sub 덻()
-        Testuj()
     End Sub
 
     Public Function 덡() As Boolean
@@ -37,39 +29,6 @@ Public Class 뎡
         End Try
         Zamknij()
         Return True
-    End Function
-
-    Public ReadOnly Property 뎍돋 As String
-        Get
-            Return IMEI
-        End Get
-    End Property
-
-    Public ReadOnly Property 뎍뎄 As String
-        Get
-            Return NrModemu
-        End Get
-    End Property
-
-    Public ReadOnly Property 뎍덣 As String
-        Get
-            Return Sygnał
-        End Get
-    End Property
-
-    Public ReadOnly Property 뎍뎀 As Boolean
-        Get
-            Return PinPróby
-        End Get
-    End Property
-End Class
-
-''' <summary>SmsHelper under the name the SMS settings window (Config) uses: 덒 lists the sender names.</summary>
-Public Class 뎱
-    Inherits SmsHelper
-
-    Public Shared Function 덒(user As String, password As String, baseUrl As String) As Object
-        Return GetSenderNames(user, password, baseUrl)
     End Function
 End Class
 End Namespace
