@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports 덒
 
 ''' <summary>
-''' The jobs behind the dialogs and module 덛, run against the stand-ins on this machine: SMS gateway,
+''' The jobs behind the dialogs and module Tools, run against the stand-ins on this machine: SMS gateway,
 ''' support and error endpoints and SMTP sink (127.0.0.1:8085/2525), GSM modem (/tmp/jalmelia-modem),
 ''' SQL Server (127.0.0.1:1433, sa).
 ''' </summary>
@@ -16,7 +16,7 @@ Public Class JobTests
 
     Private Shared Sub SmsAccount()
         For Each pair In {(doc.Text.API, "http://127.0.0.1:8085/sms"), (doc.Text.계정아이디, "jan"), (doc.Text.계정비밀번호, "tajne"), (doc.Text.SMS발송사, "FIRMA")}
-            덛.뎮뎤(pair.Item1) = pair.Item2
+            Tools.Settings(pair.Item1) = pair.Item2
         Next
     End Sub
 
@@ -41,7 +41,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub ModemTestAndDiscoverReadTheModem()
-        Using form As New k
+        Using form As New KonfiguracjaModemu
             form.Show()
             form.selCOMM.Text = Modem
             form.txtPIN.Text = "1234"
@@ -52,17 +52,17 @@ Public Class JobTests
             Assert.NotEqual("", form.lblIMEIText.Text)
             Assert.NotEqual("", form.lblCSQText.Text)
         End Using
-        Dim device As New 뎡(Modem, "1234", "", 5000)
-        Assert.True(device.덡())
+        Dim device As New ModemGSM(Modem, "1234", "", 5000)
+        Assert.True(device.Rozpoznaj())
         Assert.Equal("PL Stand-in", device.GSMOperator)
-        Dim locked As New 뎡("/tmp/jalmelia-modem-pin", "1234", "", 5000)
-        Assert.True(locked.덡())
+        Dim locked As New ModemGSM("/tmp/jalmelia-modem-pin", "1234", "", 5000)
+        Assert.True(locked.Rozpoznaj())
         Assert.EndsWith(Tracker.ATKomendy.Aok, Assert.Single(Windows(Sub() locked.Testuj())))
     End Sub
 
     <Fact>
     Public Sub PortScanReportsItsResult()
-        Using form As New k
+        Using form As New KonfiguracjaModemu
             form.Show()
             Dim shown = Windows(Sub() form.btnScanPorts.PerformClick())
             Assert.Contains(shown, Function(w) w.Contains("/dev/ttyUSB9" & Tracker.SeparatorPortu))
@@ -74,9 +74,9 @@ Public Class JobTests
     <InlineData(True)>
     Public Sub SupportRequestIsPostedAndGivesBackTheMainWindow(withServiceData As Boolean)
         Database()
-        덛.뎮("wpis dziennika")
-        덛.뎮돀.덒(False)
-        File.WriteAllText(덛.뎮뎜.뎮뎱, "licencja")
+        Tools.Log("wpis dziennika")
+        Tools.Store.Save(False)
+        File.WriteAllText(Tools.Paths.LicenceFile, "licencja")
         Dim folder = Path.Combine(Standins, "web", "support")
         Dim before = If(Directory.Exists(folder), Directory.GetDirectories(folder), {})
         Using main = Global.My.Forms.MainForm
@@ -100,17 +100,17 @@ Public Class JobTests
 
     <Fact>
     Public Sub LogIsWrittenTrimmedAndCleared()
-        Dim log = 덛.뎮뎜.뎮독 & a.o.덨뎒()
+        Dim log = Tools.Paths.DataFolder & a.o.덨뎒()
         File.Delete(log)
-        Assert.Equal("", 덛.덒(log, 1000))
+        Assert.Equal("", Tools.ReadLog(log, 1000))
         For i = 1 To 1001
-            덛.뎮("wpis " & i)
+            Tools.Log("wpis " & i)
         Next
-        Dim kept As String() = 덛.덒(log, 1000).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim kept As String() = Tools.ReadLog(log, 1000).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(60, kept.Length)
         Assert.EndsWith("wpis 942", kept.First())
         Assert.EndsWith("wpis 1001", kept.Last())
-        덛.덷(log)
+        Tools.ClearLog(log)
         Assert.Equal("", File.ReadAllText(log))
     End Sub
 
@@ -120,7 +120,7 @@ Public Class JobTests
             main.Show()
             main.dgvMain.Rows.Add(False, "1", "FV/1")
             main.dgvMain.Rows.Add(False, "2", "FV/2")
-            Dim file = 덛.뎮뎜.뎮독 & "eksport.xls"
+            Dim file = Tools.Paths.DataFolder & "eksport.xls"
             Windows(Sub() main.M_PrintList.PerformClick(), use:=Sub(f)
                                                                    f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                                                                    DirectCast(f.AcceptButton, Button).PerformClick()
@@ -136,18 +136,18 @@ Public Class JobTests
     <Fact>
     Public Sub DatabaseListsComeFromServer()
         Database()
-        Assert.NotEqual("", 덛.덒("127.0.0.1", "sa", "JalmeLia1", False))
-        Dim stores As DataTable = 덛.뎍("127.0.0.1", "JalmeLia", "sa", "JalmeLia1", False)
+        Assert.NotEqual("", Tools.덒("127.0.0.1", "sa", "JalmeLia1", False))
+        Dim stores As DataTable = Tools.뎍("127.0.0.1", "JalmeLia", "sa", "JalmeLia1", False)
         Assert.Contains("Magazyn główny", stores.Rows.Cast(Of DataRow).Select(Function(r) r(1).ToString))
     End Sub
 
     <Fact>
     Public Sub ArticleTextIsUpdatedAndQueried()
         Database()
-        덛.뎮뎤(a.o.독()) = "True"
-        덛.뎮뎤(a.o.덻덳()) = "1"
-        덛.뎮뎤(a.o.덻돌()) = "100"
-        덛.뎮뎤(a.o.덻뎭()) = "101"
+        Tools.Settings(a.o.독()) = "True"
+        Tools.Settings(a.o.덻덳()) = "1"
+        Tools.Settings(a.o.덻돌()) = "100"
+        Tools.Settings(a.o.덻뎭()) = "101"
         Dim text = "Ryza 'Premium' " & Date.Now.Ticks
         Assert.True(New ArticleData().Article(1, text))
         Assert.True(New ArticleData().ArticleVariant(1, text))
@@ -160,9 +160,9 @@ Public Class JobTests
     Public Sub ReportIsReadForBranch()
         Database()
         For Each key In {Strings.NAZWAPLACOWKI, Strings.PLACOWKA, Strings.KASA}
-            덛.뎮뎤(key) = "1"
+            Tools.Settings(key) = "1"
         Next
-        덛.뎮뎤(Strings.NAZWAMAG) = "True"
+        Tools.Settings(Strings.NAZWAMAG) = "True"
         Dim report = New Classes.DBMSSQLServer().GetReport(#2026-12-01#, #2026-12-31#, Strings.SortOption1())
         Assert.Equal(2, report.Rows.Count)
     End Sub

@@ -15,16 +15,16 @@ Friend Module Ui
 
     Friend Sub FreshData()
         Directory.CreateDirectory(folder)
-        덛.뎮뎜.뎮독 = folder
-        File.Delete(덛.뎮뎜.뎮돍)
-        덛.뎮뎤.Clear()
-        덛.뎮돀 = New 덣()
+        Tools.Paths.DataFolder = folder
+        File.Delete(Tools.Paths.SettingsFile)
+        Tools.Settings.Clear()
+        Tools.Store = New SettingsStore()
     End Sub
 
     ''' <summary>The program's database settings: the SQL Server stand-in's JalmeLia database.</summary>
     Friend Sub Database()
         For Each pair In {(a.o.덻더(), "127.0.0.1"), (a.o.덻덥(), "sa"), (a.o.돉뎘(), "JalmeLia1"), (a.o.덻덿(), "JalmeLia"), (a.o.덻덝(), "False")}
-            덛.뎮뎤(pair.Item1) = pair.Item2
+            Tools.Settings(pair.Item1) = pair.Item2
         Next
     End Sub
 

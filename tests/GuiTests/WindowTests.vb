@@ -38,7 +38,7 @@ Public Class WindowTests
             For Each button In {main.b_Settings, main.b_Help, main.b_About, main.b_History, main.b_Logout}
                 opened.AddRange(Windows(Sub() button.PerformClick()))
             Next
-            For Each dialog In {"Config|", "k|", "InfoHelp|", "OknoHistoria|", "뎛|", "LicenseForm|", "Form_RequestSupport|", "Login|", "User_Login|", "Nastaveni_Sloupce|"}
+            For Each dialog In {"Config|", "KonfiguracjaModemu|", "InfoHelp|", "OknoHistoria|", "Aktualizacja|", "LicenseForm|", "Form_RequestSupport|", "Login|", "User_Login|", "Nastaveni_Sloupce|"}
                 Assert.Contains(opened, Function(w) w.StartsWith(dialog))
             Next
         End Using
@@ -54,8 +54,8 @@ Public Class WindowTests
             form.selSmsSender.Text = "FIRMA"
             form.btnSave.PerformClick()
         End Using
-        덛.뎮뎤.Clear()
-        덛.뎮돀 = New 덣()
+        Tools.Settings.Clear()
+        Tools.Store = New SettingsStore()
         Using form As New Config
             form.Show()
             Assert.Equal({"http://127.0.0.1:8085/sms", "jan", "tajne", "FIRMA"}, {form.txtApiURL.Text, form.txtSmsUsername.Text, form.txtSmsPassword.Text, form.selSmsSender.Text})
@@ -64,16 +64,16 @@ Public Class WindowTests
 
     <Fact>
     Public Sub ModemSettingsAreSavedAndRestored()
-        Using form As New k
+        Using form As New KonfiguracjaModemu
             form.Show()
             form.selCOMM.Text = "/tmp/jalmelia-modem"
             form.txtPIN.Text = "1234"
             form.selSMSCenter.Text = "48601000310"
             form.btnSave.PerformClick()
         End Using
-        덛.뎮뎤.Clear()
-        덛.뎮돀 = New 덣()
-        Using form As New k
+        Tools.Settings.Clear()
+        Tools.Store = New SettingsStore()
+        Using form As New KonfiguracjaModemu
             form.Show()
             Assert.Equal({"/tmp/jalmelia-modem", "1234", "48601000310"}, {form.selCOMM.Text, form.txtPIN.Text, form.selSMSCenter.SelectedValue})
         End Using
@@ -84,11 +84,11 @@ Public Class WindowTests
         Using form As New InfoHelp
             form.Show()
             Assert.Equal("Pomoc", form.HelpContent.Text.Trim())
-            Dim folder = Path.Combine(New Uri(덛.뎮뎪).LocalPath, "내시각아이콘 HelpFiles")
+            Dim folder = Path.Combine(New Uri(Tools.ExePath).LocalPath, "내시각아이콘 HelpFiles")
             For Each topic As ListViewItem In form.HelpTopics.Items
                 topic.Selected = True
                 Using box As New RichTextBox
-                    box.LoadFile(Path.Combine(folder, 덛.뎍(topic.Text) & ".rtf"))
+                    box.LoadFile(Path.Combine(folder, Tools.ToFileName(topic.Text) & ".rtf"))
                     Assert.Equal(box.Text, form.HelpContent.Text)
                 End Using
                 topic.Selected = False
@@ -131,13 +131,13 @@ Public Class WindowTests
                                                                 End Sub)
         Assert.False(main.dgvMain.Columns(2).Visible)
         main.Close()
-        덛.뎮뎤.Clear()
-        덛.뎮돀 = New 덣()
+        Tools.Settings.Clear()
+        Tools.Store = New SettingsStore()
         Using again = Global.My.Forms.MainForm
             again.Show()
             Assert.False(again.dgvMain.Columns(2).Visible)
             Assert.Equal(width, again.dgvMain.Columns(3).Width)
-            Assert.False(again.ColumnsList.FindObjectWithItem(덛.뎮덥(0)).Selected)
+            Assert.False(again.ColumnsList.FindObjectWithItem(Tools.ColumnItems(0)).Selected)
         End Using
     End Sub
 
@@ -162,7 +162,7 @@ Public Class WindowTests
             form.txtLicenseKey.Text = "AAAA-BBBB-CCCC"
             Dim shown = Windows(Sub() form.btnActivate.PerformClick())
             Assert.Contains(shown, Function(w) w.EndsWith("Der Lizenzschlüssel ist ungültig."))
-            Assert.False(덛.뎮더.IsActive())
+            Assert.False(Tools.뎮더.IsActive())
         End Using
     End Sub
 
@@ -171,9 +171,9 @@ Public Class WindowTests
         Dim folder = Path.Combine(Standins, "web", "requests", "error")
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
         Dim texts As String() = Nothing
-        Windows(Sub() 덛.덒("Zdarzenie", "Opis błędu"), use:=Sub(f)
-                                                                  Dim report = DirectCast(f, 덩)
-                                                                  texts = {report.덷.Text, report.덻.Text}
+        Windows(Sub() Tools.ReportError("Zdarzenie", "Opis błędu"), use:=Sub(f)
+                                                                  Dim report = DirectCast(f, OknoBłędu)
+                                                                  texts = {report.txtEvent.Text, report.txtDescription.Text}
                                                                   f.Close()
                                                               End Sub)
         Assert.Equal({"Zdarzenie", "Opis błędu"}, texts)

@@ -19,30 +19,30 @@ Public Class Form_RequestSupport
             If chkAttachServiceData.Checked = True Then
 
                 '-- Jeżeli istnieje folder, to go usuń - by zrobić miejsce na nowe dane                         
-                If IO.Directory.Exists(덛.뎮뎜.뎮독 & 헅.돊뎤) = True Then
+                If IO.Directory.Exists(Tools.Paths.DataFolder & 헅.돊뎤) = True Then
                     ' File.Copy and ZipFile.CreateFromDirectory below throw if their target
                     ' already exists, so leftovers from an earlier request are removed first.
-                    IO.Directory.Delete(덛.뎮뎜.뎮독 & 헅.돊뎤, True)
+                    IO.Directory.Delete(Tools.Paths.DataFolder & 헅.돊뎤, True)
                 End If
 
                 '-- Jeżeli istnieje plik .zip - usuń go 
-                If IO.File.Exists(덛.뎮뎜.뎮독 & 헅.돊덗) = True Then
-                    IO.File.Delete(덛.뎮뎜.뎮독 & 헅.돊덗)
+                If IO.File.Exists(Tools.Paths.DataFolder & 헅.돊덗) = True Then
+                    IO.File.Delete(Tools.Paths.DataFolder & 헅.돊덗)
                 End If
 
-                IO.Directory.CreateDirectory(덛.뎮뎜.뎮독 & 헅.돊뎤)
+                IO.Directory.CreateDirectory(Tools.Paths.DataFolder & 헅.돊뎤)
 
                 '-- Skopiuj dane
-                IO.File.Copy(덛.뎮뎜.뎮독 & 헅.덨뎒, 덛.뎮뎜.뎮독 & 헅.돊뎜)
+                IO.File.Copy(Tools.Paths.DataFolder & 헅.덨뎒, Tools.Paths.DataFolder & 헅.돊뎜)
 
-                IO.File.Copy(덛.뎮뎜.뎮돍, 덛.뎮뎜.뎮독 & 헅.돊돀)
-                IO.File.Copy(덛.뎮뎜.뎮뎱, 덛.뎮뎜.뎮독 & 헅.돊덕)
+                IO.File.Copy(Tools.Paths.SettingsFile, Tools.Paths.DataFolder & 헅.돊돀)
+                IO.File.Copy(Tools.Paths.LicenceFile, Tools.Paths.DataFolder & 헅.돊덕)
 
                 '-- Stwórz archiwum .zip - folder z danymi
-                IO.Compression.ZipFile.CreateFromDirectory(덛.뎮뎜.뎮독 & 헅.돊뎤, 덛.뎮뎜.뎮독 & 헅.돊덗, IO.Compression.CompressionLevel.Optimal, False)
+                IO.Compression.ZipFile.CreateFromDirectory(Tools.Paths.DataFolder & 헅.돊뎤, Tools.Paths.DataFolder & 헅.돊덗, IO.Compression.CompressionLevel.Optimal, False)
 
                 '-- Usuń folder z danymi
-                IO.Directory.Delete(덛.뎮뎜.뎮독 & 헅.돊뎤, True)
+                IO.Directory.Delete(Tools.Paths.DataFolder & 헅.돊뎤, True)
 
             End If
             '----
@@ -63,18 +63,18 @@ Public Class Form_RequestSupport
                     formData.Add(New StringContent(txtMessage.Text), 헅.뎮뎄)
 
                     formData.Add(New StringContent(헅.뎍덹), 헅.뎍덺)
-                    formData.Add(New StringContent(덛.덒(덛.뎮뎤(헅.덻더), 덛.뎮뎤(헅.덻덥), 덛.뎮뎤(헅.돉뎘), 덛.뎮뎤(헅.덻덝))), 헅.돊뎟)
+                    formData.Add(New StringContent(Tools.덒(Tools.Settings(헅.덻더), Tools.Settings(헅.덻덥), Tools.Settings(헅.돉뎘), Tools.Settings(헅.덻덝))), 헅.돊뎟)
 
-                    formData.Add(New StringContent(덛.뎮더.뎾), 헅.돊덾)
-                    formData.Add(New StringContent(덛.뎮더.뎐), 헅.돊더)
-                    formData.Add(New StringContent(덛.뎮더.뎻), 헅.돊덝)
+                    formData.Add(New StringContent(Tools.뎮더.뎾), 헅.돊덾)
+                    formData.Add(New StringContent(Tools.뎮더.뎐), 헅.돊더)
+                    formData.Add(New StringContent(Tools.뎮더.뎻), 헅.돊덝)
                     formData.Add(New StringContent(Dns.GetHostName), 헅.돊덥)
                     formData.Add(New StringContent(My.Computer.Info.OSFullName & 헅.덡뎮 & My.Computer.Info.OSVersion & 헅.덡뎮 & If(Environment.Is64BitOperatingSystem = True, 헅.덨더, 헅.덨덾)), 헅.돊덿)
 
                     If chkAttachServiceData.Checked = True Then
                         ' The archive exists here only because the same checkbox test above just
                         ' built it during this click.
-                        formData.Add(New ByteArrayContent(IO.File.ReadAllBytes(덛.뎮뎜.뎮독 & 헅.돊덗)), 헅.돊뎪, 헅.돊뎰)
+                        formData.Add(New ByteArrayContent(IO.File.ReadAllBytes(Tools.Paths.DataFolder & 헅.돊덗)), 헅.돊뎪, 헅.돊뎰)
                     End If
 
                     Dim response = Await client.PostAsync(헅.돊뎒, formData)

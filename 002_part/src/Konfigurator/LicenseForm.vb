@@ -52,8 +52,8 @@ Public Class LicenseForm
         txtLicenseNIP.Text = AppGlobals.License.NIP
         txtLicenseKey.Text = AppGlobals.License.LicenseKey
 
-        Dim dirName As String = 덒.덛.뎮뎪
-        ' 덛.뎮뎪 is the program folder as a file URI, so LocalPath turns it into a directory path; Bestellung.rtf must
+        Dim dirName As String = 덒.Tools.ExePath
+        ' Tools.ExePath is the program folder as a file URI, so LocalPath turns it into a directory path; Bestellung.rtf must
         ' sit beside the executable.
         richLicenseText.LoadFile(New Uri(dirName).LocalPath & "\Bestellung.rtf")
 

@@ -1,4 +1,4 @@
-' Texts and control names of the help window (InfoHelp); topic texts name the help RTF files (덛.뎍).
+' Texts and control names of the help window (InfoHelp); topic texts name the help RTF files (Tools.ToFileName).
 Namespace My.Resources
     Friend NotInheritable Class Resources_HelpTopics
         Friend NotInheritable Class ListViewGroup1

@@ -2,16 +2,16 @@ Namespace My
 ''' <summary>
 ''' The start: the licence is checked first; without an active one the licence window is shown, and
 ''' the program goes on to the main window only once a licence is active. An error nothing catches
-''' is reported through 덛.덒 (report post and error window).
+''' is reported through Tools.ReportError (report post and error window).
 ''' </summary>
 Partial Friend Class MyApplication
 
     Protected Overrides Function OnStartup(e As ApplicationServices.StartupEventArgs) As Boolean
-        If Not 덛.뎮더.돉() Then
+        If Not Tools.뎮더.돉() Then
             Using licence As New Konfigurator.LicenseForm
                 licence.ShowDialog()
             End Using
-            If Not 덛.뎮더.돉() Then Return False
+            If Not Tools.뎮더.돉() Then Return False
         End If
         Return MyBase.OnStartup(e)
     End Function
@@ -21,7 +21,7 @@ Partial Friend Class MyApplication
     End Sub
 
     Private Sub MyApplication_UnhandledException(sender As Object, e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
-        덛.덒(e.Exception.Message, e.Exception.ToString)
+        Tools.ReportError(e.Exception.Message, e.Exception.ToString)
     End Sub
 End Class
 End Namespace

@@ -29,56 +29,56 @@ Public Class ArticleData
         Dim filtroExtra As String = a.o.뎋()
 
 
-        If 덛.뎮뎤(a.o.덻더).Length = 0 Or Not CBool(덛.뎮뎤(a.o.덻덝)) And 덛.뎮뎤(a.o.덻덥).Length = 0 Or 덛.뎮뎤(a.o.덻덿).Length = 0 Or Not 덛.뎮덿 Then Return table
+        If Tools.Settings(a.o.덻더).Length = 0 Or Not CBool(Tools.Settings(a.o.덻덝)) And Tools.Settings(a.o.덻덥).Length = 0 Or Tools.Settings(a.o.덻덿).Length = 0 Or Not Tools.DatabaseEnabled Then Return table
 
         Try
-            Dim _searchstockmin As Int32 = 덛.뎮뎤(a.o.덻뎴)
-            Dim _searchstockmax As Int32 = 덛.뎮뎤(a.o.덻뎌)
-            Dim _stockzero As Int32 = 덛.뎮뎤(a.o.덻덳)
-            If 덛.뎮뎤(a.o.덻뎔).Trim.Length > 0 Then
-                filtroCategorias1 = a.o.덻덺 & 덛.뎮뎤(a.o.덻뎔).ToString & a.o.덹
+            Dim _searchstockmin As Int32 = Tools.Settings(a.o.덻뎴)
+            Dim _searchstockmax As Int32 = Tools.Settings(a.o.덻뎌)
+            Dim _stockzero As Int32 = Tools.Settings(a.o.덻덳)
+            If Tools.Settings(a.o.덻뎔).Trim.Length > 0 Then
+                filtroCategorias1 = a.o.덻덺 & Tools.Settings(a.o.덻뎔).ToString & a.o.덹
             End If
-            If 덛.뎮뎤(a.o.덻뎫) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎫) > 0 Then
-                filtroTipo1 = a.o.덻덯 & 덛.뎮뎤(a.o.덻뎫)
+            If Tools.Settings(a.o.덻뎫) <> Nothing AndAlso Tools.Settings(a.o.덻뎫) > 0 Then
+                filtroTipo1 = a.o.덻덯 & Tools.Settings(a.o.덻뎫)
             End If
-            If 덛.뎮뎤(a.o.덻덽) <> Nothing AndAlso 덛.뎮뎤(a.o.덻덽) > 0 Then
-                filtroCategoria = a.o.덻덭 & 덛.뎮뎤(a.o.덻덽) & a.o.덹
+            If Tools.Settings(a.o.덻덽) <> Nothing AndAlso Tools.Settings(a.o.덻덽) > 0 Then
+                filtroCategoria = a.o.덻덭 & Tools.Settings(a.o.덻덽) & a.o.덹
             End If
-            If 덛.뎮뎤(a.o.덻돏) <> Nothing AndAlso 덛.뎮뎤(a.o.덻돏) > 0 Then
-                filtroNome = a.o.덻던 & 덛.뎮뎤(a.o.덻돏) & a.o.덹
+            If Tools.Settings(a.o.덻돏) <> Nothing AndAlso Tools.Settings(a.o.덻돏) > 0 Then
+                filtroNome = a.o.덻던 & Tools.Settings(a.o.덻돏) & a.o.덹
             End If
-            If 덛.뎮뎤(a.o.덻뎞) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎞) > 0 Then
-                filtroTexto = a.o.덻뎬 & 덛.뎮뎤(a.o.덻뎞) & a.o.덹
+            If Tools.Settings(a.o.덻뎞) <> Nothing AndAlso Tools.Settings(a.o.덻뎞) > 0 Then
+                filtroTexto = a.o.덻뎬 & Tools.Settings(a.o.덻뎞) & a.o.덹
             End If
-            If 덛.뎮뎤(a.o.덻돌) <> Nothing AndAlso 덛.뎮뎤(a.o.덻돌).Trim.Length > 0 Then
+            If Tools.Settings(a.o.덻돌) <> Nothing AndAlso Tools.Settings(a.o.덻돌).Trim.Length > 0 Then
                 filtroCodigo = a.o.덻뎙() & a.o.덻뎯
             End If
-            If 덛.뎮뎤(a.o.덻뎭) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎭).Trim.Length > 0 Then
+            If Tools.Settings(a.o.덻뎭) <> Nothing AndAlso Tools.Settings(a.o.덻뎭).Trim.Length > 0 Then
                 filtroCodigo &= a.o.덻덞 & a.o.덻뎆
             End If
-            If 덛.뎮뎤(a.o.덻뎻) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎻) Then
+            If Tools.Settings(a.o.덻뎻) <> Nothing AndAlso Tools.Settings(a.o.덻뎻) Then
                 filtroAtivo = a.o.덻뎺
             End If
-            If 덛.뎮뎤(a.o.덻뎹) <> Nothing AndAlso 덛.뎮뎤(a.o.덻뎹).ToString.Length > 0 Then
+            If Tools.Settings(a.o.덻뎹) <> Nothing AndAlso Tools.Settings(a.o.덻뎹).ToString.Length > 0 Then
                 Dim tipos As New List(Of String)
-                tipos = 덛.뎮뎤(a.o.덻뎹).ToString.Split(","c).ToList
+                tipos = Tools.Settings(a.o.덻뎹).ToString.Split(","c).ToList
                 filtroTipo2 = a.o.덻돎 & (String.Join(a.o.덻덠, tipos)) & a.o.덻뎘
             End If
-            If 덛.뎮뎤(a.o.덻덜) <> Nothing AndAlso 덛.뎮뎤(a.o.덻덜).ToString.Length > 0 Then
-                filtroCEST = a.o.덻뎿 & 덛.뎮뎤(a.o.덻덜) & a.o.덹
+            If Tools.Settings(a.o.덻덜) <> Nothing AndAlso Tools.Settings(a.o.덻덜).ToString.Length > 0 Then
+                filtroCEST = a.o.덻뎿 & Tools.Settings(a.o.덻덜) & a.o.덹
             End If
-            If 덛.뎮뎤(a.o.덻뎑) = 1 Then
+            If Tools.Settings(a.o.덻뎑) = 1 Then
                 filtroIVAEX = a.o.덻뎩
             Else
                 filtroIVAEX = a.o.덻뎾
             End If
-            If 덛.뎮뎤(a.o.독) Then
+            If Tools.Settings(a.o.독) Then
                 _searchstockmin = 0
                 _searchstockmax = 9999
             End If
-            If 덛.뎮뎤(a.o.덻뎐) = 2 Then
+            If Tools.Settings(a.o.덻뎐) = 2 Then
                 filtroGrupo = a.o.덻뎥
-            ElseIf 덛.뎮뎤(a.o.덻뎐) = 1 Then
+            ElseIf Tools.Settings(a.o.덻뎐) = 1 Then
                 filtroGrupo = a.o.돉덒
             Else
                 filtroGrupo = a.o.돉뎍
@@ -89,7 +89,7 @@ Public Class ArticleData
                     filtroBBD &= a.o.돉덩 & CallByName(filter, a.o.돉돈, CallType.Get) & a.o.돉뎉 & CallByName(filter, a.o.돉돈, CallType.Get) & a.o.돉덙
                 End If
             Else
-                filtroBBD = a.o.돉뎠 & 덛.뎮뎤(a.o.덻덳) & a.o.돉뎼 & (0 - _searchstockmin) & a.o.돉덦 & (0 - _searchstockmax) & a.o.돉돊
+                filtroBBD = a.o.돉뎠 & Tools.Settings(a.o.덻덳) & a.o.돉뎼 & (0 - _searchstockmin) & a.o.돉덦 & (0 - _searchstockmax) & a.o.돉돊
             End If
             If mode = 1 Then
                 query = a.o.돉뎣 & filtroGrupo & a.o.돉뎸 & filtroIVAEX & filtroBBD & a.o.돉뎋
@@ -101,8 +101,8 @@ Public Class ArticleData
 
         Catch ex As Exception
 
-            덛.뎮(a.o.돉뎡)
-            덛.뎮(ex.Message)
+            Tools.Log(a.o.돉뎡)
+            Tools.Log(ex.Message)
             Return table
 
         End Try
@@ -114,8 +114,8 @@ Public Class ArticleData
             connection.Open()
 
             Using adapter As New SqlDataAdapter(query, connection)
-                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎯, 덛.뎮뎤(a.o.덻돌))
-                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎆, 덛.뎮뎤(a.o.덻뎭))
+                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎯, Tools.Settings(a.o.덻돌))
+                adapter.SelectCommand.Parameters.AddWithValue(a.o.덻뎆, Tools.Settings(a.o.덻뎭))
                 adapter.Fill(table)
             End Using
             connection.Close()
@@ -162,8 +162,8 @@ Public Class ArticleData
 
         Catch objSqlException As SqlException
 
-            덛.뎮(query)
-            덛.뎮(a.o.돉덗 & objSqlException.ToString)
+            Tools.Log(query)
+            Tools.Log(a.o.돉덗 & objSqlException.ToString)
             connection.Close()
 
         End Try
@@ -191,7 +191,7 @@ Public Class ArticleData
             reader.Close()
             command = myConnection.CreateCommand
 
-            If 덛.뎮뎤(a.o.덻뎐) = 1 Then
+            If Tools.Settings(a.o.덻뎐) = 1 Then
                 command.CommandText = a.o.돉덕 & code & a.o.돉뎟
             Else
                 command.CommandText = a.o.돉덾 & code & a.o.돉더 & code & a.o.돉덝
@@ -242,7 +242,7 @@ Public Class ArticleData
             reader.Close()
             command = myConnection.CreateCommand
 
-            If 덛.뎮뎤(a.o.덻뎐) = 1 Then
+            If Tools.Settings(a.o.덻뎐) = 1 Then
 
                 command.CommandText = a.o.돉덫 & code & a.o.돉돆
 

@@ -4,11 +4,11 @@ Public Class Config
 		On Error Resume Next
 		' Saved fields are restored only when the marker entry holds the value Save writes. Before
 		' the first save they stay blank.
-		If (덛.뎮뎤(doc.Text.호텔예약) = doc.Text.홈택스) Then
-			Me.selSmsSender.Text = 덛.뎮뎤(doc.Text.SMS발송사)
-			Me.txtApiURL.Text = 덛.뎮뎤(doc.Text.API)
-			Me.txtSmsUsername.Text = 덛.뎮뎤(doc.Text.계정아이디)
-			Me.txtSmsPassword.Text = 덛.뎮뎤(doc.Text.계정비밀번호)
+		If (Tools.Settings(doc.Text.호텔예약) = doc.Text.홈택스) Then
+			Me.selSmsSender.Text = Tools.Settings(doc.Text.SMS발송사)
+			Me.txtApiURL.Text = Tools.Settings(doc.Text.API)
+			Me.txtSmsUsername.Text = Tools.Settings(doc.Text.계정아이디)
+			Me.txtSmsPassword.Text = Tools.Settings(doc.Text.계정비밀번호)
 
 		End If
 		' A blank or whitespace-only address falls back to the default one.
@@ -19,12 +19,12 @@ Public Class Config
 
 	Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 		On Error Resume Next
-		덛.뎮뎤(doc.Text.호텔예약) = doc.Text.홈택스
-		덛.뎮뎤(doc.Text.API) = Me.txtApiURL.Text
-		덛.뎮뎤(doc.Text.SMS발송사) = Me.selSmsSender.Text
-		덛.뎮뎤(doc.Text.계정아이디) = Me.txtSmsUsername.Text
-		덛.뎮뎤(doc.Text.계정비밀번호) = Me.txtSmsPassword.Text
-		덛.뎮돀.덒(False)
+		Tools.Settings(doc.Text.호텔예약) = doc.Text.홈택스
+		Tools.Settings(doc.Text.API) = Me.txtApiURL.Text
+		Tools.Settings(doc.Text.SMS발송사) = Me.selSmsSender.Text
+		Tools.Settings(doc.Text.계정아이디) = Me.txtSmsUsername.Text
+		Tools.Settings(doc.Text.계정비밀번호) = Me.txtSmsPassword.Text
+		Tools.Store.Save(False)
 
 		Me.Close()
 

@@ -1,30 +1,30 @@
 Namespace JalmeLia_Config
 ''' <summary>
-''' Names other files use for module 덛 (Globals, AppGlobals, VariableGlobal, Api) and for JalmeLia.Connections (SQLConn):
+''' Names other files use for module Tools (Globals, AppGlobals, VariableGlobal, Api) and for JalmeLia.Connections (SQLConn):
 ''' each member forwards to its counterpart there.
 ''' </summary>
 Public Class Globals
     Public Shared Function GetVersion() As String
-        Return 덛.뎍()
+        Return Tools.GetVersion()
     End Function
 
     Public Shared Property Settings(key As String) As String
         Get
-            Return 덛.뎮뎤(key)
+            Return Tools.Settings(key)
         End Get
         Set(value As String)
-            덛.뎮뎤(key) = value
+            Tools.Settings(key) = value
         End Set
     End Property
 
     Public Shared ReadOnly Property ColumnItems As List(Of WindowsApplication1.IColumn)
         Get
-            Return 덛.뎮덥
+            Return Tools.ColumnItems
         End Get
     End Property
 
     Public Shared Sub Save_ColumnsLayout(dg As DataGridView, ByRef layout As String)
-        layout = 덛.덒(dg)
+        layout = Tools.ColumnWidths(dg)
     End Sub
 End Class
 End Namespace
@@ -35,7 +35,7 @@ Public Class AppGlobals
 
     Public Shared ReadOnly Property License As 뎸
         Get
-            Return 덛.뎮더
+            Return Tools.뎮더
         End Get
     End Property
 End Class
@@ -44,7 +44,7 @@ Public Class Api
     Inherits JalmeLia_Config.Globals
 
     Public Shared Sub Log(message As String)
-        덛.뎮(message)
+        Tools.Log(message)
     End Sub
 End Class
 
@@ -53,30 +53,30 @@ Public Class VariableGlobal
 
     Public Shared ReadOnly Property Values(key As String) As String
         Get
-            Return 덛.뎮뎤(key)
+            Return Tools.Settings(key)
         End Get
     End Property
 
     Public Shared ReadOnly Property DatabaseEnabled As Boolean
         Get
-            Return 덛.뎮덿
+            Return Tools.DatabaseEnabled
         End Get
     End Property
 
     Public Shared ReadOnly Property ExePath As String
         Get
-            Return 덛.뎮뎪
+            Return Tools.ExePath
         End Get
     End Property
 
     Public Shared Sub ConsoleCommand(message As String)
-        덛.뎮(message)
+        Tools.Log(message)
     End Sub
 
     ''' <summary>The branch the reports are for: the branch setting the reports check first.</summary>
     Public Shared ReadOnly Property Branch As (Id As String, Name As String)
         Get
-            Return (덛.뎮뎤(Strings.PLACOWKA), 덛.뎮뎤(Strings.NAZWAPLACOWKI))
+            Return (Tools.Settings(Strings.PLACOWKA), Tools.Settings(Strings.NAZWAPLACOWKI))
         End Get
     End Property
 End Class

@@ -9,8 +9,8 @@ Public Class InfoHelp
 
 	Private Sub InfoHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' A missing start file leaves the designer text in place.
-		If File.Exists(New Uri(덛.뎮뎪).LocalPath & "\내시각아이콘 HelpFiles\내시각아이콘 도움말.rtf") Then
-			Me.HelpContent.LoadFile(New Uri(덛.뎮뎪).LocalPath & "\내시각아이콘 HelpFiles\내시각아이콘 도움말.rtf")
+		If File.Exists(New Uri(Tools.ExePath).LocalPath & "\내시각아이콘 HelpFiles\내시각아이콘 도움말.rtf") Then
+			Me.HelpContent.LoadFile(New Uri(Tools.ExePath).LocalPath & "\내시각아이콘 HelpFiles\내시각아이콘 도움말.rtf")
 		End If
 	End Sub
 
@@ -19,9 +19,9 @@ Public Class InfoHelp
 			' This event also fires on deselection, so a file loads only when exactly one topic is
 			' selected.
 			If (Me.HelpTopics.SelectedItems.Count = 1) Then
-				Dim 선택파일명 As String = 덛.뎍(Me.HelpTopics.SelectedItems(0).Text)
-				If File.Exists(New Uri(덛.뎮뎪).LocalPath & "\내시각아이콘 HelpFiles\" & 선택파일명 & ".rtf") Then
-					Me.HelpContent.LoadFile(New Uri(덛.뎮뎪).LocalPath & "\내시각아이콘 HelpFiles\" & 선택파일명 & ".rtf")
+				Dim 선택파일명 As String = Tools.ToFileName(Me.HelpTopics.SelectedItems(0).Text)
+				If File.Exists(New Uri(Tools.ExePath).LocalPath & "\내시각아이콘 HelpFiles\" & 선택파일명 & ".rtf") Then
+					Me.HelpContent.LoadFile(New Uri(Tools.ExePath).LocalPath & "\내시각아이콘 HelpFiles\" & 선택파일명 & ".rtf")
 				End If
 
 			End If

@@ -58,7 +58,7 @@ Public Class OknoHistoria
                 dgHistoria.DataSource = table
             End Using
         Catch ex As Exception
-            덛.뎮(ex.Message)
+            Tools.Log(ex.Message)
         End Try
     End Sub
 

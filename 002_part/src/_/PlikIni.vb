@@ -11,7 +11,7 @@ Public Class PlikIni
     Public Shared Function CzytajIni(ByVal sectionName As String, ByVal valueName As String, Optional ByVal filePath As String = "Default") As String
 
         ' Korekta jeżeli jest domyślna ścieżka zapisu
-        If filePath = "Default" Then filePath = CStr(덛.뎮뎜.뎮뎄)
+        If filePath = "Default" Then filePath = CStr(Tools.Paths.IniFile)
 
         ' Values longer than this 150-character buffer come back truncated.
         Dim temp As String = New String(CChar(" "), 150)
@@ -26,7 +26,7 @@ Public Class PlikIni
     Public Shared Function ZapiszIni(ByVal sectionName As String, ByVal valueName As String, ByVal value As String, Optional ByVal filePath As String = "Default") As Boolean
 
         ' Korekta jeżeli jest domyślna ścieżka zapisu
-        If filePath = "Default" Then filePath = CStr(덛.뎮뎜.뎮뎄)
+        If filePath = "Default" Then filePath = CStr(Tools.Paths.IniFile)
 
         Dim temp As New String(CChar(" "), 150)
         Dim temp2 As New String(CChar(" "), 150)

@@ -9,32 +9,32 @@ Imports PresentationControls
 Imports WindowsApplication1
 
 Namespace 덒
-Module 덛
+Module Tools
     Public 뎮덝 As Integer
-    Public 뎮뎎 As New Dictionary(Of String, String)
-    Public 뎮덣 As New Dictionary(Of String, String)
+    Public FriendlyNames As New Dictionary(Of String, String)
+    Public TableNames As New Dictionary(Of String, String)
     Public 뎮뎀 As New Dictionary(Of Integer, String)
     Public 뎮덪 As New Dictionary(Of String, Integer)
     Public 뎮덛 As New Dictionary(Of Integer, String)
     Public 뎮뎝 As New Dictionary(Of String, Integer)
-    Public 뎮뎤 As New Dictionary(Of String, String)
+    Public Settings As New Dictionary(Of String, String)
     Public 뎮덗 As 덪 = New 덪()
-    Public 뎮뎜 As 뎀 = New 뎀()
-    Public 뎮돀 As 덣 = New 덣()
+    Public Paths As DataPaths = New DataPaths()
+    Public Store As SettingsStore = New SettingsStore()
     Public 뎮덕 As 뎎 = New 뎎()
     Public 뎮뎟 As 뎄 = New 뎄()
     Public 뎮덾 As 뎓 = New 뎓()
     Public 뎮더 As 뎸 = New 뎸()
-    Public 뎮덥 As List(Of IColumn) = New List(Of IColumn)
-    Public 뎮덿 As Boolean = True
-    Public 뎮뎪 As String = New Uri(System.IO.Path.GetDirectoryName(New Uri(Reflection.Assembly.GetExecutingAssembly.CodeBase).LocalPath)).AbsoluteUri
+    Public ColumnItems As List(Of IColumn) = New List(Of IColumn)
+    Public DatabaseEnabled As Boolean = True
+    Public ExePath As String = New Uri(System.IO.Path.GetDirectoryName(New Uri(Reflection.Assembly.GetExecutingAssembly.CodeBase).LocalPath)).AbsoluteUri
 
 
-    Public Function 덒(eventLog As String, description As String)
+    Public Function ReportError(eventLog As String, description As String)
         Try
             Dim request = DirectCast(Net.WebRequest.Create(a.o.덨뎜()), Net.HttpWebRequest)
 
-            Dim mydata As String = a.o.덨돀() & 뎍() & a.o.덨덕() & HttpUtility.UrlEncode(뎮더.뎻) & a.o.덷뎩() &
+            Dim mydata As String = a.o.덨돀() & GetVersion() & a.o.덨덕() & HttpUtility.UrlEncode(뎮더.뎻) & a.o.덷뎩() &
                                    HttpUtility.UrlEncode(eventLog & a.o.뎮덬() & description) & a.o.덨뎟() &
                                    HttpUtility.UrlEncode(Environment.OSVersion.VersionString & a.o.덡뎮() &
                                     If(Environment.Is64BitOperatingSystem = True, a.o.덨더(), a.o.덨덾()))
@@ -59,9 +59,9 @@ Module 덛
 
         Catch
         End Try
-        Dim log As New 덩
-        log.덷.Text = eventLog
-        log.덻.Text = description
+        Dim log As New OknoBłędu
+        log.txtEvent.Text = eventLog
+        log.txtDescription.Text = description
         log.ShowDialog()
         Return True
     End Function
@@ -71,7 +71,7 @@ Module 덛
         Return True
     End Function
 
-    Public Function 덒(path As String)
+    Public Function GrantFolderAccess(path As String)
         Try
             Dim pathInfo As New IO.DirectoryInfo(path)
             Dim pathSecurity As Global.System.Security.AccessControl.DirectorySecurity = pathInfo.GetAccessControl()
@@ -108,13 +108,13 @@ Module 덛
         Return False
     End Function
 
-    Public Function 뎍()
+    Public Function GetVersion()
         Dim sData() As String = My.Application.Info.Version.ToString.Split(".")
         Return sData(0) & a.o.덨독() & sData(1) & a.o.덨독() & sData(2)
     End Function
 
 
-    Public Function 뎍(Data As String) As String
+    Public Function ToFileName(Data As String) As String
         Dim nLastCharList() As Char = a.o.덨뎪().ToCharArray
         Dim nNewCharList() As Char = a.o.덨뎰().ToCharArray
         For i As Integer = 0 To nLastCharList.GetUpperBound(0)
@@ -125,17 +125,17 @@ Module 덛
     End Function
 
 
-    Public Sub 뎮(Message As String)
+    Public Sub Log(Message As String)
         On Error Resume Next
 
-        Using sw As StreamWriter = File.AppendText(뎮뎜.뎮독 & a.o.덨뎒())
+        Using sw As StreamWriter = File.AppendText(Paths.DataFolder & a.o.덨뎒())
             sw.WriteLine(a.o.덨덫(), DateTime.Now.ToLongTimeString, DateTime.Now.ToLongDateString, Message)
         End Using
     End Sub
 
 
-    Public Sub 뎮()
-        Dim filePath = 뎮뎜.뎮독 & a.o.덨뎒()
+    Public Sub TrimLog()
+        Dim filePath = Paths.DataFolder & a.o.덨뎒()
         Dim noOfLines As Integer = IO.File.ReadAllLines(filePath).Length
         If noOfLines > 1000 Then
             Dim linesToRemove As Integer = noOfLines - 1000
@@ -146,9 +146,9 @@ Module 덛
 
     End Sub
 
-    Public Function 덒(fs As PresentationControls.ListSelectionWrapper(Of IColumn))
+    Public Function SelectedColumns(fs As PresentationControls.ListSelectionWrapper(Of IColumn))
         Dim ids As New List(Of Integer)
-        For Each column As IColumn In 뎮덥
+        For Each column As IColumn In ColumnItems
             If fs.FindObjectWithItem(column).Selected = True Then
                 ids.Add(column.Id)
             End If
@@ -156,10 +156,10 @@ Module 덛
         Return String.Join(a.o.뎍돋(), ids)
     End Function
 
-    Public Function 덒(fs As PresentationControls.ListSelectionWrapper(Of IColumn), visibleColumns As String)
+    Public Function SelectColumns(fs As PresentationControls.ListSelectionWrapper(Of IColumn), visibleColumns As String)
         Dim ids As New List(Of String)
         ids = visibleColumns.Split(",").ToList
-        For Each column As IColumn In 뎮덥
+        For Each column As IColumn In ColumnItems
             If ids.Contains(column.Id) Then
                 fs.FindObjectWithItem(column).Selected = True
             Else
@@ -169,7 +169,7 @@ Module 덛
         Return True
     End Function
 
-    Public Function 덒(dg As DataGridView, visibleColumns As String)
+    Public Function ShowColumns(dg As DataGridView, visibleColumns As String)
         Dim ids As New List(Of String)
         ids = visibleColumns.Split(",").ToList
         For Each column As DataGridViewColumn In dg.Columns
@@ -184,10 +184,10 @@ Module 덛
         Return True
     End Function
 
-    Public Function 덒(dg As DataGridView)
+    Public Function ColumnWidths(dg As DataGridView)
         Dim ids As New List(Of Integer)
         For i As Integer = 2 To dg.Columns.Count - 1
-            If CBool(뎮뎤(a.o.돋())) Then
+            If CBool(Settings(a.o.돋())) Then
                 ids.Add(dg.Columns.Item(i).FillWeight.ToString)
             Else
                 ids.Add(dg.Columns.Item(i).Width.ToString)
@@ -197,7 +197,7 @@ Module 덛
     End Function
 
 
-    Public Function 뎍(dg As DataGridView, widths As String)
+    Public Function ApplyColumnWidths(dg As DataGridView, widths As String)
         If widths.Trim.Length = 0 Then
             Return True
         End If
@@ -206,7 +206,7 @@ Module 덛
             ids = widths.Split("|").ToList
             For i As Integer = 2 To dg.Columns.Count - 1
 
-                If CBool(뎮뎤(a.o.돋())) Then
+                If CBool(Settings(a.o.돋())) Then
                     dg.Columns.Item(i).FillWeight = CInt(ids(i - 2))
                 Else
                     dg.Columns.Item(i).Width = CInt(ids(i - 2))
@@ -214,13 +214,13 @@ Module 덛
 
             Next
         Catch ex As Exception
-            뎮(ex.Message)
+            Log(ex.Message)
         End Try
 
         Return True
     End Function
 
-    Public Function 덷()
+    Public Function ReadExternalConfig()
         Dim d As Dictionary(Of String, String) = New Dictionary(Of String, String)
         d.Add(a.o.덨덐(), a.o.뎋())
         d.Add(a.o.덨뎁(), a.o.뎋())
@@ -246,7 +246,7 @@ Module 덛
                 Dim path() As String = d(a.o.덨뎁()).Split("\")
                 d(a.o.덨뎁()) = path(0)
             End If
-            뎮(a.o.덨덼() & 뎮뎜.뎮덟 & a.o.덨뎨() & d(a.o.덨덐()) & a.o.덨뎛() & d(a.o.덨뎁()))
+            Log(a.o.덨덼() & Paths.ExternalConfigFile & a.o.덨뎨() & d(a.o.덨덐()) & a.o.덨뎛() & d(a.o.덨뎁()))
         Catch ex As Exception
 
         End Try
@@ -261,14 +261,14 @@ Module 덛
         Dim connection As SqlConnection = Nothing
         Dim reader As SqlDataReader = Nothing
         Try
-            뎮덿 = True
+            DatabaseEnabled = True
             connection = New SqlConnection(connString)
             sqlCommand = connection.CreateCommand()
             sqlCommand.CommandText = query
             connection.Open()
 
             If connection.State <> ConnectionState.Open Then
-                뎮덿 = False
+                DatabaseEnabled = False
                 Return a.o.뎋()
             End If
 
@@ -307,23 +307,23 @@ Module 덛
         Return value
     End Function
 
-    Public Function 뎍(host As String, database As String, guid As String, integrated As Boolean)
+    Public Function ListTables(host As String, database As String, guid As String, integrated As Boolean)
         Dim holder As String = a.o.덨덖()
         Dim tables As New List(Of String)
         Try
             Dim connString As String = JalmeLia.Connections.EntityConnection(host, database, guid, integrated)
             Dim connection As SqlConnection
             Dim sqlCommand As SqlCommand
-            뎮덿 = True
-            뎮뎎.Clear()
-            뎮덣.Clear()
+            DatabaseEnabled = True
+            FriendlyNames.Clear()
+            TableNames.Clear()
             connection = New SqlConnection(connString)
             sqlCommand = connection.CreateCommand()
             sqlCommand.CommandText = holder
             connection.Open()
 
             If connection.State <> ConnectionState.Open Then
-                뎮덿 = False
+                DatabaseEnabled = False
                 Return tables
             End If
             Dim reader As SqlDataReader = sqlCommand.ExecuteReader()
@@ -352,8 +352,8 @@ Module 덛
                         realFriendlyName = reader(a.o.뎮뎋()).ToString.Replace(a.o.덨뎶(), a.o.뎋())
                         tableName = reader(a.o.뎮뎋()).ToString
                     End If
-                    뎮뎎.Add(tableName, realFriendlyName)
-                    뎮덣.Add(realFriendlyName, tableName)
+                    FriendlyNames.Add(tableName, realFriendlyName)
+                    TableNames.Add(realFriendlyName, tableName)
                     tables.Add(realFriendlyName)
                     connt.Close()
                 End If
@@ -380,7 +380,7 @@ Module 덛
         뎮뎀.Clear()
         뎮뎀.Add(0, a.o.덻뎪())
         뎮덪.Add(a.o.덻뎪(), 0)
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return dt
         End If
 
@@ -398,7 +398,7 @@ Module 덛
             connection.Close()
             Return dt
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return dt
@@ -412,7 +412,7 @@ Module 덛
         Dim reader As SqlDataReader
         Dim list As New Dictionary(Of Integer, String)
         list.Add(a.o.뎮돊(), a.o.뎋())
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return list
         End If
         Try
@@ -427,7 +427,7 @@ Module 덛
             connection.Close()
             Return list
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return list
@@ -443,7 +443,7 @@ Module 덛
         Dim reader As SqlDataReader
         Dim list As New Dictionary(Of Integer, String)
         list.Add(a.o.뎮돊(), a.o.뎋())
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return list
         End If
         Try
@@ -461,13 +461,13 @@ Module 덛
             connection.Close()
             Return list
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return list
     End Function
 
-    Public Function 덒(ccComboBox As PresentationControls.CheckBoxComboBox)
+    Public Function CheckedItems(ccComboBox As PresentationControls.CheckBoxComboBox)
         Dim result As New List(Of String)
         For i As Integer = 0 To ccComboBox.CheckBoxItems.Count - 1
             If DirectCast(ccComboBox.CheckBoxItems(i), PresentationControls.CheckBoxComboBoxItem).Checked Then
@@ -480,7 +480,7 @@ Module 덛
         Return String.Join(a.o.뎍돋(), result)
     End Function
 
-    Public Function 덒(ccComboBox As PresentationControls.CheckBoxComboBox, preselect As List(Of String))
+    Public Function CheckItems(ccComboBox As PresentationControls.CheckBoxComboBox, preselect As List(Of String))
         On Error Resume Next
         For i As Integer = 0 To ccComboBox.CheckBoxItems.Count - 1
             With DirectCast(DirectCast(ccComboBox.CheckBoxItems(i), PresentationControls.CheckBoxComboBoxItem).ComboBoxItem, ObjectSelectionWrapper(Of DataRow))
@@ -501,7 +501,7 @@ Module 덛
         Dim dt As DataTable = New DataTable()
         dt.Columns.Add(a.o.덻덮())
         dt.Columns.Add(a.o.덟())
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return dt
         End If
         Try
@@ -516,7 +516,7 @@ Module 덛
             connection.Close()
             Return dt
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return dt
@@ -531,7 +531,7 @@ Module 덛
         Dim dt As DataTable = New DataTable()
         dt.Columns.Add(a.o.덻덮())
         dt.Columns.Add(a.o.덟())
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return dt
         End If
         Try
@@ -546,7 +546,7 @@ Module 덛
             connection.Close()
             Return dt
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return dt
@@ -559,7 +559,7 @@ Module 덛
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader
         Dim dt As List(Of String) = New List(Of String)
-        If tableName.Length = 0 Or 뎮덿 = False Then
+        If tableName.Length = 0 Or DatabaseEnabled = False Then
             Return dt
         End If
         Try
@@ -574,7 +574,7 @@ Module 덛
             connection.Close()
             Return dt
         Catch ex As SqlException
-            뎮(a.o.덻뎏() & ex.ToString)
+            Log(a.o.덻뎏() & ex.ToString)
             connection.Close()
         End Try
         Return dt
@@ -589,7 +589,7 @@ Module 덛
         Dim sqlCommand As SqlCommand
         Dim reader As SqlDataReader = Nothing
         Try
-            뎮덿 = True
+            DatabaseEnabled = True
 
             connection = New SqlConnection(connString)
             sqlCommand = connection.CreateCommand()
@@ -597,7 +597,7 @@ Module 덛
             connection.Open()
 
             If connection.State <> ConnectionState.Open Then
-                뎮덿 = False
+                DatabaseEnabled = False
                 Return a.o.뎋()
             End If
 
@@ -616,7 +616,7 @@ Module 덛
     End Function
 
 
-    Public Function 덒(line As String, Optional delLines As Integer = 1000)
+    Public Function ReadLog(line As String, Optional delLines As Integer = 1000)
         If IO.File.Exists(line) AndAlso IO.File.ReadAllLines(line).Length > delLines Then
             Dim fileContents As New List(Of String)(IO.File.ReadAllLines(line))
             Dim linesToRemove As Integer = fileContents.Count - 60
@@ -628,17 +628,17 @@ Module 덛
         Return value
     End Function
 
-    Public Function 덷(line As String)
+    Public Function ClearLog(line As String)
         System.IO.File.WriteAllText(line, a.o.뎋())
         Return True
     End Function
 
-    Public Function 덒(ByVal ygrid As DataGridView, ByVal col As Integer, ydefault As Boolean) As Integer
+    Public Function CountChecked(ByVal ygrid As DataGridView, ByVal col As Integer, ydefault As Boolean) As Integer
         On Error Resume Next
         Return ygrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CBool(r.Cells(col).EditedFormattedValue) = ydefault).Count
     End Function
 
-    Public Function 덒(dgv As DataGridView, colIndex As Integer)
+    Public Function CheckedValues(dgv As DataGridView, colIndex As Integer)
         Dim ls As New List(Of String)
         For i = 0 To dgv.RowCount - 1
             Dim select_chk = TryCast(dgv(colIndex, i), DataGridViewCheckBoxCell)
@@ -649,7 +649,7 @@ Module 덛
         Return ls
     End Function
 
-    Public Sub 덒(dgv As DataGridView, sFileName As String, Optional nSkipeedColumn As Integer = -1)
+    Public Sub ExportToExcel(dgv As DataGridView, sFileName As String, Optional nSkipeedColumn As Integer = -1)
         Dim sFile As String = sFileName
         Dim ss = New StreamWriter(sFile, False)
         Try

@@ -1,7 +1,7 @@
 Imports System.Net
 
 Namespace 덒
-Public Class 뎛
+Public Class Aktualizacja
     Dim tempFilePath As String = a.o.뎋()
     Sub New()
 
@@ -18,17 +18,17 @@ Public Class 뎛
 
     Private Sub btnOpenUpdateLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenUpdateLink.Click
         Try
-            If 덛.뎮더.뎍덻.Contains(a.o.뎮뎖()) Then
+            If Tools.뎮더.뎍덻.Contains(a.o.뎮뎖()) Then
                 tempFilePath = System.IO.Path.GetTempPath + Guid.NewGuid.ToString + a.o.뎮뎖()
                 Dim file As New WebClient
                 AddHandler file.DownloadProgressChanged, AddressOf Client_DownloadProgressChanged
                 AddHandler file.DownloadFileCompleted, AddressOf Client_DownloadFileCompleted
-                file.DownloadFileAsync(New Uri(덛.뎮더.뎍덻), tempFilePath)
+                file.DownloadFileAsync(New Uri(Tools.뎮더.뎍덻), tempFilePath)
                 btnOpenUpdateLink.Visible = False
                 ProgressBar.Visible = True
                 Me.Cursor = Cursors.WaitCursor
             Else
-                System.Diagnostics.Process.Start(덛.뎮더.뎍덻)
+                System.Diagnostics.Process.Start(Tools.뎮더.뎍덻)
             End If
         Catch ex As Exception
             MsgBox(a.o.뎮뎅() + ex.Message, MsgBoxStyle.Critical)
@@ -67,12 +67,12 @@ Public Class 뎛
     End Function
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        txtCurrentVersion.Text = 덛.뎍()
+        txtCurrentVersion.Text = Tools.GetVersion()
         Dim randomValue As Integer = RandomNumber(1, 100)
         webVersionHistory.Navigate(a.o.뎮덹() & randomValue)
         webVersionHistory.Refresh(WebBrowserRefreshOption.Completely)
-        If 덛.뎮더.뎍돉 = True Then
-            lblMessage.Text = a.o.뎮뎊() + 덛.뎮더.뎍덷 + a.o.뎮덵()
+        If Tools.뎮더.뎍돉 = True Then
+            lblMessage.Text = a.o.뎮뎊() + Tools.뎮더.뎍덷 + a.o.뎮덵()
             lblMessage.ForeColor = Color.OrangeRed
         Else
             btnOpenUpdateLink.Enabled = False

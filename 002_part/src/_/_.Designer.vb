@@ -1,6 +1,6 @@
 Namespace 덒
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class 뎛
+Partial Class Aktualizacja
     Inherits System.Windows.Forms.Form
 
     'Formularz przesłania metodę dispose, aby wyczyścić listę składników.

@@ -70,7 +70,7 @@ Public Class 뎸
         Me.덜 = a.o.뎋()
         Me.뎿 = a.o.뎋()
         Me.뎑 = a.o.뎍덹()
-        Me.뎩 = 덛.뎍()
+        Me.뎩 = Tools.GetVersion()
         Me.뎾 = a.o.뎋()
         Me.뎐 = a.o.뎋()
 
@@ -114,8 +114,8 @@ Public Class 뎸
 
         myList.Clear()
 
-        If System.IO.File.Exists(덛.뎮뎜.뎮독 & a.o.뎍뎲()) Then
-            덛.뎮(a.o.뎍뎗())
+        If System.IO.File.Exists(Tools.Paths.DataFolder & a.o.뎍뎲()) Then
+            Tools.Log(a.o.뎍뎗())
             myList.Add(a.o.뎍덬(), a.o.뎋())
             myList.Add(a.o.뎍뎧(), a.o.뎋())
             myList.Add(a.o.뎍덓(), a.o.뎋())
@@ -124,7 +124,7 @@ Public Class 뎸
             ' Read the config file into an XML document.
             myDoc = New XmlDocument()
             myDataSet = New DataSet()
-            myDoc.Load(덛.뎮뎜.뎮독 & a.o.뎍뎲())
+            myDoc.Load(Tools.Paths.DataFolder & a.o.뎍뎲())
             myDataSet.ReadXml(New XmlTextReader(New StringReader(myDoc.DocumentElement.OuterXml)))
 
             myList(a.o.뎍덬()) = myDataSet.Tables(0).Rows(0)(a.o.뎍덬()).ToString()
@@ -135,12 +135,12 @@ Public Class 뎸
             myAdmin.뎻 = myList(a.o.뎍덓())
             If myAdmin.덨() = True Then
                 myAdmin.덡()
-                System.IO.File.Delete(덛.뎮뎜.뎮독 & a.o.뎍뎲())
-                덛.뎮(a.o.뎍데())
+                System.IO.File.Delete(Tools.Paths.DataFolder & a.o.뎍뎲())
+                Tools.Log(a.o.뎍데())
             Else
                 MsgBox(a.o.뎍뎃() & myAdmin.뎍돊, MsgBoxStyle.Exclamation)
 
-                덛.뎮(a.o.뎍뎃() & myAdmin.뎍돊)
+                Tools.Log(a.o.뎍뎃() & myAdmin.뎍돊)
 
             End If
 
@@ -181,7 +181,7 @@ Public Class 뎸
 
         serializer.Serialize(writer, myList)
         Me.뎍돈 = Me.EncryptText(writer.ToString, a.o.뎍덳())
-        System.IO.File.WriteAllText(덛.뎮뎜.뎮독 & a.o.뎍뎔(), Me.뎍돈)
+        System.IO.File.WriteAllText(Tools.Paths.DataFolder & a.o.뎍뎔(), Me.뎍돈)
         Return True
 
     End Function
@@ -191,7 +191,7 @@ Public Class 뎸
         Dim xmlText As String
 
         Try
-            Me.뎍돈 = System.IO.File.ReadAllText(덛.뎮뎜.뎮독 & a.o.뎍뎔())
+            Me.뎍돈 = System.IO.File.ReadAllText(Tools.Paths.DataFolder & a.o.뎍뎔())
             If Me.뎍돈.Length > 0 Then
                 xmlText = Me.DecryptText(Me.뎍돈, a.o.뎍덳())
 
@@ -305,7 +305,7 @@ Public Class 뎸
                 Me.뎻 = a.o.뎋()
                 Me.뎺 = a.o.뎋()
                 Me.뎍뎮 = 0
-                System.IO.File.Delete(덛.뎮뎜.뎮독 & a.o.뎍뎔())
+                System.IO.File.Delete(Tools.Paths.DataFolder & a.o.뎍뎔())
                 Return True
             Else
                 If xCheck(1) = a.o.뎍뎙() Then
@@ -395,7 +395,7 @@ Public Class 뎸
                 Case a.o.뎍뎹()
                     뎍뎮 = 2
                     뎍돊 = xCheck2(1)
-                    System.IO.File.Delete(덛.뎮뎜.뎮독 & a.o.뎍뎔())
+                    System.IO.File.Delete(Tools.Paths.DataFolder & a.o.뎍뎔())
                 Case Else
                     뎍뎮 = 0
             End Select
@@ -408,7 +408,7 @@ Public Class 뎸
                 MsgBox(뎍돊, MsgBoxStyle.Exclamation)
             End If
             If 뎍돉 Then
-                덛.뎮(a.o.뎍돎())
+                Tools.Log(a.o.뎍돎())
             End If
             Return True
         End If

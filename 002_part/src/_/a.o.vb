@@ -77,14 +77,14 @@ Friend Class o
     Friend Shared ReadOnly Property 뎮덡 As String = "DigitalProductId"
     Friend Shared ReadOnly Property 뎮덻 As String = "DigitalProductId4"
 
-    ' Update window (뎛)
+    ' Update window (Aktualizacja)
     Friend Shared ReadOnly Property 뎮뎖 As String = ".exe"
     Friend Shared ReadOnly Property 뎮뎅 As String = "Błąd pobierania aktualizacji: "
     Friend Shared ReadOnly Property 뎮덹 As String = Setting("UpdateUrl", "http://127.0.0.1:8085/update") & "?history="
     Friend Shared ReadOnly Property 뎮뎊 As String = "Dostępna jest nowa wersja "
     Friend Shared ReadOnly Property 뎮덵 As String = ". Kliknij przycisk, aby ją pobrać."
 
-    ' Error report (덛.덒(eventLog, description))
+    ' Error report (Tools.ReportError(eventLog, description))
     Friend Shared ReadOnly Property 덨뎜 As String = Setting("ErrorUrl", "http://127.0.0.1:8085/error")
     Friend Shared ReadOnly Property 덨돀 As String = "version="
     Friend Shared ReadOnly Property 덨덕 As String = "&key="
@@ -92,7 +92,7 @@ Friend Class o
     Friend Shared ReadOnly Property 뎮덬 As String = vbCrLf
     Friend Shared ReadOnly Property 덨뎟 As String = "&os="
 
-    ' Tools (덛)
+    ' Tools
     Friend Shared ReadOnly Property 덨덥 As String = "DoubleBuffered"
     Friend Shared ReadOnly Property 덨덿 As String = "S-1-5-32-544"
     Friend Shared ReadOnly Property 덨뎪 As String = "ąćęłńóśźżĄĆĘŁŃÓŚŹŻ"
@@ -138,7 +138,7 @@ Friend Class o
     Friend Shared ReadOnly Property 덨뎗 As String = "{0} - {1}"
     Friend Shared ReadOnly Property 덨뎧 As String = "<br>"
 
-    ' Excel 2003 XML export (덛.덒(dgv, sFileName))
+    ' Excel 2003 XML export (Tools.ExportToExcel(dgv, sFileName))
     Friend Shared ReadOnly Property 덨덓 As String = "<?xml version=""1.0""?>"
     Friend Shared ReadOnly Property 덨뎵 As String = "<?mso-application progid=""Excel.Sheet""?>"
     Friend Shared ReadOnly Property 덨뎽 As String = "<Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"""
@@ -164,7 +164,7 @@ Friend Class o
     Friend Shared ReadOnly Property 덨뎙 As String = "</Workbook>"
     Friend Shared ReadOnly Property 덨뎯 As String = "Nie udało się zapisać pliku Excel."
 
-    ' GSM modem settings (k)
+    ' GSM modem settings (KonfiguracjaModemu)
     Friend Shared ReadOnly Property 덵 As String = "ModemPort"
     Friend Shared ReadOnly Property 돇 As String = "ModemPIN"
     Friend Shared ReadOnly Property 뎂 As String = "ModemSMSC"
@@ -205,7 +205,7 @@ Friend Class o
     Friend Shared ReadOnly Property 덷뎖 As String = "Nie udało się połączyć z modemem."
     Friend Shared ReadOnly Property 덷뎅 As String = "Wyszukiwanie modemów na wszystkich portach może potrwać kilka minut. Kontynuować?"
 
-    ' Database connection settings keys (덛.뎮뎤)
+    ' Database connection settings keys (Tools.Settings)
     Friend Shared ReadOnly Property 덻더 As String = "DbServer"
     Friend Shared ReadOnly Property 덻덥 As String = "DbUsername"
     Friend Shared ReadOnly Property 돉뎘 As String = "DbPassword"
@@ -342,7 +342,7 @@ Friend Class o
     Friend Shared ReadOnly Property 돊돆 As String = "Nie udało się wysłać zgłoszenia: "
     Friend Shared ReadOnly Property 돊덤 As String = "Błąd wysyłania zgłoszenia: "
 
-    ' SMS gateway settings (Config, called through doc.Text); keys of 덛.뎮뎤
+    ' SMS gateway settings (Config, called through doc.Text); keys of Tools.Settings
     Friend Shared ReadOnly Property 호텔예약 As String = "SmsMode"
     Friend Shared ReadOnly Property 홈택스 As String = "API"
     Friend Shared ReadOnly Property API As String = "SmsApiUrl"

@@ -1,6 +1,6 @@
 Namespace 덒
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class k
+Partial Class KonfiguracjaModemu
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class k
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(k))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(KonfiguracjaModemu))
         Me.Label1 = New System.Windows.Forms.Label()
         Me.selCOMM = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()

@@ -1,5 +1,5 @@
 Namespace 덒
-Public Class k
+Public Class KonfiguracjaModemu
 
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' With this, a failing step such as a duplicate key in Add is skipped and loading goes on.
@@ -34,32 +34,32 @@ Public Class k
         Next
 
 
-        selCOMM.SelectedText = 덛.뎮뎤(a.o.덵())
-        txtPIN.Text = 덛.뎮뎤(a.o.돇())
+        selCOMM.SelectedText = Tools.Settings(a.o.덵())
+        txtPIN.Text = Tools.Settings(a.o.돇())
 
         ' A stored number not in the list is shown as typed text, so it survives reopening the
         ' form.
-        If smsCenters.ContainsValue(덛.뎮뎤(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())) Then
-            selSMSCenter.SelectedValue = 덛.뎮뎤(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())
+        If smsCenters.ContainsValue(Tools.Settings(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())) Then
+            selSMSCenter.SelectedValue = Tools.Settings(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())
         Else
-            selSMSCenter.Text = 덛.뎮뎤(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())
+            selSMSCenter.Text = Tools.Settings(a.o.뎂()).Replace(a.o.뎮덨(), a.o.뎋())
         End If
     End Sub
 
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         On Error Resume Next
-        덛.뎮뎤(a.o.돇()) = txtPIN.Text
-        덛.뎮뎤(a.o.덵()) = selCOMM.Text
-        덛.뎮뎤(a.o.뎂()) = If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue)
-        덛.뎮돀.덒(False)
+        Tools.Settings(a.o.돇()) = txtPIN.Text
+        Tools.Settings(a.o.덵()) = selCOMM.Text
+        Tools.Settings(a.o.뎂()) = If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue)
+        Tools.Store.Save(False)
 
         Me.Close()
     End Sub
 
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
         Cursor = Cursors.WaitCursor
-        Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
+        Dim modem As New ModemGSM(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
         modem.Testuj()
         Cursor = Cursors.Arrow
     End Sub
@@ -76,15 +76,15 @@ Public Class k
             lblSNtext.Text = a.o.뎋()
             lblCSQText.Text = a.o.뎋()
             Cursor = Cursors.WaitCursor
-            Dim modem As New 뎡(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
-            If modem.덡() Then
+            Dim modem As New ModemGSM(selCOMM.Text, txtPIN.Text, If(selSMSCenter.SelectedIndex <= 0, selSMSCenter.Text.Replace(a.o.뎮덨(), a.o.뎋()), selSMSCenter.SelectedValue), 5000)
+            If modem.Rozpoznaj() Then
                 lblManufacturerText.Text = modem.IMEI
-                lblIMEIText.Text = modem.뎍뎓
+                lblIMEIText.Text = modem.NumerIMEI
                 lblModelText.Text = modem.NrModemu
-                lblNumberText.Text = If(modem.뎍뎎 Is a.o.뎋(), a.o.덷뎷(), modem.뎍뎎)
+                lblNumberText.Text = If(modem.NumerWłasny Is a.o.뎋(), a.o.덷뎷(), modem.NumerWłasny)
                 lblPINText.Text = If(modem.PinPróby, a.o.덷뎏(), a.o.덷뎢())
-                lblSMSCenterText.Text = If(modem.뎍독 Is a.o.뎋(), a.o.덷뎷(), modem.뎍독)
-                lblSNtext.Text = modem.뎍덑
+                lblSMSCenterText.Text = If(modem.CentrumSMS Is a.o.뎋(), a.o.덷뎷(), modem.CentrumSMS)
+                lblSNtext.Text = modem.NumerSeryjny
                 Dim signalQuality As Integer
                 ' TryParse leaves 0 when the reply is not a number, so an unreadable reply gets
                 ' the same text as 0 and 99.

@@ -4,9 +4,9 @@ Imports WindowsApplication1
 Namespace 덒
 ''' <summary>
 ''' The main window's openers: the banner buttons, a help menu and a settings menu on m_M made of the
-''' menu items n.vb declares, and the column chooser and history on the grid's context menu.
+''' menu items OknoGłówne declares, and the column chooser and history on the grid's context menu.
 ''' </summary>
-Partial Public Class n
+Partial Public Class OknoGłówne
 
     Private Sub n_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TematyPomocyToolStripMenuItem = New ToolStripMenuItem("Tematy pomocy")
@@ -17,7 +17,7 @@ Partial Public Class n
         HelpToolStripMenuItem = New ToolStripMenuItem("Pomoc", Nothing, TematyPomocyToolStripMenuItem, IndexToolStripMenuItem, LicencjaToolStripMenuItem, AktualizacjaMenuItem, AboutToolStripMenuItem)
         ProfileToolStripMenuItem = New ToolStripMenuItem("Ustawienia", Nothing,
             New ToolStripMenuItem("Bramka SMS", Nothing, AddressOf b_Settings_Click),
-            New ToolStripMenuItem("Modem GSM", Nothing, Sub() ShowDialogOf(New k)))
+            New ToolStripMenuItem("Modem GSM", Nothing, Sub() ShowDialogOf(New KonfiguracjaModemu)))
         m_M.Items.AddRange({ProfileToolStripMenuItem, HelpToolStripMenuItem})
         menuListSettings = New ToolStripMenuItem("Nastavení sloupců")
         menuHistory = New ToolStripMenuItem("Historia")
@@ -59,31 +59,31 @@ Partial Public Class n
     End Sub
 
     Private Sub AktualizacjaMenuItem_Click(sender As Object, e As EventArgs) Handles AktualizacjaMenuItem.Click
-        덛.뎮더.돊()
-        ShowDialogOf(New 뎛)
+        Tools.뎮더.돊()
+        ShowDialogOf(New Aktualizacja)
     End Sub
 
     ''' <summary>The chooser sets the grid and its widths; the shown columns are kept with them for the next start.</summary>
     Private Sub menuListSettings_Click(sender As Object, e As EventArgs) Handles menuListSettings.Click
         ShowDialogOf(New Nastaveni_Sloupce)
-        덛.뎮뎤("Table_SessoesColumns") = 덛.덒(checkColumn)
-        덛.뎮돀.덒(False)
+        Tools.Settings("Table_SessoesColumns") = Tools.SelectedColumns(checkColumn)
+        Tools.Store.Save(False)
     End Sub
 
     Private Sub M_PrintList_Click(sender As Object, e As EventArgs) Handles M_PrintList.Click, tsmi_LSave.Click
         Using dialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls"}
-            If dialog.ShowDialog() = DialogResult.OK Then 덛.덒(dgv_L2, dialog.FileName, -1)
+            If dialog.ShowDialog() = DialogResult.OK Then Tools.ExportToExcel(dgv_L2, dialog.FileName, -1)
         End Using
     End Sub
 End Class
 
 ''' <summary>
-''' The main window under the name the column chooser uses (My.Forms.MainForm): n with its first
+''' The main window under the name the column chooser uses (My.Forms.MainForm): OknoGłówne with its first
 ''' list as dgvMain and that list's columns, after the two fixed ones, as the chooser's items
 ''' (checkColumn, checked where the column is shown), with the saved sizing, widths and shown columns.
 ''' </summary>
 Public Class MainForm
-    Inherits n
+    Inherits OknoGłówne
 
     Public ReadOnly Property dgvMain As DataGridView
         Get
@@ -98,15 +98,15 @@ Public Class MainForm
     End Property
 
     Public Sub New()
-        dgvMain.AutoSizeColumnsMode = If(CBool(덛.뎮뎤(a.o.돋())), DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
-        덛.뎍(dgvMain, 덛.뎮뎤("Table_SessoesLayout"))
-        If 덛.뎮뎤("Table_SessoesColumns") <> a.o.뎋() Then 덛.덒(dgvMain, 덛.뎮뎤("Table_SessoesColumns"))
-        덛.뎮덥.Clear()
+        dgvMain.AutoSizeColumnsMode = If(CBool(Tools.Settings(a.o.돋())), DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+        Tools.ApplyColumnWidths(dgvMain, Tools.Settings("Table_SessoesLayout"))
+        If Tools.Settings("Table_SessoesColumns") <> a.o.뎋() Then Tools.ShowColumns(dgvMain, Tools.Settings("Table_SessoesColumns"))
+        Tools.ColumnItems.Clear()
         For i As Integer = 2 To dgvMain.Columns.Count - 1
-            덛.뎮덥.Add(New Column With {.Id = i, .nazev = dgvMain.Columns(i).HeaderText})
+            Tools.ColumnItems.Add(New Column With {.Id = i, .nazev = dgvMain.Columns(i).HeaderText})
         Next
-        checkColumn = New PresentationControls.ListSelectionWrapper(Of IColumn)(덛.뎮덥)
-        덛.덒(checkColumn, String.Join(",", From c As DataGridViewColumn In dgvMain.Columns Where c.Visible Select c.Index))
+        checkColumn = New PresentationControls.ListSelectionWrapper(Of IColumn)(Tools.ColumnItems)
+        Tools.SelectColumns(checkColumn, String.Join(",", From c As DataGridViewColumn In dgvMain.Columns Where c.Visible Select c.Index))
     End Sub
 
     Private Class Column

@@ -8,10 +8,10 @@ Imports System.Web
 
 Namespace 덒
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Public Class n
+Partial Public Class OknoGłówne
     Inherits System.Windows.Forms.Form
 
-    Public DataProvider As 덢
+    Public DataProvider As DataProvider
     Public Profile As String
     ''' <summary>
     ''' Neither dictionary has an initializer, so both stay Nothing until something assigns them,

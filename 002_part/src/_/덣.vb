@@ -1,45 +1,45 @@
 Namespace 덒
 ''' <summary>
-''' The settings store behind 덛.뎮뎤: New loads the settings file (덛.뎮뎜.뎮돍), 덒(Boolean) writes it
+''' The settings store behind Tools.Settings: New loads the settings file (Tools.Paths.SettingsFile), Save writes it
 ''' back. The saved database settings give JalmeLia.Connections (linked from the console part) its
 ''' connection string.
 ''' </summary>
-Public Class 덣
+Public Class SettingsStore
 
     Public Sub New()
         For Each key As String In {a.o.덻더(), a.o.덻덥(), a.o.돉뎘(), a.o.덻덿(), "Table_SessoesLayout", "Table_SessoesColumns", a.o.덻뎔(), a.o.덻뎫(), a.o.덻덽(), a.o.덻돏(), a.o.덻뎞(), a.o.덻돌(), a.o.덻뎭(), a.o.덻뎹(), a.o.덻덜()}
-            덛.뎮뎤(key) = a.o.뎋()
+            Tools.Settings(key) = a.o.뎋()
         Next
         For Each key As String In {a.o.덻덝(), a.o.덻뎻(), a.o.독()}
-            덛.뎮뎤(key) = False.ToString
+            Tools.Settings(key) = False.ToString
         Next
         For Each key As String In {a.o.덻뎴(), a.o.덻뎌(), a.o.덻덳(), a.o.덻뎑(), a.o.덻뎐()}
-            덛.뎮뎤(key) = 0.ToString
+            Tools.Settings(key) = 0.ToString
         Next
         For Each key As String In {"zobraz_sloupec_mail", a.o.돋()}
-            덛.뎮뎤(key) = True.ToString
+            Tools.Settings(key) = True.ToString
         Next
-        If Not IO.File.Exists(덛.뎮뎜.뎮돍) Then Return
-        For Each item As XElement In XElement.Load(덛.뎮뎜.뎮돍).Elements()
-            덛.뎮뎤(item.@k) = item.Value
+        If Not IO.File.Exists(Tools.Paths.SettingsFile) Then Return
+        For Each item As XElement In XElement.Load(Tools.Paths.SettingsFile).Elements()
+            Tools.Settings(item.@k) = item.Value
         Next
     End Sub
 
-    Public Function 덒(restart As Boolean) As Boolean
+    Public Function Save(restart As Boolean) As Boolean
         Dim file As New XElement("settings")
-        For Each item In 덛.뎮뎤
+        For Each item In Tools.Settings
             file.Add(New XElement("s", New XAttribute("k", item.Key), item.Value))
         Next
-        file.Save(덛.뎮뎜.뎮돍)
+        file.Save(Tools.Paths.SettingsFile)
         Return True
     End Function
 End Class
 End Namespace
 
 Namespace JalmeLia
-''' <summary>What the linked Connections.vb reads in this program: the settings of 덛.뎮뎤 under their keys.</summary>
+''' <summary>What the linked Connections.vb reads in this program: the settings of Tools.Settings under their keys.</summary>
 Module UserChoose
-    Public ReadOnly Property ConnectionData As Dictionary(Of String, String) = 덛.뎮뎤
+    Public ReadOnly Property ConnectionData As Dictionary(Of String, String) = Tools.Settings
 End Module
 
 ''' <summary>The connection-string parts and setting keys Connections.vb uses.</summary>

@@ -1,5 +1,5 @@
 Namespace 덒
-''' <summary>Types of module 덛's fields 뎮덗, 뎮덕, 뎮뎟, 뎮덾 and of n.DataProvider; no member of them is used.</summary>
+''' <summary>Types of module Tools' fields 뎮덗, 뎮덕, 뎮뎟, 뎮덾 and of OknoGłówne.DataProvider; no member of them is used.</summary>
 Public Class 덪
 End Class
 
@@ -12,6 +12,6 @@ End Class
 Public Class 뎓
 End Class
 
-Public Class 덢
+Public Class DataProvider
 End Class
 End Namespace
