@@ -1,6 +1,6 @@
 Imports System.Net.Sockets
 Imports System.Windows.Forms
-Imports 덒
+Imports JalmeLia_Config
 
 ''' <summary>
 ''' The jobs behind the dialogs and module Tools, run against the stand-ins on this machine: SMS gateway,

@@ -1,4 +1,4 @@
-Imports 덒
+Imports JalmeLia_Config
 
 ''' <summary>Rules that rest on the values of the string table (a.o and its other names).</summary>
 Public Class StringsTests

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports 덒
+Imports JalmeLia_Config
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

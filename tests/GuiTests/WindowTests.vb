@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports 덒
+Imports JalmeLia_Config
 
 ''' <summary>The main window, its dialogs, and the settings they save and restore.</summary>
 Public Class WindowTests

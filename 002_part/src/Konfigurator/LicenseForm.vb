@@ -52,7 +52,7 @@ Public Class LicenseForm
         txtLicenseNIP.Text = AppGlobals.License.NIP
         txtLicenseKey.Text = AppGlobals.License.LicenseKey
 
-        Dim dirName As String = 덒.Tools.ExePath
+        Dim dirName As String = JalmeLia_Config.Tools.ExePath
         ' Tools.ExePath is the program folder as a file URI, so LocalPath turns it into a directory path; Bestellung.rtf must
         ' sit beside the executable.
         richLicenseText.LoadFile(New Uri(dirName).LocalPath & "\Bestellung.rtf")

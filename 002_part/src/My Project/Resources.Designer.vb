@@ -1,4 +1,4 @@
-' My.Resources: images from Resources.resx; its string members are names for the string table a.o (_/a.o.vb).
+' My.Resources: images from Resources.resx; its string members are names for the string table a.o (a.o.vb).
 Namespace My.Resources
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
     Friend Module Resources

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class Config
 	Private Sub Config_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		On Error Resume Next

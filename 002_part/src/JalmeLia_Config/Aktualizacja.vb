@@ -1,6 +1,6 @@
 Imports System.Net
 
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class Aktualizacja
     Dim tempFilePath As String = a.o.뎋()
     Sub New()

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Module Pomocnicze
     ''' <summary>
     ''' Case-sensitive substring test; False when no values are given.

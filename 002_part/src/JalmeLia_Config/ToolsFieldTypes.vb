@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>Types of module Tools' fields 뎮덗, 뎮덕, 뎮뎟, 뎮덾 and of OknoGłówne.DataProvider; no member of them is used.</summary>
 Public Class 덪
 End Class

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>
 ''' The GSM modem as the modem settings window (KonfiguracjaModemu) uses it: Tracker.Comunicator with the four
 ''' values KonfiguracjaModemu shows that Comunicator's diagnosis does not read (IMEI, own number,

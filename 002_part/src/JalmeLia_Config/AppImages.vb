@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>
 ''' Layout numbers and banner images of the main window's designer (n.Designer.vb). LayoutNumber1 is
 ''' also the month of the lists' default dates. The banner images are blank placeholders.

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Partial Class OknoGłówne
     Inherits System.Windows.Forms.Form
 

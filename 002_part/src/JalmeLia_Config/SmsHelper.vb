@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class SmsHelper
 
     Private Shared LandlineAreaCodes As Integer() = {12, 13, 14, 15, 16, 17, 18, 22, 23, 24, 25, 29, 32, 33, 34, 41, 42, 43, 44, 46, 48, 52, 54, 55, 56, 58, 59, 61, 62, 63, 65, 67, 68, 71, 74, 75, 76, 77, 81, 82, 83, 84, 85, 86, 87, 89, 91, 94, 95}

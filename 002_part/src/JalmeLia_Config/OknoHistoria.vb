@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class OknoHistoria
 
     Public Sub New()

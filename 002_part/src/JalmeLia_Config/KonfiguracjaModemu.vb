@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class KonfiguracjaModemu
 
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -8,7 +8,7 @@ Imports Microsoft.Win32.TaskScheduler
 Imports PresentationControls
 Imports WindowsApplication1
 
-Namespace 덒
+Namespace JalmeLia_Config
 Module Tools
     Public 뎮덝 As Integer
     Public FriendlyNames As New Dictionary(Of String, String)

@@ -1,6 +1,6 @@
 Imports System.IO
 
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class InfoHelp
 
 	Private Sub InfoHelp_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>
 ''' The settings store behind Tools.Settings: New loads the settings file (Tools.Paths.SettingsFile), Save writes it
 ''' back. The saved database settings give JalmeLia.Connections (linked from the console part) its

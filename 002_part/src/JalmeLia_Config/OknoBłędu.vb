@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>The error report window Tools.ReportError shows after posting a report: txtEvent the event, txtDescription its description.</summary>
 Public Class OknoBłędu
     Inherits Form

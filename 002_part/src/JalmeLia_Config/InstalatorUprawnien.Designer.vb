@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 <System.ComponentModel.RunInstaller(True)> Public Class InstalatorUprawnien
     Inherits System.Configuration.Install.Installer
 

@@ -3,7 +3,7 @@ Imports System.Data
 Imports Microsoft.VisualBasic.FileIO
 Imports System.Data.SqlClient
 
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class ArticleData
 
     Function Article(Optional mode As Int32 = 0, Optional filter As Object = Nothing)

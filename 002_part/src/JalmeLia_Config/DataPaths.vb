@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>
 ''' Paths of the program's data: DataFolder is the data folder under ProgramData (the folder the installer
 ''' opens to users), IniFile the INI file of PlikIni, SettingsFile the settings file of SettingsStore, LicenceFile the

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class OknoHistoria
     Inherits System.Windows.Forms.Form

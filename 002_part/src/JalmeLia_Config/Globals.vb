@@ -29,7 +29,7 @@ Public Class Globals
 End Class
 End Namespace
 
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class AppGlobals
     Inherits JalmeLia_Config.Globals
 

@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class Aktualizacja
     Inherits System.Windows.Forms.Form

@@ -8,7 +8,7 @@ Imports System.IO
 Imports System.Xml
 Imports System.Xml.Serialization
 Imports System.Management
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class 뎸
 
     Public Const 던 = 1

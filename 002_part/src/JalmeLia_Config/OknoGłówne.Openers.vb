@@ -1,7 +1,6 @@
-Imports JalmeLia_Config
 Imports WindowsApplication1
 
-Namespace 덒
+Namespace JalmeLia_Config
 ''' <summary>
 ''' The main window's openers: the banner buttons, a help menu and a settings menu on m_M made of the
 ''' menu items OknoGłówne declares, and the column chooser and history on the grid's context menu.

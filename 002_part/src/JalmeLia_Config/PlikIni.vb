@@ -1,4 +1,4 @@
-Namespace 덒
+Namespace JalmeLia_Config
 Public Class PlikIni
 
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal p0 As String, ByVal p1 As String, ByVal p2 As String, ByVal p3 As String, ByVal p4 As Integer, ByVal p5 As String) As Integer

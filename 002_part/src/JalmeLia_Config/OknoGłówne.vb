@@ -6,7 +6,7 @@ Imports System.Security.Cryptography.X509Certificates
 Imports System.Web
 
 
-Namespace 덒
+Namespace JalmeLia_Config
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class OknoGłówne
     Inherits System.Windows.Forms.Form
