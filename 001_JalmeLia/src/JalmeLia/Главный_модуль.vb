@@ -247,14 +247,14 @@ Namespace JalmeLia
                 Dim Вес_2 As Double = 0
                 Dim Веса_по_группам As New Dictionary(Of String, Double)
                 Dim Переменные As New Dictionary(Of String, String)
-                Dim Запрос_1, Запрос_2, Запрос_3 As String
+                Dim Тема, Текст_письма, Текст_SMS As String
                 Dim Результат() As String = {}
                 ' DBNull in these three columns becomes Информация.쿙, so the length test at 255
                 ' treats a missing value as empty.
                 Dim Идентификатор As Object = row.Value.Item(Информация.쾫)
-                Dim Параметр_1 As Object = IIf(IsDBNull(row.Value.Item(Информация.쿗쾋)), Информация.쿙, row.Value.Item(Информация.쿗쾋).ToString)
-                Dim Параметр_2 As Object = IIf(IsDBNull(row.Value.Item(Информация.쿗쾻)), Информация.쿙, row.Value.Item(Информация.쿗쾻).ToString)
-                Dim Параметр_3 As Object = IIf(IsDBNull(row.Value.Item(Информация.쿧쾙)), Информация.쿙, row.Value.Item(Информация.쿧쾙).ToString)
+                Dim Адрес_почты As Object = IIf(IsDBNull(row.Value.Item(Информация.쿗쾋)), Информация.쿙, row.Value.Item(Информация.쿗쾋).ToString)
+                Dim Номер_телефона As Object = IIf(IsDBNull(row.Value.Item(Информация.쿗쾻)), Информация.쿙, row.Value.Item(Информация.쿗쾻).ToString)
+                Dim Копия As Object = IIf(IsDBNull(row.Value.Item(Информация.쿧쾙)), Информация.쿙, row.Value.Item(Информация.쿧쾙).ToString)
                 For Each find_row As DataRow In Таблица.Rows
                     If find_row.Item(Информация.쿧쿉) = row.Key Then
                         ' DateTime.Parse uses the current culture, so the stored date text must
@@ -302,19 +302,19 @@ Namespace JalmeLia
                 '-----------------------------------------------------------------------------------------------------------------------
                 ' 08.09.2019 Унификация алгоритмов постановок запросов к БД на обновления, вставки и удаления (update-insert-delete)
                 '-----------------------------------------------------------------------------------------------------------------------
-                Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾮), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
-                Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾪, row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
-                Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿂), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Тема = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾮), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Текст_письма = Шаблоны.Заполнить_файл(Информация.쿔쾪, row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
+                Текст_SMS = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿂), row.Value, Переменные.Union(Сборка_Листинг).ToDictionary(Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Key, Function(Пара_Ключ_Значение) Пара_Ключ_Значение.Value))
                 '
                 If Номера_накладных.Count <> 0 Then
-                    ' The three requests above merge Переменные with Сборка_Листинг. Union drops
+                    ' The three texts above merge Переменные with Сборка_Листинг. Union drops
                     ' only identical pairs, so one key with two different values makes
                     ' ToDictionary throw.
                     If (Первый_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾵 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쾡)) Then
-                        ' An empty or missing first parameter sends nothing. The group is recorded
+                        ' An empty or missing e-mail address sends nothing. The group is recorded
                         ' as rejected and logged with its identifier.
-                        If Параметр_1.ToString.Length > 0 Then
-                            Результат = Почта.Отправить(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, Параметр_3.ToString)
+                        If Адрес_почты.ToString.Length > 0 Then
+                            Результат = Почта.Отправить(Адрес_почты.ToString, Идентификатор.ToString, Тема, Текст_письма, Копия.ToString)
                             Отправлено += 1
                             Dim Тип_файла As String = Информация.쿙
                             ' Any value other than Информация.쿒 counts as the other outcome for
@@ -341,9 +341,9 @@ Namespace JalmeLia
                         End If
                     End If
                     If (Второй_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾵 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쿲)) Then
-                        ' The second parameter must pass SMS_шлюз.Номер_верен after conversion by SMS_шлюз.Полный_номер. Otherwise
+                        ' The phone number must pass SMS_шлюз.Номер_верен after conversion by SMS_шлюз.Полный_номер. Otherwise
                         ' the group is recorded as rejected and logged.
-                        If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Параметр_2))) Then
+                        If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Номер_телефона))) Then
                             Dim Тип_файла As String = Информация.쿙
                             If (Конфигурация(Информация.쿧쿋) = Информация.쿧쿨 Or Конфигурация(Информация.쿧쿋) = Информация.쿔쾸) Then
                                 ' Only the configured mode is lowercased. Информация.쿧쿨 and
@@ -351,18 +351,18 @@ Namespace JalmeLia
                                 Dim Режим As String = Конфигурация(Информация.쿧쾾).ToString.ToLower
                                 Select Case Режим
                                     Case Информация.쿧쿨
-                                        Результат = SMS_шлюз.Отправить(CStr(SMS_шлюз.Полный_номер(CStr(Параметр_2))), Запрос_3)
+                                        Результат = SMS_шлюз.Отправить(SMS_шлюз.Полный_номер(CStr(Номер_телефона)), Текст_SMS)
                                         If Результат(0) = Информация.쿒 Then
                                             Тип_файла = Информация.쿔쾱
                                         Else
-                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
+                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(Результат(1)) & Информация.쿉
                                         End If
                                     Case Информация.쿔쾸
-                                        Результат = SMS_шлюз_2.Отправить(CStr(SMS_шлюз_2.Полный_номер(CStr(Параметр_2))), Запрос_3)
+                                        Результат = SMS_шлюз_форма.Отправить(SMS_шлюз_форма.Полный_номер(CStr(Номер_телефона)), Текст_SMS)
                                         If Результат(0) = Информация.쿒 Then
                                             Тип_файла = Информация.쿔쾱
                                         Else
-                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз_2.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
+                                            Тип_файла = Информация.쿔쾌 & SMS_шлюз_форма.Описание_ошибки(Результат(1)) & Информация.쿉
                                         End If
                                 End Select
                             End If
@@ -371,7 +371,7 @@ Namespace JalmeLia
                                 ' every group sent on this route.
                                 Dim Клиент As New Tracker.Comunicator(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
                                 Клиент.Otwórz()
-                                Dim Ответ As Object = Клиент.Wyślij(CStr(Параметр_2), Запрос_3)
+                                Dim Ответ As Object = Клиент.Wyślij(CStr(Номер_телефона), Текст_SMS)
                                 Клиент.Zamknij()
                                 ' Ответ is late-bound. Only a value equal to True counts as
                                 ' success, and anything else produces the second result pair.
@@ -422,9 +422,9 @@ Namespace JalmeLia
                     i += 1
                     Dim Интервал As Object = DateTime.Now - DateTime.Parse(ДанныеСтроки.Item(Информация.쿗쾱))
                     Dim Идентификатор As Object = ДанныеСтроки.Item(Информация.쾫)
-                    Dim Параметр_1 As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿗쾋)), Информация.쿙, ДанныеСтроки.Item(Информация.쿗쾋).ToString)
-                    Dim Параметр_2 As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿗쾻)), Информация.쿙, ДанныеСтроки.Item(Информация.쿗쾻).ToString)
-                    Dim Параметр_3 As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿧쾙)), Информация.쿙, ДанныеСтроки.Item(Информация.쿧쾙).ToString)
+                    Dim Адрес_почты As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿗쾋)), Информация.쿙, ДанныеСтроки.Item(Информация.쿗쾋).ToString)
+                    Dim Номер_телефона As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿗쾻)), Информация.쿙, ДанныеСтроки.Item(Информация.쿗쾻).ToString)
+                    Dim Копия As Object = IIf(IsDBNull(ДанныеСтроки.Item(Информация.쿧쾙)), Информация.쿙, ДанныеСтроки.Item(Информация.쿧쾙).ToString)
                     ' Замена обращений к строкам Ini-файла на обращения к параметрам конфигурации 23.08.2018
                     Dim Задержка As String = Конфигурация(Информация.쿿쾹)
                     If CBool(Конфигурация(Информация.쿿쾳)) Then
@@ -433,30 +433,30 @@ Namespace JalmeLia
                     ' Plain Or evaluates the reflection call even in a manual run. A manual run
                     ' passes every row regardless of its interval.
                     If GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) >= Задержка Or Ручное_выполнение Then
-                        Dim Запрос_1, Запрос_2, Запрос_3, Направление As String
+                        Dim Тема, Текст_письма, Текст_SMS, Направление As String
                         Dim Результат As String() = New String() {}
                         ' Four cases: zero, negative, at least the configured Информация.쿧쿚 value,
                         ' and otherwise. The last two differ only in templates and share the same
                         ' direction.
                         If GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) = 0 Then
-                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿪), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾮, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾋), ДанныеСтроки, Сборка_Листинг)
+                            Тема = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿪), ДанныеСтроки, Сборка_Листинг)
+                            Текст_письма = Шаблоны.Заполнить_файл(Информация.쿔쾮, ДанныеСтроки, Сборка_Листинг)
+                            Текст_SMS = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾋), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿧쿠
                         ElseIf GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) < 0 Then
-                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾚), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾻, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾫), ДанныеСтроки, Сборка_Листинг)
+                            Тема = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾚), ДанныеСтроки, Сборка_Листинг)
+                            Текст_письма = Шаблоны.Заполнить_файл(Информация.쿔쾻, ДанныеСтроки, Сборка_Листинг)
+                            Текст_SMS = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾫), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿧쿇
                         ElseIf GetType(Math).InvokeMember(Информация.쿗쾣, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CallByName(Интервал, Информация.쿗쿐, CallType.Get)}) >= Integer.Parse(Конфигурация(Информация.쿧쿚)) Then
-                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿞), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾋, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿬), ДанныеСтроки, Сборка_Листинг)
+                            Тема = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿞), ДанныеСтроки, Сборка_Листинг)
+                            Текст_письма = Шаблоны.Заполнить_файл(Информация.쿔쾋, ДанныеСтроки, Сборка_Листинг)
+                            Текст_SMS = Шаблоны.Заполнить(Конфигурация(Информация.쿧쿬), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿔쿿
                         Else
-                            Запрос_1 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾌), ДанныеСтроки, Сборка_Листинг)
-                            Запрос_2 = Шаблоны.Заполнить_файл(Информация.쿔쾫, ДанныеСтроки, Сборка_Листинг)
-                            Запрос_3 = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾻), ДанныеСтроки, Сборка_Листинг)
+                            Тема = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾌), ДанныеСтроки, Сборка_Листинг)
+                            Текст_письма = Шаблоны.Заполнить_файл(Информация.쿔쾫, ДанныеСтроки, Сборка_Листинг)
+                            Текст_SMS = Шаблоны.Заполнить(Конфигурация(Информация.쿧쾻), ДанныеСтроки, Сборка_Листинг)
                             Направление = Информация.쿔쿿
                         End If
                         If (Первый_маршрут And (Конфигурация(Информация.쿧쾨) = Информация.쿧쾳 Or Конфигурация(Информация.쿧쾨) = Информация.쿧쿜)) Then
@@ -464,8 +464,8 @@ Namespace JalmeLia
                             ' not sent and only a log line is written. The same key is used when
                             ' Запросы_листинга.Записать_отправку records a send.
                             If Not Источник_данных.Уже_отправлено(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿗쾮) Then
-                                If Параметр_1.ToString.Length > 0 Then
-                                    Результат = Почта.Отправить(Параметр_1.ToString, Идентификатор.ToString, Запрос_1, Запрос_2, CStr(Параметр_3))
+                                If Адрес_почты.ToString.Length > 0 Then
+                                    Результат = Почта.Отправить(Адрес_почты.ToString, Идентификатор.ToString, Тема, Текст_письма, CStr(Копия))
                                     Отправлено += 1
                                     Dim Тип_файла As String
                                     If Результат(0) = Информация.쿒 Then
@@ -489,31 +489,31 @@ Namespace JalmeLia
                             ' The second route checks its key Информация.쿧쿟, which is the same key
                             ' Запросы_листинга.Записать_отправку records below.
                             If Not Источник_данных.Уже_отправлено(CStr(ДанныеСтроки.Item(Информация.쿗쿪)), Информация.쿧쿟) Then
-                                If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Параметр_2))) Then
+                                If SMS_шлюз.Номер_верен(SMS_шлюз.Полный_номер(CStr(Номер_телефона))) Then
                                     Dim Тип_файла As String = Информация.쿙
                                     If (Конфигурация(Информация.쿧쿋) = Информация.쿧쿨 Or Конфигурация(Информация.쿧쿋) = Информация.쿔쾸) Then
                                         Dim Режим As String = Конфигурация(Информация.쿧쾾).ToString.ToLower
                                         Select Case Режим
                                             Case Информация.쿧쿨
-                                                Результат = SMS_шлюз.Отправить(CStr(SMS_шлюз.Полный_номер(CStr(Параметр_2))), Запрос_3)
+                                                Результат = SMS_шлюз.Отправить(SMS_шлюз.Полный_номер(CStr(Номер_телефона)), Текст_SMS)
                                                 If Результат(0) = Информация.쿒 Then
                                                     Тип_файла = Информация.쿔쾱
                                                 Else
-                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
+                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз.Описание_ошибки(Результат(1)) & Информация.쿉
                                                 End If
                                             Case Информация.쿔쾸
-                                                Результат = SMS_шлюз_2.Отправить(CStr(SMS_шлюз_2.Полный_номер(CStr(Параметр_2))), Запрос_3)
+                                                Результат = SMS_шлюз_форма.Отправить(SMS_шлюз_форма.Полный_номер(CStr(Номер_телефона)), Текст_SMS)
                                                 If Результат(0) = Информация.쿒 Then
                                                     Тип_файла = Информация.쿔쾱
                                                 Else
-                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз_2.Описание_ошибки(CObj(Результат(1))) & Информация.쿉
+                                                    Тип_файла = Информация.쿔쾌 & SMS_шлюз_форма.Описание_ошибки(Результат(1)) & Информация.쿉
                                                 End If
                                         End Select
                                     End If
                                     If Конфигурация(Информация.쿧쿋) = Информация.쿧쾩 Then
                                         Dim Клиент As New Tracker.Comunicator(Конфигурация(Информация.쿧쿹), Конфигурация(Информация.쿧쾪), Конфигурация(Информация.쿧쾱))
                                         Клиент.Otwórz()
-                                        Dim Ответ As Object = Клиент.Wyślij(CStr(Параметр_2), Запрос_3)
+                                        Dim Ответ As Object = Клиент.Wyślij(CStr(Номер_телефона), Текст_SMS)
                                         Клиент.Zamknij()
                                         If Ответ = True Then
                                             Тип_файла = Информация.쿔쾱

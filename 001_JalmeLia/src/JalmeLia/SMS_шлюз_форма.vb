@@ -1,6 +1,6 @@
 Namespace JalmeLia
     ''' <summary>The second HTTP SMS gateway: the same settings and reply, the message sent as a form post.</summary>
-    Module SMS_шлюз_2
+    Module SMS_шлюз_форма
         Function Полный_номер(Номер As String) As String
             Return SMS_шлюз.Полный_номер(Номер)
         End Function
