@@ -36,11 +36,11 @@ Public Class Aktualizacja
     End Sub
 
     Private Sub Client_DownloadProgressChanged(ByVal sender As System.Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
-        Dim bytesReceived As Double = System.Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = System.Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesReceived As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         If totalBytes <= 0 Then Return
         Dim percentage As Double = bytesReceived / totalBytes * 100
-        ProgressBar.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        ProgressBar.Value = CInt(Math.Truncate(percentage))
     End Sub
 
     Private Sub Client_DownloadFileCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)

@@ -322,7 +322,7 @@ Partial Class OknoGłówne
       'l_Event
       '
       Me.l_Event.AutoSize = True
-      Me.l_Event.Location = New System.Drawing.Point(302, LayoutNumber1)
+      Me.l_Event.Location = New System.Drawing.Point(302, 11)
       Me.l_Event.Name = "l_Event"
       Me.l_Event.Size = New System.Drawing.Size(137, 13)
       Me.l_Event.TabIndex = 20
@@ -335,7 +335,7 @@ Partial Class OknoGłówne
       Me.d_Date2.Name = "d_Date2"
       Me.d_Date2.Size = New System.Drawing.Size(93, 20)
       Me.d_Date2.TabIndex = 2
-      Me.d_Date2.Value = New Date(2021, LayoutNumber1, 12, 0, 0, 0, 0)
+      Me.d_Date2.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
       '
       'd_Date1
       '
@@ -344,15 +344,15 @@ Partial Class OknoGłówne
       Me.d_Date1.Name = "d_Date1"
       Me.d_Date1.Size = New System.Drawing.Size(93, 20)
       Me.d_Date1.TabIndex = 1
-      Me.d_Date1.Value = New Date(2021, LayoutNumber1, 12, 0, 0, 0, 0)
+      Me.d_Date1.Value = New Date(2021, 11, 12, 0, 0, 0, 0)
       '
       'l_Date
       '
       Me.l_Date.AutoSize = True
-      Me.l_Date.Location = New System.Drawing.Point(6, LayoutNumber1)
+      Me.l_Date.Location = New System.Drawing.Point(6, 11)
       Me.l_Date.Name = "l_Date"
       Me.l_Date.Size = New System.Drawing.Size(194, 13)
-      Me.l_Date.TabIndex = LayoutNumber2
+      Me.l_Date.TabIndex = 17
       Me.l_Date.Text = "Osoby z zaplanowaną obecnością:"
       '
       'cb_Period
@@ -370,10 +370,10 @@ Partial Class OknoGłówne
       '
       Me.l_Period.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
       Me.l_Period.AutoSize = True
-      Me.l_Period.Location = New System.Drawing.Point(734, LayoutNumber1)
+      Me.l_Period.Location = New System.Drawing.Point(734, 11)
       Me.l_Period.Name = "l_Period"
       Me.l_Period.Size = New System.Drawing.Size(108, 13)
-      Me.l_Period.TabIndex = LayoutNumber3
+      Me.l_Period.TabIndex = 12
       Me.l_Period.Text = "Okres porównawczy"
       '
       'p_Zapisz
@@ -444,7 +444,7 @@ Partial Class OknoGłówne
       Me.b_ExportRtf.Location = New System.Drawing.Point(267, 12)
       Me.b_ExportRtf.Name = "b_ExportRtf"
       Me.b_ExportRtf.Size = New System.Drawing.Size(27, 23)
-      Me.b_ExportRtf.TabIndex = LayoutNumber1
+      Me.b_ExportRtf.TabIndex = 11
       Me.tt_ToolTip.SetToolTip(Me.b_ExportRtf, "Eksportuj do pliku RTF")
       Me.b_ExportRtf.UseVisualStyleBackColor = True
       '
@@ -804,7 +804,7 @@ Partial Class OknoGłówne
       Me.dtp_Date2.Location = New System.Drawing.Point(202, 5)
       Me.dtp_Date2.Name = "dtp_Date2"
       Me.dtp_Date2.Size = New System.Drawing.Size(139, 20)
-      Me.dtp_Date2.TabIndex = LayoutNumber2
+      Me.dtp_Date2.TabIndex = 17
       '
       'l_Date2
       '
@@ -821,7 +821,7 @@ Partial Class OknoGłówne
       Me.dtp_Date1.Location = New System.Drawing.Point(33, 5)
       Me.dtp_Date1.Name = "dtp_Date1"
       Me.dtp_Date1.Size = New System.Drawing.Size(139, 20)
-      Me.dtp_Date1.TabIndex = LayoutNumber3
+      Me.dtp_Date1.TabIndex = 12
       '
       'l_Date1
       '
@@ -839,7 +839,7 @@ Partial Class OknoGłówne
       Me.l_History.Location = New System.Drawing.Point(828, 521)
       Me.l_History.Name = "l_History"
       Me.l_History.Size = New System.Drawing.Size(100, 20)
-      Me.l_History.TabIndex = LayoutNumber1
+      Me.l_History.TabIndex = 11
       Me.l_History.Text = "Lista 2"
       Me.l_History.TextAlign = System.Drawing.ContentAlignment.MiddleRight
       '
@@ -1123,7 +1123,7 @@ Partial Class OknoGłówne
       Me.b_Save.AutoSize = True
       Me.b_Save.Location = New System.Drawing.Point(107, 52)
       Me.b_Save.Name = "b_Save"
-      Me.b_Save.Size = New System.Drawing.Size(169, LayoutNumber2)
+      Me.b_Save.Size = New System.Drawing.Size(169, 17)
       Me.b_Save.TabIndex = 47
       Me.b_Save.Text = "Zapisz/załaduj preferencje" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "(go z katalogu konfiguracyjnego programu"
       Me.b_Save.UseVisualStyleBackColor = True
@@ -1203,7 +1203,7 @@ Partial Class OknoGłówne
       Me.tb_ODrugieGrupy.Location = New System.Drawing.Point(107, 427)
       Me.tb_ODrugieGrupy.Name = "tb_ODrugieGrupy"
       Me.tb_ODrugieGrupy.Size = New System.Drawing.Size(267, 20)
-      Me.tb_ODrugieGrupy.TabIndex = LayoutNumber1
+      Me.tb_ODrugieGrupy.TabIndex = 11
       '
       'l_OPrzydzial
       '
@@ -1268,7 +1268,7 @@ Partial Class OknoGłówne
       Me.l_O16x16.Location = New System.Drawing.Point(16, 320)
       Me.l_O16x16.Name = "l_O16x16"
       Me.l_O16x16.Size = New System.Drawing.Size(38, 13)
-      Me.l_O16x16.TabIndex = LayoutNumber2
+      Me.l_O16x16.TabIndex = 17
       Me.l_O16x16.Text = "Oddział"
       '
       'cb_OId
@@ -1287,7 +1287,7 @@ Partial Class OknoGłówne
       Me.l_OId.Location = New System.Drawing.Point(16, 207)
       Me.l_OId.Name = "l_OId"
       Me.l_OId.Size = New System.Drawing.Size(165, 13)
-      Me.l_OId.TabIndex = LayoutNumber3
+      Me.l_OId.TabIndex = 12
       Me.l_OId.Text = "Nauczyciele objęci przesunięciem"
       '
       'tb_OKod
@@ -1314,7 +1314,7 @@ Partial Class OknoGłówne
       Me.tb_OPrzenies.Location = New System.Drawing.Point(16, 233)
       Me.tb_OPrzenies.Name = "tb_OPrzenies"
       Me.tb_OPrzenies.Size = New System.Drawing.Size(38, 13)
-      Me.tb_OPrzenies.TabIndex = LayoutNumber1
+      Me.tb_OPrzenies.TabIndex = 11
       Me.tb_OPrzenies.Text = "Oddział"
       '
       'cb_ODnia
@@ -1509,12 +1509,12 @@ Partial Class OknoGłówne
       '
       'n_OLRozmiar
       '
-      Me.n_OLRozmiar.Location = New System.Drawing.Point(303, LayoutNumber4)
+      Me.n_OLRozmiar.Location = New System.Drawing.Point(303, 263)
       Me.n_OLRozmiar.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
       Me.n_OLRozmiar.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
       Me.n_OLRozmiar.Name = "n_OLRozmiar"
       Me.n_OLRozmiar.Size = New System.Drawing.Size(43, 20)
-      Me.n_OLRozmiar.TabIndex = LayoutNumber2
+      Me.n_OLRozmiar.TabIndex = 17
       Me.n_OLRozmiar.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
       Me.n_OLRozmiar.Value = New Decimal(New Integer() {30, 0, 0, 0})
       '
@@ -1571,7 +1571,7 @@ Partial Class OknoGłówne
       Me.n_OLPrzenies.Minimum = New Decimal(New Integer() {6, 0, 0, -2147483648})
       Me.n_OLPrzenies.Name = "n_OLPrzenies"
       Me.n_OLPrzenies.Size = New System.Drawing.Size(52, 20)
-      Me.n_OLPrzenies.TabIndex = LayoutNumber3
+      Me.n_OLPrzenies.TabIndex = 12
       Me.n_OLPrzenies.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
       Me.n_OLPrzenies.Value = New Decimal(New Integer() {9999, 0, 0, 0})
       '
@@ -1740,7 +1740,7 @@ Partial Class OknoGłówne
       '
       Me.cb_wbRemoveAdd.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
       Me.cb_wbRemoveAdd.AutoSize = True
-      Me.cb_wbRemoveAdd.Location = New System.Drawing.Point(723, LayoutNumber2)
+      Me.cb_wbRemoveAdd.Location = New System.Drawing.Point(723, 17)
       Me.cb_wbRemoveAdd.Name = "cb_wbRemoveAdd"
       Me.cb_wbRemoveAdd.Size = New System.Drawing.Size(44, 13)
       Me.cb_wbRemoveAdd.TabIndex = 4
@@ -1769,7 +1769,7 @@ Partial Class OknoGłówne
       'l_wbDate2
       '
       Me.l_wbDate2.AutoSize = True
-      Me.l_wbDate2.Location = New System.Drawing.Point(13, LayoutNumber2)
+      Me.l_wbDate2.Location = New System.Drawing.Point(13, 17)
       Me.l_wbDate2.Name = "l_wbDate2"
       Me.l_wbDate2.Size = New System.Drawing.Size(45, 13)
       Me.l_wbDate2.TabIndex = 1
