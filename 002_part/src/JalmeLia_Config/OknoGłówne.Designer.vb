@@ -204,7 +204,7 @@ Partial Class OknoGłówne
       Me.s_Replac = New System.ComponentModel.BackgroundWorker()
       Me.tmr_List2 = New System.Windows.Forms.Timer(Me.components)
       Me.tt_ToolTip = New System.Windows.Forms.ToolTip(Me.components)
-      Me.pf = New StatusFooter()
+      Me.pf = New FormStatusBar()
       Me.tc.SuspendLayout()
       Me.t1.SuspendLayout()
       CType(Me.n_Hour, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -2309,7 +2309,7 @@ Partial Class OknoGłówne
     Friend WithEvents s_Replac As System.ComponentModel.BackgroundWorker
     Friend WithEvents tmr_List2 As System.Windows.Forms.Timer
     Friend WithEvents tt_ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents pf As StatusFooter
+    Friend WithEvents pf As FormStatusBar
 
 End Class
 End Namespace
