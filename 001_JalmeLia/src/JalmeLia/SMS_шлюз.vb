@@ -1,7 +1,7 @@
 Imports System.Web
 Namespace JalmeLia
     ''' <summary>
-    ''' Listing-query variables ("{key}" of a configuration key), and the first HTTP SMS gateway (settings SmsUrl,
+    ''' Listing-query variables ("{key}" of a configuration key), and the two HTTP SMS gateways (settings SmsUrl,
     ''' SmsUser, SmsPassword, SmsSender; the request of 002's SmsHelper.SendSms, GET SmsUrl/send?username=...; reply
     ''' "OK:id:parts" or "ERR:code" split on ":"). Phone numbers are checked and written as Tracker.Comunicator does for the modem.
     ''' </summary>
