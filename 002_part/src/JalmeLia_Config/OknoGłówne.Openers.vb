@@ -7,7 +7,7 @@ Namespace JalmeLia_Config
 ''' </summary>
 Partial Public Class OknoGłówne
 
-    Private Sub n_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OknoGłówne_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TematyPomocyToolStripMenuItem = New ToolStripMenuItem("Tematy pomocy")
         IndexToolStripMenuItem = New ToolStripMenuItem("Poproś o wsparcie")
         LicencjaToolStripMenuItem = New ToolStripMenuItem("Licencja")
